@@ -1,0 +1,611 @@
+Imports DragButton.PBDragButton
+Imports System.Runtime.InteropServices
+Imports System.IO
+Imports PBComm
+Imports PBPrint
+Imports System.Drawing.Graphics
+
+Partial Public Class frmPanelBuilder
+
+    Inherits Form
+
+#Region "Member Declarations"
+
+
+#End Region
+
+    Private Sub OutsidePanel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseDown, OutsidePanel_1.MouseDown, OutsidePanel_2.MouseDown
+
+        ' Only the left button inserts. The right button is left for the panel menu.
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+        InsertTile(PanelLocations.plOutside)
+
+    End Sub
+
+    Private Sub OutsidePanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseMove, OutsidePanel_1.MouseMove, OutsidePanel_2.MouseMove
+        Dim panelL As Integer
+        Dim panelR As Integer
+        Dim panelT As Integer
+        Dim panelBot As Integer
+        Dim tileR As Integer
+        Dim tileL As Integer
+        Dim tileT As Integer
+        Dim tileBot As Integer
+        Dim n As Integer
+
+        If Captured = False Then
+            Cursor = Cursors.Default
+            Status_Text_Icon("Right click for panel options.", Nothing)
+            Exit Sub
+        End If
+
+        ' Each outside panel's Tag holds its index in OutsidePanel.
+        n = CType(sender, Panel).Tag
+        OutsidePanel(n).Focus()
+
+        ' Puts the tile in the same space as panelLeft/panelTop. Example: e.X = 30, panelLeft =
+        ' 100 and panel Left = 10 give tileL = 116.
+        tileL = e.X + panelLeft + OutsidePanel(n).Left - 24
+        tileR = tileL + cTile(Captured_index).Width
+        tileT = e.Y + panelTop + OutsidePanel(n).Top - 24 ' 24 consider the outside panels Top is starting at 0.
+        tileBot = tileT + cTile(Captured_index).Height
+
+        ' The accepted area is widened by 8 pixels before the panel and 12 after it (the extra 20
+        ' less the 8). Example: Top 0, panelTop 50 and Height 200 give panelT 42 and panelBot 262.
+        panelT = OutsidePanel(n).Top + panelTop - 8
+        panelBot = panelT + OutsidePanel(n).Height + 20
+        panelL = OutsidePanel(n).Left + panelLeft - 8
+        panelR = panelL + OutsidePanel(n).Width + 20
+
+        ' Placement is checked only while Ctrl is held. Without Ctrl the plain arrow is shown.
+        If CtrL_Down Then
+            ' The insert level is taken from the tile's top edge. Status bar item 1 shows the
+            ' location and item 2 shows the level.
+            Insert_Level = mTileInfo.CheckTileLevel(tileT)
+            StatusBar.Items.Item(2).Text = Insert_Level.ToString
+            StatusBar.Items.Item(1).Text = "Outside"
+            ' Only the tile's left edge is tested horizontally. Vertically, both edges must be
+            ' strictly inside the widened bounds.
+            If tileBot < panelBot And tileT > panelT And tileL >= panelL And tileL < panelR And OutsidePanel(n).Visible = True Then
+                If BadInsertionPoint(tileL, tileT, tileBot) = True Then
+                    OutsidePanel(n).Cursor = InsertStatus(False)
+                Else
+                    OutsidePanel(n).Cursor = InsertStatus(True)
+                End If
+            Else
+                Cursor = InsertStatus(False)
+            End If
+        Else
+            OutsidePanel(n).Cursor = Cursors.Arrow
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Besides choosing the cursor, this sets Ctrl_Insert. InsertTile refuses to insert unless the
+    ''' last check here was good.
+    ''' </summary>
+    Private Function InsertStatus(ByVal goodPoint As Boolean) As Cursor
+        If goodPoint Then
+            Ctrl_Insert = True
+            Status_Text_Icon("", My.Resources.Button_Green)
+            Return cCursors.customCursors.Item(7)
+        Else
+            Ctrl_Insert = False
+            Status_Text_Icon("", My.Resources.Button_Red)
+            Return cCursors.customCursors.Item(5)
+        End If
+    End Function
+
+    ''' <summary>
+    ''' A Ctrl press counts only while a tile is captured, and it ends dragging. Any other key
+    ''' clears the Ctrl state. Key up always clears it.
+    ''' </summary>
+    Private Sub frmBuilder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+
+        If e.KeyCode = Keys.ControlKey And Captured Then
+            CtrL_Down = True
+            Dragging = False
+        Else
+            CtrL_Down = False
+        End If
+
+    End Sub
+
+    Private Sub frmBuilder_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        CtrL_Down = False
+    End Sub
+
+    Private Sub CaptureTile(ByVal Index As Integer)
+        Captured_index = Index
+        Captured = True
+    End Sub
+
+    ''' <summary>
+    ''' Returns True when a tile whose left edge is X1 and which spans Y1 to Y2 would collide with a
+    ''' placed tile. Horizontally, X1 collides when it lies from 10 pixels left of the other tile's
+    ''' left edge through its right edge. Vertically, four cases count as a clash: fully inside,
+    ''' fully covering, overlapping the other's bottom by 10 or more, or starting more than 10 above
+    ''' it and reaching its top. Example: other tile 100..150, new tile 145..195 matches no case, so
+    ''' a 5-pixel overlap is accepted.
+    ''' </summary>
+    Private Function BadInsertionPoint(ByVal X1 As Integer, ByVal Y1 As Integer, ByVal Y2 As Integer) As Boolean
+        Dim Ctrt As Integer
+        Dim otherY1, otherY2 As Integer
+        Dim otherX1, otherX2 As Integer
+
+        Ctrt = 0
+        ' Tile slots run from 0 to 31. Only slots marked Placed are checked, so with nothing
+        ' placed every point is good.
+        Do Until Ctrt > 31
+            If cTile(Ctrt).Placed Then
+                otherY1 = cTile(Ctrt).Top
+                otherY2 = otherY1 + cTile(Ctrt).Height
+                otherX1 = cTile(Ctrt).Left
+                otherX2 = cTile(Ctrt).Left + cTile(Ctrt).Width
+                If Y1 >= otherY1 And Y2 <= otherY2 Then
+                    If X1 <= otherX2 And X1 >= otherX1 - 10 Then
+                        Return True
+                    End If
+                ElseIf Y1 < otherY1 And Y2 > otherY2 Then
+                    If X1 <= otherX2 And X1 >= otherX1 - 10 Then
+                        Return True
+                    End If
+                ElseIf Y1 <= otherY2 - 10 And Y2 > otherY2 Then
+                    If X1 <= otherX2 And X1 >= otherX1 - 10 Then
+                        Return True
+                    End If
+                ElseIf Y1 < otherY1 - 10 And Y2 >= otherY1 Then
+                    If X1 <= otherX2 And X1 >= otherX1 - 10 Then
+                        Return True
+                    End If
+                End If
+            End If
+            Ctrt += 1
+        Loop
+
+        Return False
+
+    End Function
+
+    ''' <summary>
+    ''' Runs only when a tile is captured, Ctrl is held and the last position check passed. It
+    ''' copies the captured tile's look and size into a free slot, then takes the level found during
+    ''' the last mouse move.
+    ''' </summary>
+    Private Sub InsertTile(ByVal TheLocation As PanelLocations)
+        Dim newPad As PRIDALINPad
+        Dim Ctrt As Short
+
+        If Captured = False Then Exit Sub
+        If CtrL_Down = False Then Exit Sub
+        If Ctrl_Insert = False Then Exit Sub
+        Ctrt = mTileInfo.AvailableTile()
+        ' AvailableTile returns 100 when no free slot is left.
+        If Ctrt = 100 Then
+            MsgBox("Ran out of tiles to insert.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "  Could Not Find Available Tile")
+            Exit Sub
+        End If
+
+        newPad = cTile(Ctrt)
+        newPad.Enabled = True
+        newPad.Type = cTile(Captured_index).Type
+        newPad.Picture = cTile(Captured_index).Picture
+        newPad.ButtonColor = cTile(Captured_index).ButtonColor
+        newPad.ACADColor = cTile(Captured_index).ACADColor
+        newPad.StackOnLevel = cTile(Captured_index).StackOnLevel
+        newPad.Height = cTile(Captured_index).Height
+        newPad.TileHeight = cTile(Captured_index).TileHeight
+        newPad.Index = Ctrt
+        newPad.Level = Insert_Level
+        newPad.PanelLocation = TheLocation
+        ' Snapping happens before the tile is made visible.
+        SnapTileIntoPlace(Ctrt, TheLocation)
+        newPad.Visible = True
+
+        newPad = Nothing
+
+    End Sub
+
+#Region "Outside panel related"
+
+    ''' <summary>
+    ''' Ignored while wait is set. The old frame is cleared before cPanel(0), the base panel, is
+    ''' given its type and height.
+    ''' </summary>
+    Private Sub Ex_BaseFrame_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Ex_BaseFrame_6.MouseDown,
+        Ex_BaseFrame_5.MouseDown, Ex_BaseFrame_4.MouseDown, Ex_BaseFrame_3.MouseDown
+        Dim p As cPRIDALINPanel
+        If wait = True Then Exit Sub
+
+        ClearFrame()
+
+        p = cPanel(0)
+        Select Case DirectCast(sender, PictureBox).Name
+            Case "Ex_BaseFrame_0"
+                p.Type = cPRIDALINPanel.PanelTypes.PT_Standard
+                p.height = cPRIDALINPanel.PanelHeights.PH_34
+                Ex_BaseFrame_0.Image = base34_a
+            Case "Ex_BaseFrame_1"
+                p.Type = cPRIDALINPanel.PanelTypes.PT_Standard
+                p.height = cPRIDALINPanel.PanelHeights.PH_42
+                Ex_BaseFrame_1.Image = base42_a
+            Case "Ex_BaseFrame_2"
+                p.Type = cPRIDALINPanel.PanelTypes.PT_Standard
+                p.height = cPRIDALINPanel.PanelHeights.PH_50
+                Ex_BaseFrame_2.Image = base50_a
+            Case "Ex_BaseFrame_3"
+                p.Type = cPRIDALINPanel.PanelTypes.PT_Standard
+                p.height = cPRIDALINPanel.PanelHeights.PH_58
+                Ex_BaseFrame_3.Image = base58_a
+            Case "Ex_BaseFrame_4"
+                p.Type = cPRIDALINPanel.PanelTypes.PT_Standard
+                p.height = cPRIDALINPanel.PanelHeights.PH_66
+                Ex_BaseFrame_4.Image = base66_a
+            Case "Ex_BaseFrame_5"
+                p.Type = cPRIDALINPanel.PanelTypes.PT_Standard
+                p.height = cPRIDALINPanel.PanelHeights.PH_82
+                Ex_BaseFrame_5.Image = base82_a
+            Case "Ex_BaseFrame_6"
+                p.Type = cPRIDALINPanel.PanelTypes.PT_Door
+                p.height = cPRIDALINPanel.PanelHeights.PH_82
+                Ex_BaseFrame_6.Image = Doora
+        End Select
+        ShowPanelOptions(True)
+        SetPanelFrameHeights(0, p.Height)
+        CatalogView_Panel(0, boolCatalogView, False)
+        ' Marks the type as new, so printing and preview refuse it until it is saved.
+        newType = True
+        p = Nothing
+
+    End Sub
+
+    Private Sub Ex_BaseFrame_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Ex_BaseFrame_6.MouseMove,
+        Ex_BaseFrame_5.MouseMove, Ex_BaseFrame_4.MouseMove, Ex_BaseFrame_3.MouseMove
+
+        If wait = True Then
+            Cursor = Cursors.Default
+        Else
+            Status_Text_Icon("Click to select a base panel.", Nothing)
+            Cursor = Cursors.Hand
+        End If
+    End Sub
+
+#End Region
+
+#Region "Extended panel related"
+
+    ''' <summary>
+    ''' Acts only on stackOn_Ok as left by the last mouse move over a frame. The count is raised
+    ''' before it is used as an index, so the first stack-on goes in cPanel(1) and the second in
+    ''' cPanel(2), with cPanel(0) as the base.
+    ''' </summary>
+    Private Sub Ex_AddFrame_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Ex_AddFrame_0.MouseDown,
+           Ex_AddFrame_1.MouseDown, Ex_AddFrame_2.MouseDown
+        If stackOn_Ok = False Then Exit Sub
+
+        With cPanel(0)
+            .StackOnCount += 1
+        End With
+
+        cPanel(cPanel(0).StackOnCount).Type = cPRIDALINPanel.PanelTypes.PT_StackOn
+        Select Case DirectCast(sender, PictureBox).Name
+            Case "Ex_AddFrame_0"
+                cPanel(cPanel(0).StackOnCount).height = cPRIDALINPanel.PanelHeights.PH_24
+            Case "Ex_AddFrame_1"
+                cPanel(cPanel(0).StackOnCount).height = cPRIDALINPanel.PanelHeights.PH_16
+            Case "Ex_AddFrame_2"
+                cPanel(cPanel(0).StackOnCount).height = cPRIDALINPanel.PanelHeights.PH_8
+        End Select
+        With cPanel(cPanel(0).StackOnCount)
+            SetPanelFrameHeights(cPanel(0).StackOnCount, .Height)
+        End With
+        lblStackOn.Text = "(" & cPanel(0).StackOnCount & ")"
+        CatalogView_Panel(cPanel(0).StackOnCount, boolCatalogView, False)
+        IncompleteOptions(cPanel(0).StackOnCount)
+
+    End Sub
+
+    ''' <summary>
+    ''' Stack-on limits use the total height shown in lblTotalHeight, with a ceiling of 130. There
+    ''' can be at most 2 stack-ons. A 24 frame needs a total of 106 or less (106 + 24 = 130). A 16
+    ''' frame needs 114 or less (114 + 16 = 130). An 8 frame is allowed at any total under 130. The
+    ''' result is kept in stackOn_Ok for the click handler.
+    ''' </summary>
+    Private Sub Ex_AddFrame_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Ex_AddFrame_0.MouseMove,
+       Ex_AddFrame_1.MouseMove, Ex_AddFrame_2.MouseMove
+        Dim Scount As Integer
+        Scount = cPanel(0).StackOnCount
+
+        If Scount = 2 Then
+            stackOn_Ok = False
+        Else
+            ' CInt throws unless lblTotalHeight.Text holds a number, so that label must always
+            ' carry one.
+            If CInt(lblTotalHeight.Text) >= 130 Then
+                stackOn_Ok = False
+            Else
+                If OutsidePanel_0.Visible = False Then
+                    stackOn_Ok = False
+                Else
+                    stackOn_Ok = True
+                End If
+            End If
+        End If
+
+        If stackOn_Ok = False Then
+            Select Case DirectCast(sender, PictureBox).Name
+                Case "Ex_AddFrame_0"
+                    Ex_AddFrame_0.Cursor = cCursors.customCursors.Item(6)
+                Case "Ex_AddFrame_1"
+                    Ex_AddFrame_1.Cursor = cCursors.customCursors.Item(6)
+                Case "Ex_AddFrame_2"
+                    Ex_AddFrame_2.Cursor = cCursors.customCursors.Item(6)
+            End Select
+        Else
+            Select Case DirectCast(sender, PictureBox).Name
+                Case "Ex_AddFrame_0"
+                    If CInt(lblTotalHeight.Text) > 106 Then
+                        stackOn_Ok = False
+                        Ex_AddFrame_0.Cursor = cCursors.customCursors.Item(6)
+                    Else
+                        stackOn_Ok = True
+                        Ex_AddFrame_0.Cursor = Cursors.Hand
+                    End If
+                Case "Ex_AddFrame_1"
+                    If CInt(lblTotalHeight.Text) > 114 Then
+                        stackOn_Ok = False
+                        Ex_AddFrame_1.Cursor = cCursors.customCursors.Item(6)
+                    Else
+                        stackOn_Ok = True
+                        Ex_AddFrame_1.Cursor = Cursors.Hand
+                    End If
+                Case "Ex_AddFrame_2"
+                    stackOn_Ok = True
+                    Ex_AddFrame_2.Cursor = Cursors.Hand
+            End Select
+        End If
+
+        If stackOn_Ok = False Then
+            Status_Text_Icon("Cannot place Stack On Frame.", My.Resources.Button_Red)
+        Else
+            Status_Text_Icon("Click To Select Stacking Frame.", My.Resources.Button_Green)
+        End If
+
+    End Sub
+
+#End Region
+
+#Region "Type select things"
+
+    Private Sub lstTypesList_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstTypesList.MouseMove
+        Status_Text_Icon("Double click to open a selected file.", Nothing)
+
+    End Sub
+
+#End Region
+
+#Region "Tab Pages things"
+
+    Private Sub TabG_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabG_0.MouseEnter, TabG_1.MouseEnter, TabG_2.MouseEnter, TabG_3.MouseEnter,
+        TabG_4.MouseEnter, TabG_5.MouseEnter, TabG_6.MouseEnter, TabG_7.MouseEnter, TabG_8.MouseEnter,
+        TabG_9.MouseEnter, TabG_10.MouseEnter, TabG_11.MouseEnter, TabG_12.MouseEnter
+        If wait = True Then
+            Cursor = Cursors.Default
+            Status_Text_Icon("", Nothing)
+            Exit Sub
+        End If
+
+        Cursor = Cursors.Hand
+        Select Case CType(sender, RadioButton).Name
+            Case "TabG_0"
+                Status_Text_Icon("Click to Select Tackable Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_0, "Tackable Tiles")
+            Case "TabG_1"
+                Status_Text_Icon("Click to Select Ported Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_1, "Ported Tiles")
+            Case "TabG_2"
+                Status_Text_Icon("Click to Select Laminate Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_2, "Laminate Tiles")
+            Case "TabG_3"
+                Status_Text_Icon("Click to Select Steel Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_3, "Steel Tiles")
+            Case "TabG_4"
+                Status_Text_Icon("Click to Select Perforated Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_4, "Perforated Tiles")
+            Case "TabG_5"
+                Status_Text_Icon("Click to Select Embossed Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_5, "Embossed Tiles")
+            Case "TabG_6"
+                Status_Text_Icon("Click to Select Utility Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_6, "Utility Tiles")
+            Case "TabG_7"
+                Status_Text_Icon("Click to Select Whiteboard Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_7, "Whiteboard Tiles")
+            Case "TabG_8"
+                Status_Text_Icon("Click to Select Off-Modular Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_8, "Off-Modular Tiles")
+            Case "TabG_9"
+                Status_Text_Icon("Click to Select Glass/Open Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_9, "Glass/Open Tiles")
+            Case "TabG_10"
+                Status_Text_Icon("Click to Select Base Panel.", Nothing)
+                ToolTip.SetToolTip(TabG_10, "Base Panel")
+            Case "TabG_11"
+                Status_Text_Icon("Click to Select Stacker Panel.", Nothing)
+                ToolTip.SetToolTip(TabG_11, "Stacker Panel")
+            Case "TabG_12"
+                Status_Text_Icon("Click to Select Door Panel.", Nothing)
+                ToolTip.SetToolTip(TabG_12, "Door Panel")
+            Case "TabG_13"
+                Status_Text_Icon("Click to Select Off Modular Tile.", Nothing)
+                ToolTip.SetToolTip(TabG_12, "Off Modular Tiles")
+        End Select
+
+    End Sub
+
+    Private Sub TabG_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabG_0.MouseLeave, TabG_1.MouseLeave, TabG_2.MouseLeave, TabG_3.MouseLeave,
+        TabG_4.MouseLeave, TabG_5.MouseLeave, TabG_6.MouseLeave, TabG_7.MouseLeave, TabG_8.MouseLeave,
+        TabG_9.MouseLeave, TabG_10.MouseLeave, TabG_11.MouseLeave, TabG_12.MouseLeave
+        CType(sender, Control).Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Tag holds the index shared by TabG and Tab_Page. This fires both for the button losing its
+    ''' check and for the one gaining it. The checked button is drawn flat and the other returns to
+    ''' standard.
+    ''' </summary>
+    Private Sub TabG_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabG_0.CheckedChanged, TabG_1.CheckedChanged, TabG_2.CheckedChanged, TabG_3.CheckedChanged,
+        TabG_4.CheckedChanged, TabG_5.CheckedChanged, TabG_6.CheckedChanged, TabG_7.CheckedChanged, TabG_8.CheckedChanged,
+        TabG_9.CheckedChanged, TabG_10.CheckedChanged, TabG_11.CheckedChanged, TabG_12.CheckedChanged
+        If wait = True Then Exit Sub
+        Dim n As Integer
+        Dim p As RadioButton
+
+
+        n = CType(sender, RadioButton).Tag
+        p = TabG(n)
+
+        If p.Checked Then
+            p.FlatStyle = FlatStyle.Flat
+            p.Focus()
+        Else
+            p.FlatStyle = FlatStyle.Standard
+        End If
+
+        p = Nothing
+        Tab_Page(n).BringToFront()
+    End Sub
+
+    Private Sub PanaelOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PanelOptions_0.Click, PanelOptions_1.Click
+        If OutsidePanel_0.Visible = True Then ShowPanelOptions(False)
+    End Sub
+
+    Private Sub PanaelOptions_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelOptions_0.MouseMove, PanelOptions_1.MouseMove
+        PanelOptionPage(True)
+    End Sub
+
+#End Region
+
+#Region "pnlDesign mouse events"
+
+    Private Sub Tab_Page_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tab_Page_0.MouseMove, Tab_Page_1.MouseMove, Tab_Page_2.MouseMove, Tab_Page_3.MouseMove,
+                   Tab_Page_4.MouseMove, Tab_Page_5.MouseMove, Tab_Page_6.MouseMove, Tab_Page_7.MouseMove,
+                   Tab_Page_8.MouseMove, Tab_Page_10.MouseMove, Tab_Page_11.MouseMove, Tab_Page_12.MouseMove,
+                   TabPage0.MouseMove
+        PanelOptionPage(False)
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub whitePage_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabPage0.MouseMove, TabPage1.MouseMove, TabPage2.MouseMove, TabPage3.MouseMove,
+        TabPage4.MouseMove, TabPage5.MouseMove, TabPage6.MouseMove, TabPage8.MouseMove, TabPage9.MouseMove,
+        TabPage10.MouseMove, TabPage11.MouseMove, TabPage12.MouseMove, TabPage13.MouseMove, TabPage14.MouseMove
+
+        PanelOptionPage(False)
+        Cursor = Cursors.Default
+    End Sub
+
+    Private Sub pnlGroup_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlGroup.MouseMove
+        Cursor = Cursors.Default
+        Status_Text_Icon("", Nothing)
+
+    End Sub
+
+    ''' <summary>
+    ''' The popup menu is attached only on a right click while the base panel is shown.
+    ''' </summary>
+    Private Sub pnlDesign_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlDesign.MouseDown
+        If OutsidePanel_0.Visible = True Then
+            If e.Button = Windows.Forms.MouseButtons.Right Then
+                pnlDesign.ContextMenuStrip = mnuPopupPanel
+            End If
+        End If
+    End Sub
+
+    Private Sub pnlDesign_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlDesign.MouseMove
+        Cursor = Cursors.Default
+        Status_Text_Icon("", Nothing)
+        StatusBar.Items.Item(1).Text = ""
+        StatusBar.Items.Item(2).Text = ""
+
+    End Sub
+
+    Private Sub lblTopcap_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblTopcap.MouseMove
+        If OutsidePanel(0).Visible = False Then Exit Sub
+        If cPanel(0).TopCap = "R" Then
+            ToolTip.SetToolTip(lblTopcap, "Radius Top Cap")
+        Else
+            ToolTip.SetToolTip(lblTopcap, "Linear Top Cap")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The color returned from the editor is written to settings and saved at once, so it carries
+    ''' over to the next run.
+    ''' </summary>
+    Private Sub picStatusBarColor_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        EditTileColor(picStatusBarColor.BackColor, False)
+        My.Settings.FabricColor = picStatusBarColor.BackColor
+        My.Settings.Save()
+    End Sub
+
+    Private Sub lblStackOn_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblStackOn.MouseMove
+        ToolTip.SetToolTip(lblStackOn, "Number of stack-on")
+    End Sub
+
+#End Region
+
+#Region "Others"
+
+    ''' <summary>
+    ''' Unsaved or changed types cannot be printed. A result of zero or less from the print dialog
+    ''' stops before the print variables are set.
+    ''' </summary>
+    Private Sub DoPrint()
+        If newType = True Or typeChanged = True Then
+            MsgBox("To print, You must save this panel type.", MsgBoxStyle.Information, STITLE)
+            Exit Sub
+        End If
+
+        SelectedListIndex = cPrint.DoPrint(strTheProjectPath, My.Resources.BELSARIX)
+        If SelectedListIndex <= 0 Then Exit Sub
+        SetPrintVariables(cPrint.TotalPanelTypeToPrint, cPrint.SelectedTypesToPrint)
+    End Sub
+
+    ''' <summary>
+    ''' Nothing is previewed unless one of the first two outside panels is visible, and unsaved or
+    ''' changed types are refused.
+    ''' </summary>
+    Private Sub DoPrintPreview()
+        Dim I As Integer
+        Dim selectedTypeName As String
+
+        If OutsidePanel(0).Visible = False And OutsidePanel(1).Visible = False Then Exit Sub
+
+        If newType = True Or typeChanged = True Then
+            MsgBox("To preview, You must save this panel type.", MsgBoxStyle.Information, "Panel Type Preview")
+            Exit Sub
+        End If
+
+        ' One entry per list item. Only the entry matching the current type's file name is filled
+        ' and the rest stay Nothing. With an empty list the array is empty.
+        ReDim SelectedTypes(lstTypesList.Items.Count - 1)
+
+        selectedTypeName = strPanelTypeName & ".pty"
+
+        For I = 0 To lstTypesList.Items.Count - 1
+            If selectedTypeName = CStr(lstTypesList.Items.Item(I)) Then
+                SelectedTypes(I) = selectedTypeName
+                Exit For
+            End If
+        Next I
+        ' The index is forced to 1 so the preview covers the current type.
+        SelectedListIndex = 1
+        ' Lets pending window messages run before the print variables are set.
+        Application.DoEvents()
+        SetPrintVariables(lstTypesList.Items.Count - 1, SelectedTypes)
+
+    End Sub
+#End Region
+
+
+End Class

@@ -1,0 +1,50 @@
+Partial Class frmPanelBuilder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Glass_Frame0 As System.Windows.Forms.Label
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+    Friend WithEvents Bottom_Open1 As System.Windows.Forms.Label
+    Friend WithEvents Label107 As System.Windows.Forms.Label
+    Friend WithEvents Open_Frame1 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Bottom_Open0 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Open_Frame0 As System.Windows.Forms.Label
+    Friend WithEvents Tab_Page_2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Laminate_2 As System.Windows.Forms.Label
+    Friend WithEvents Laminate_1 As System.Windows.Forms.Label
+    Friend WithEvents TabPage15 As System.Windows.Forms.TabPage
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents Ex_Veneer_0 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Ex_Veneer_2 As System.Windows.Forms.Label
+    Friend WithEvents Ex_Veneer_1 As System.Windows.Forms.Label
+    Friend WithEvents Tab_Page_3 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Steel_2 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Steel_1 As System.Windows.Forms.Label
+    Friend WithEvents Steel_0 As System.Windows.Forms.Label
+    Friend WithEvents Tab_Page_10 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage10 As System.Windows.Forms.TabPage
+    Friend WithEvents PanelOptions_0 As System.Windows.Forms.PictureBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Ex_BaseFrame_5 As System.Windows.Forms.PictureBox
+    Friend WithEvents Ex_BaseFrame_4 As System.Windows.Forms.PictureBox
+    Friend WithEvents Ex_BaseFrame_3 As System.Windows.Forms.PictureBox
+End Class
