@@ -164,6 +164,7 @@ Public Class cPanelTypePreview
         mPublic.ShowColorLabel = showColorLbl
         mPublic.iconicon = ic
         mPublic.strINIPath = iniFile
+        mPublic.RunInsideProjectSpec = isProjectSpc
 
         ReDim mPublic.PanelTypeDocument(mPublic.TypeIndex - 1)
         ReDim mPublic.PanelTypeDocument_tmp(mPublic.TypeIndex - 1)

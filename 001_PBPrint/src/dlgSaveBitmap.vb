@@ -1,6 +1,12 @@
 Public Class dlgSaveBitmap
     Dim DefaultPath As String
 
+    Public Sub New(ByVal path As String)
+        InitializeComponent()
+        DefaultPath = path
+        txtPath.Text = path
+    End Sub
+
     'sub which handles the click event of ok button
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' OK_Button has no DialogResult set in the designer, so the caller only sees OK because it
@@ -21,8 +27,7 @@ Public Class dlgSaveBitmap
         With fld
             .ShowNewFolderButton = True
             .SelectedPath = DefaultPath
-            .ShowDialog()
-            txtPath.Text = .SelectedPath
+            If .ShowDialog() = Windows.Forms.DialogResult.OK Then txtPath.Text = .SelectedPath
         End With
     End Sub
 

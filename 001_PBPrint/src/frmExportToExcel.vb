@@ -286,6 +286,45 @@ Public Class frmExportToExcel
         txtBook.Text = xlAPP.ActiveWorkbook.Name
     End Sub
 
+    ''' <summary>
+    ''' Gets Excel and lists the panel types in type order, so that a list index is a type index.
+    ''' </summary>
+    Private Sub frmExportExcel_Load(ByVal sender As Object, ByVal e As EventArgs)
+        For i As Integer = 0 To TypeIndex - 1
+            lstPanelTypes.Items.Add(PanelTypeName(i))
+        Next
+        Try
+            xlAPP = CreateObject("Excel.Application")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to Excel - Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A new workbook is saved in the project folder.
+    ''' </summary>
+    Private Sub CreateNewExcelWorkbook()
+        Try
+            xlAPP.Workbooks.Add()
+            FilePath = strTheProjectPath & "\"
+            txtBook.Text = xlAPP.ActiveWorkbook.Name
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to Excel - Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens the workbook that BrowseExcelFile chose.
+    ''' </summary>
+    Private Sub OpenExcelWorkbook()
+        Try
+            xlAPP.Workbooks.Open(FilePath & txtBook.Text)
+            txtBook.Text = xlAPP.ActiveWorkbook.Name
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to Excel - Error")
+        End Try
+    End Sub
+
 #End Region
 
 End Class

@@ -200,4 +200,43 @@ Public Class frmExportToWord
         txtDoc.Text = wdApp.ActiveDocument.Name
     End Sub
 
+    ''' <summary>
+    ''' Gets Word and lists the panel types in type order, so that a list index is a type index.
+    ''' </summary>
+    Private Sub frmExportToWord_Load(ByVal sender As Object, ByVal e As EventArgs)
+        For i As Integer = 0 To TypeIndex - 1
+            lstPanelTypes.Items.Add(PanelTypeName(i))
+        Next
+        Try
+            wdApp = CreateObject("Word.Application")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to Word - Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A new document is saved in the project folder.
+    ''' </summary>
+    Private Sub CreateNewWordDocument()
+        Try
+            wdDoc = wdApp.Documents.Add()
+            FilePath = strTheProjectPath & "\"
+            txtDoc.Text = wdDoc.Name
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to Word - Error")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Opens the document that BrowseWordFile chose.
+    ''' </summary>
+    Private Sub OpenExistingWordDoc()
+        Try
+            wdDoc = wdApp.Documents.Open(FilePath & txtDoc.Text)
+            txtDoc.Text = wdDoc.Name
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Export to Word - Error")
+        End Try
+    End Sub
+
 End Class

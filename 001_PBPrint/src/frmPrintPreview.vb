@@ -579,7 +579,7 @@ Public Class frmPrintPreview
     Private Sub SaveAsBitmap()
         Dim path As String = mPublic.strTheProjectPath
         Dim bmp As String
-        Dim frm As New frmSaveAsBmp(mPublic.strTheProjectPath)
+        Dim frm As New dlgSaveBitmap(mPublic.strTheProjectPath)
         With frm
             .ShowDialog()
             Select Case .DialogResult
@@ -594,7 +594,10 @@ Public Class frmPrintPreview
             For i As Integer = 0 To mPublic.TypeIndex - 1
                 bmp = path & "\" & mPublic.PanelTypeName(i) & ".bmp"
                 If File.Exists(bmp) Then File.Delete(bmp)
-                mPublic.PanelTypeDocument(i).Save(bmp)
+                ' Written through a stream, so that the path is taken as File takes it.
+                Using stream As FileStream = File.Create(bmp)
+                    mPublic.PanelTypeDocument(i).Save(stream, Imaging.ImageFormat.Bmp)
+                End Using
             Next
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, "Save panel type as bitmap")
@@ -902,6 +905,7 @@ Public Class frmPrintPreview
             ' 612 x 792 page leaves 468 x 648.
             rc.Inflate(-72, -72)
             For i As Integer = 0 To mPublic.TypeIndex - 1
+                C1Pdf = New C1PdfDocument
                 C1Pdf.DrawImage(mPublic.PanelTypeDocument(i), rc)
                 ' One PDF per type is written to the project folder under the type's name,
                 ' replacing any existing file.
@@ -941,9 +945,9 @@ Public Class frmPrintPreview
         PageSetup()
     End Sub
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
-        ' This only sets the flag, which ClosePrintPreview exposes, and the form is not closed
-        ' here.
+        ' Sets the flag, which ClosePrintPreview exposes, and closes the form.
         ClosePreview = True
+        Me.Close()
     End Sub
     Private Sub mnuBitmap_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuBitmap.Click
         If Wait Then Exit Sub
@@ -1265,12 +1269,11 @@ Public Class frmPrintPreview
         SetControlArray()
         OptionGridHeight = pnlOptions.Height
         typeHeight = pnlType.Height
-        ' Indices follow the designer's AddRange order: 7 PDF, 8 separator, 9 PrePage, 10 First,
-        ' 11 NextPage, with Last at 12 left as it is. Reordering the toolbar changes which items
-        ' these lines affect.
+        ' Indices follow the designer's AddRange order: 8 separator, 9 PrePage, 10 First,
+        ' 11 NextPage, 12 Last. Reordering the toolbar changes which items these lines affect.
         If mPublic.TypeIndex <= 1 Then
             With Me.tbrPrint
-                .Items(7).Visible = False
+                .Items(12).Visible = False
                 .Items(8).Visible = False
                 .Items(9).Visible = False
                 .Items(10).Visible = False
@@ -1279,7 +1282,7 @@ Public Class frmPrintPreview
         Else
             With Me.tbrPrint
                 .Items(11).Visible = True
-                .Items(7).Visible = True
+                .Items(12).Visible = True
                 .Items(8).Visible = True
                 .Items(9).Visible = True
                 .Items(10).Visible = True
