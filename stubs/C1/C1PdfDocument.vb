@@ -10,6 +10,11 @@ Namespace C1Pdf
         Private ReadOnly pdf As New PdfDocument
         Private ReadOnly page As PdfPage = pdf.AddPage()
 
+        ''' <summary>One letter-size page.</summary>
+        Public Sub New()
+            page.Size = PdfSharp.PageSize.Letter
+        End Sub
+
         ''' <summary>The page in points.</summary>
         Public ReadOnly Property PageRectangle() As RectangleF
             Get
