@@ -8,38 +8,19 @@ Namespace Excel
     <ProgId("Excel.Application")>
     Public Class Application
         Public Property DisplayAlerts() As Boolean = True
-        Public Property ActiveWorkbook() As Workbook
-        Public ReadOnly Property Workbooks() As Workbooks
+        Public ReadOnly Property Workbooks() As New OfficeFiles(Of Workbook)("Book", Function(name, fileName) New Workbook(name, fileName))
 
-        Public Sub New()
-            Workbooks = New Workbooks(Me)
-        End Sub
+        Public ReadOnly Property ActiveWorkbook() As Workbook
+            Get
+                Return Workbooks.Active
+            End Get
+        End Property
 
         Public ReadOnly Property ActiveCell() As Range
             Get
                 Return ActiveWorkbook.ActiveSheet.Selection
             End Get
         End Property
-    End Class
-
-    Public Class Workbooks
-        Private ReadOnly app As Application
-        Private count As Integer
-
-        Friend Sub New(ByVal app As Application)
-            Me.app = app
-        End Sub
-
-        Public Function Add() As Workbook
-            count += 1
-            app.ActiveWorkbook = New Workbook("Book" & count, Nothing)
-            Return app.ActiveWorkbook
-        End Function
-
-        Public Function Open(ByVal fileName As String) As Workbook
-            app.ActiveWorkbook = New Workbook("", fileName)
-            Return app.ActiveWorkbook
-        End Function
     End Class
 
     Public Class Workbook
@@ -50,10 +31,6 @@ Namespace Excel
             MyBase.New(name, ".xls")
             ActiveSheet = New Worksheet(Me)
             If fileName IsNot Nothing Then Open(fileName)
-        End Sub
-
-        Friend Sub PasteAt(ByVal cell As String)
-            PastePicture(cell)
         End Sub
     End Class
 
@@ -74,7 +51,7 @@ Namespace Excel
 
         ''' <summary>Pastes the clipboard's picture at the selected cell.</summary>
         Public Sub PasteSpecial(Optional ByVal Format As Object = Nothing)
-            book.PasteAt(Selection.Address.Replace("$", ""))
+            book.PastePicture(Selection.Address.Replace("$", ""))
         End Sub
     End Class
 

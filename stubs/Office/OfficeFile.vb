@@ -37,7 +37,7 @@ Public MustInherit Class OfficeFile
     End Sub
 
     ''' <summary>Pastes the clipboard's picture at place; with none there, nothing is pasted.</summary>
-    Protected Sub PastePicture(ByVal place As String)
+    Friend Sub PastePicture(ByVal place As String)
         Dim picture As Image = Clipboard.GetImage()
         If picture Is Nothing Then
             ' Mono's X11 clipboard keeps an image it was given but does not hand it back to its
@@ -53,4 +53,31 @@ Public MustInherit Class OfficeFile
         pictures.Add(place & vbTab & Convert.ToBase64String(png.ToArray()))
     End Sub
 
+End Class
+
+''' <summary>
+''' The program's files: Add makes a new one (Book1, Document1, ...), Open reads one; either becomes
+''' the active one.
+''' </summary>
+Public Class OfficeFiles(Of T As OfficeFile)
+    Private ReadOnly prefix As String
+    Private ReadOnly make As Func(Of String, String, T)
+    Private count As Integer
+    Friend Active As T
+
+    Friend Sub New(ByVal prefix As String, ByVal make As Func(Of String, String, T))
+        Me.prefix = prefix
+        Me.make = make
+    End Sub
+
+    Public Function Add() As T
+        count += 1
+        Active = make(prefix & count, Nothing)
+        Return Active
+    End Function
+
+    Public Function Open(ByVal fileName As String) As T
+        Active = make("", fileName)
+        Return Active
+    End Function
 End Class

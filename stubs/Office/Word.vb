@@ -11,32 +11,13 @@ Namespace Word
     <ProgId("Word.Application")>
     Public Class Application
         Public Property DisplayAlerts() As WdAlertLevel
-        Public Property ActiveDocument() As Document
-        Public ReadOnly Property Documents() As Documents
+        Public ReadOnly Property Documents() As New OfficeFiles(Of Document)("Document", Function(name, fileName) New Document(name, fileName))
 
-        Public Sub New()
-            Documents = New Documents(Me)
-        End Sub
-    End Class
-
-    Public Class Documents
-        Private ReadOnly app As Application
-        Private count As Integer
-
-        Friend Sub New(ByVal app As Application)
-            Me.app = app
-        End Sub
-
-        Public Function Add() As Document
-            count += 1
-            app.ActiveDocument = New Document("Document" & count, Nothing)
-            Return app.ActiveDocument
-        End Function
-
-        Public Function Open(ByVal fileName As String) As Document
-            app.ActiveDocument = New Document("", fileName)
-            Return app.ActiveDocument
-        End Function
+        Public ReadOnly Property ActiveDocument() As Document
+            Get
+                Return Documents.Active
+            End Get
+        End Property
     End Class
 
     Public Class Document
@@ -52,11 +33,6 @@ Namespace Word
         Public Function Range() As Range
             Return New Range(Me)
         End Function
-
-        ''' <summary>Pictures follow one another, so each goes at the end of the document.</summary>
-        Friend Sub PasteAtEnd()
-            PastePicture("end")
-        End Sub
     End Class
 
     Public Class Bookmarks
@@ -66,20 +42,12 @@ Namespace Word
             Me.doc = doc
         End Sub
 
-        Public Function Item(ByVal name As String) As Bookmark
-            Return New Bookmark(doc)
-        End Function
-    End Class
-
-    Public Class Bookmark
-        Private ReadOnly doc As Document
-
-        Friend Sub New(ByVal doc As Document)
-            Me.doc = doc
-        End Sub
-
-        Public Function Range() As Range
-            Return New Range(doc)
+        ''' <summary>
+        ''' The one bookmark asked for, \EndOfSel, ends where the document does, so the document
+        ''' stands for it: its Range is the bookmark's.
+        ''' </summary>
+        Public Function Item(ByVal name As String) As Document
+            Return doc
         End Function
     End Class
 
@@ -90,8 +58,9 @@ Namespace Word
             Me.doc = doc
         End Sub
 
+        ''' <summary>Pictures follow one another, so each goes at the end of the document.</summary>
         Public Sub Paste()
-            doc.PasteAtEnd()
+            doc.PastePicture("end")
         End Sub
     End Class
 
