@@ -554,6 +554,222 @@ Partial Public Class frmPanelBuilder
 
 #End Region
 
+#Region "Frames and tiles"
+
+    ''' <summary>
+    ''' The status bar's first item shows the hint text and the icon (green or red while a tile is
+    ''' inserted).
+    ''' </summary>
+    Private Sub Status_Text_Icon(ByVal Text As String, ByVal Icon As Image)
+        StatusBar.Items.Item(0).Text = Text
+        StatusBar.Items.Item(0).Image = Icon
+    End Sub
+
+    ''' <summary>
+    ''' Clears the design: every tile, the three frames with their options and labels, the heights
+    ''' and the colour table. The type's name and description stay.
+    ''' </summary>
+    Private Sub ClearFrame()
+        Dim i As Integer
+
+        Captured = False
+        For i = 0 To 31
+            ClearTile(i)
+        Next
+        For i = 0 To 2
+            With cPanel(i)
+                .Type = cPRIDALINPanel.PanelTypes.PT_None
+                .Height = cPRIDALINPanel.PanelHeights.PH_0
+                .Visible = False
+                .PartNumber = ""
+                .Complete = False
+                .FrameON_Counter = 0
+                .GTable_Counter = 0
+                .FrameON_Level = Nothing
+                .FrameOptions = ""
+                .FrameOptionDescriptions = ""
+                .sifData = Nothing
+            End With
+            OutsidePanel(i).Visible = False
+            InsidePanel(i).Visible = False
+            pnlPartnumber(i).Visible = False
+            lblFramePN(i).Text = ""
+            lblFrameOPT(i).Image = Nothing
+        Next
+        For i = 0 To Ex_BaseFrame.Length - 1
+            Ex_BaseFrame(i).Image = imgBaseFrame(i)
+        Next
+        For i = 1 To 10
+            ColorColor(i) = Color.Empty
+            ColorText(i) = ""
+        Next
+        cPanel(0).StackOnCount = 0
+        lblStackOn.Text = "(0)"
+        lblBaseHeight.Text = "0"
+        lblStackHeight.Text = "0"
+        lblTotalHeight.Text = "0"
+        picDoorO.Visible = False
+        picDoorI.Visible = False
+        newType = False
+        typeChanged = False
+    End Sub
+
+    ''' <summary>
+    ''' Opens the panel options dialog on cPanel(0). A new base frame gets its part number first, so
+    ''' that it has one when the dialog is cancelled. A frame whose options change is shown again.
+    ''' </summary>
+    Private Sub ShowPanelOptions(ByVal NewPanel As Boolean)
+        Dim frm As New frmPanelOptions
+
+        If NewPanel Then cPanel(0).PartNumber = FindPartNumber_Panel(cPanel(0).Type, True, cPanel(0).HeightSTR, "xx")
+        frm.ShowDialog(Me)
+        If Not Cancel And Not NewPanel Then
+            SetPanelFrameHeights(0, cPanel(0).Height)
+            typeChanged = True
+        End If
+        ' Cancel is cleared so that the catalog view that follows starts fresh.
+        Cancel = False
+    End Sub
+
+    ''' <summary>
+    ''' Shows frame Index at TheHeight (2.5 pixels an inch) on both sides: the base stands on the
+    ''' panel legs and each stack-on on the frame below it, with its part number beside it. The
+    ''' height labels add up the frames, and the base shows its door.
+    ''' </summary>
+    Private Sub SetPanelFrameHeights(ByVal Index As Integer, ByVal TheHeight As cPRIDALINPanel.PanelHeights)
+        cPanel(Index).Height = TheHeight
+        cPanel(Index).Visible = True
+        If Index = 0 Then
+            OutsidePanel(0).Top = OutsidePanel_Lag.Top - TheHeight
+            InsidePanel(0).Top = InsidePanel_Lag.Top - TheHeight
+        Else
+            OutsidePanel(Index).Top = OutsidePanel(Index - 1).Top - TheHeight
+            InsidePanel(Index).Top = InsidePanel(Index - 1).Top - TheHeight
+            cPanel(Index).PartNumber = FindPartNumber_Panel(cPanel(Index).Type, False, cPanel(Index).HeightSTR, "xx")
+        End If
+        OutsidePanel(Index).Height = TheHeight
+        InsidePanel(Index).Height = TheHeight
+        pnlPartnumber(Index).SetBounds(pnlPartnumber(Index).Left, OutsidePanel(Index).Top, pnlPartnumber(Index).Width, TheHeight)
+        OutsidePanel(Index).Visible = True
+        InsidePanel(Index).Visible = True
+        pnlPartnumber(Index).Visible = True
+        lblFramePN(Index).Text = cPanel(Index).PartNumber
+
+        If Index = 0 Then
+            picDoorO.Visible = cPanel(0).Type = cPRIDALINPanel.PanelTypes.PT_Door
+            picDoorI.Visible = picDoorO.Visible
+            lblDoorSwingIndicator.Visible = picDoorO.Visible
+            If cPanel(0).DoorKnob Then
+                picDoorO.Image = Door_Out_K
+                picDoorI.Image = Door_In_K
+            Else
+                picDoorO.Image = Door_Out_L
+                picDoorI.Image = Door_In_L
+            End If
+            If cPanel(0).DoorSwingRight Then
+                lblDoorSwingIndicator.Text = "Right Swing"
+            Else
+                lblDoorSwingIndicator.Text = "Left Swing"
+            End If
+        End If
+        lblBaseHeight.Text = cPanel(0).HeightSTR
+        lblStackHeight.Text = Find_TotalHeight_StackOnsSTR()
+        lblTotalHeight.Text = CStr(CInt(lblBaseHeight.Text) + CInt(lblStackHeight.Text))
+    End Sub
+
+    ''' <summary>
+    ''' Replaces the frame's options with the single incomplete entry, as IncompleteOptions_tile
+    ''' does for a tile.
+    ''' </summary>
+    Private Sub IncompleteOptions(ByVal Index As Integer)
+        With cPanel(Index)
+            .FrameON_Counter = 1
+            .GTable_Counter = 1
+            ReDim .FrameON_Level(1)
+            ReDim .sifData.ONs(1, 1)
+            ReDim .sifData.ODs(1, 1)
+            ReDim .sifData.OGs(1, 1)
+            ReDim .sifData.OLs(1, 1)
+            .FrameON_Level(1) = 1
+            .sifData.PD = ""
+            .sifData.OGs(1, 1) = ""
+            .sifData.ONs(1, 1) = "??"
+            .sifData.ODs(1, 1) = "INCOMPLETE OPTIONS"
+            .sifData.OLs(1, 1) = ""
+            .FrameOptions = "?? "
+            .FrameOptionDescriptions = "INCOMPLETE OPTIONS "
+            .Complete = False
+        End With
+        lblFrameOPT(Index).Image = My.Resources.Incomplete
+    End Sub
+
+    ''' <summary>
+    ''' Puts tile Index on the outside or inside frames: its top on the line of its level (raised
+    ''' until the whole tile stands on the frames) and its left on the panel's left. A tile placed
+    ''' for the first time gets its part number and its options, from the catalog when Catalog View
+    ''' is on, else marked incomplete.
+    ''' </summary>
+    Private Sub SnapTileIntoPlace(ByVal Index As Short, ByVal TheLocation As PanelLocations)
+        Dim LevelTop() As Short = {0, Tile_Level1, Tile_Level2, Tile_Level3, Tile_Level4, Tile_Level5, Tile_Level6, Tile_Level7, Tile_Level8,
+                                   Tile_Level9, Tile_Level10, Tile_Level11, Tile_Level12, Tile_Level13, Tile_Level14, Tile_Level15, Tile_Level16}
+
+        With cTile(Index)
+            .Level = Math.Min(Math.Max(.Level, .TileHeight \ PRIDALINPad.TileHeights.TH_8), 16)
+            .Top = LevelTop(.Level)
+            If TheLocation = PanelLocations.plOutside Then
+                .Left = OutsidePanel(0).Left + panelLeft
+            Else
+                .Left = InsidePanel(0).Left + panelLeft
+            End If
+            .PanelLocation = TheLocation
+            .BringToFront()
+            If Not .Placed Then
+                .Placed = True
+                .PartNumber = FindPartNumber_Tile(Index, ConvertTileHeight_TH_STR(.TileHeight), "xx")
+                typeChanged = True
+                If boolCatalogView Then
+                    CatalogView_Tile(Index, False)
+                Else
+                    IncompleteOptions_tile(Index)
+                End If
+            End If
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Frames the panel options buttons of the Base and Door pages while the mouse is on one, with
+    ''' the hand cursor once a base frame is chosen.
+    ''' </summary>
+    Private Sub PanelOptionPage(ByVal OnButton As Boolean)
+        For Each p As PictureBox In panelOptions
+            If OnButton Then
+                p.BorderStyle = BorderStyle.FixedSingle
+            Else
+                p.BorderStyle = BorderStyle.None
+            End If
+        Next
+        If OnButton And OutsidePanel_0.Visible Then
+            Cursor = Cursors.Hand
+            Status_Text_Icon("Click to change the panel options.", Nothing)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Lets the user pick another colour for TheColor. Changing a tile's colour changes the type.
+    ''' </summary>
+    Private Sub EditTileColor(ByRef TheColor As Color, ByVal Tile As Boolean)
+        Dim dlg As New ColorDialog
+
+        dlg.Color = TheColor
+        If dlg.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+            TheColor = dlg.Color
+            If Tile Then typeChanged = True
+        End If
+        dlg.Dispose()
+    End Sub
+
+#End Region
+
 #Region "Others"
 
     ''' <summary>

@@ -3,6 +3,206 @@ Imports PBComm
 Partial Public Class frmPanelBuilder
     Inherits Form
 
+#Region "Save and open"
+    ''' <summary>
+    ''' Saves the type named in cboTypes: its file in the project folder, then its .sif files and its
+    ''' symbol file (.msb in the 3DSym folder), and lists it.
+    ''' </summary>
+    Private Sub SaveFiles()
+        If Trim(cboTypes.Text) = "" Then
+            MsgBox("Please enter a panel type name.", MsgBoxStyle.Information, STITLE)
+            Exit Sub
+        End If
+        Cursor = Cursors.WaitCursor
+        ' The colour table is saved with the type, so every placed tile's colour gets its label first.
+        For i As Integer = 0 To 31
+            If cTile(i).Placed Then FindTileColorLabel(cTile(i).ButtonColor, i)
+        Next
+        strPanelTypeName = Trim(cboTypes.Text)
+        cPanel(0).TypeDescription = txtPanelTypeDescription.Text
+        ' Each save asks again before it replaces an existing type.
+        cmm.ReplaceExistingFile = False
+        If Save_PTY(strTheProjectPath & "\" & strPanelTypeName & ".pty") Then
+            Save_SIF(strTheSIFFiles_Dir)
+            Save_MSB(strThe3DSym_Dir & "\" & strPanelTypeName & ".msb")
+            FileOpened = strTheProjectPath & "\" & strPanelTypeName & ".pty"
+            If Not lstTypesList.Items.Contains(strPanelTypeName & ".pty") Then lstTypesList.Items.Add(strPanelTypeName & ".pty")
+            cmm.UpdateCombobox(cboTypes)
+            newType = False
+            typeChanged = False
+        End If
+        Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' Asks for another name and saves the type's file under it. False when no valid name is given
+    ''' or the save does not happen.
+    ''' </summary>
+    Private Function SaveAs() As Boolean
+        Dim NewName As String = Trim(InputBox("Save the panel type as:", STITLE, strPanelTypeName))
+
+        If NewName = "" OrElse NewName.Any(Function(c) PBComm.cValidation.InvalidKeyChar(New KeyPressEventArgs(c))) Then Return False
+        strPanelTypeName = NewName
+        cboTypes.Text = NewName
+        Return Save_PTY(strTheProjectPath & "\" & NewName & ".pty")
+    End Function
+
+    ''' <summary>
+    ''' Opens a type file that Save_PTY wrote: clears the design, then sets and lays out the frames
+    ''' and the tiles and fills the colour table as saved. False when the file can't be read.
+    ''' </summary>
+    Private Function Load_PTY(ByVal fileName As String) As Boolean
+        Dim p, t As Integer
+        Dim Key As String
+        Dim Value = Function(section As String, k As String) cmm.INI_Read(section, k, fileName, "")
+
+        Try
+            If Dir(fileName) = "" Then
+                MsgBox("Cannot find the panel type file " & fileName & ".", MsgBoxStyle.Exclamation, STITLE)
+                Return False
+            End If
+            ClearFrame()
+            strPanelTypeName = Value("PanelBuilder Info", "PanelType")
+            cboTypes.Text = strPanelTypeName
+            cPanel(0).TypeDescription = Value("PanelBuilder Info", "Panel Type Discription")
+            txtPanelTypeDescription.Text = cPanel(0).TypeDescription
+            strTag2 = Value("SIF Tag 2", "Tag 2")
+            cPanel(0).TopCap = Value("Panels", "pTopCap")
+            cPanel(0).DoorSwingRight = Value("Panels", "pDoorSwingRight") = "True"
+            cPanel(0).DoorKnob = Value("Panels", "pDoorKnob") = "True"
+
+            For p = 0 To 2
+                If Value("Panels", p & "_Visible") = "True" Then
+                    With cPanel(p)
+                        .Type = ConvertPanelType_STR_PT(Value("Panels", p & "_pType"))
+                        .PartNumber = Value("Panels", p & "_pPartNumber")
+                        .Complete = Value("Panels", p & "_pComplete") = "True"
+                        Load_SifData(fileName, "Panels", p & "_", "p", .FrameON_Counter, .GTable_Counter, .FrameON_Level, .sifData, .FrameOptions, .FrameOptionDescriptions)
+                    End With
+                    If p > 0 Then cPanel(0).StackOnCount = p
+                    SetPanelFrameHeights(p, ConvertPanelHeight_STR_PH(Value("Panels", p & "_pHeightSTR")))
+                    If cPanel(p).Complete Then
+                        lblFrameOPT(p).Image = My.Resources.Complete
+                    Else
+                        lblFrameOPT(p).Image = My.Resources.Incomplete
+                    End If
+                End If
+            Next
+            lblStackOn.Text = "(" & cPanel(0).StackOnCount & ")"
+
+            For t = 0 To 31
+                Key = "Tile_" & t & "_t"
+                If Value("Tiles", Key & "Placed") = "True" Then
+                    With cTile(t)
+                        ' Type first: it sets the type's colour, caption and tag, which the saved
+                        ' colour then replaces.
+                        .Type = ConvertTileType_Num_TT(Val(Value("Tiles", Key & "Type")))
+                        .ButtonColor = ColorTranslator.FromOle(CInt(Val(Value("Tiles", Key & "Color"))))
+                        .ACADColor = Value("Tiles", Key & "Color_ACAD")
+                        .StackOnLevel = Val(Value("Tiles", Key & "StackOnLevel"))
+                        .Level = Val(Value("Tiles", Key & "Level"))
+                        .PartNumber = Value("Tiles", Key & "PartNumber")
+                        .TileHeight = ConvertTileHeight_STR_TH(Value("Tiles", Key & "Height"))
+                        .lineartrim = Value("Tiles", Key & "Lineartrim") = "True"
+                        Load_SifData(fileName, "Tiles", "Tile_" & t & "_", "t", .TileON_Counter, .GTable_Counter, .TileON_Level, .sifData, .TileOptions, .TileOptionDescriptions)
+                        .Complete = Value("Tiles", Key & "Complete") = "True"
+                        .Index = t
+                        .Placed = True
+                        SnapTileIntoPlace(t, ConvertLocation_STR_PL(Value("Tiles", Key & "Location")))
+                        .Visible = True
+                    End With
+                End If
+            Next
+
+            For t = 1 To 10
+                ColorColor(t) = ColorTranslator.FromOle(CInt(Val(Value("Color", "Color_" & t & "_Color"))))
+                ColorText(t) = Value("Color", "Color_" & t & "_Text")
+            Next
+            FileOpened = fileName
+            newType = False
+            typeChanged = False
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.ToString & vbCrLf & "File is not opened.", MsgBoxStyle.Critical, "Error - Open pty file")
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Reads back the SIF data and options that Save_PTY wrote for a frame (Head "0_", Tail "p") or
+    ''' a tile (Head "Tile_3_", Tail "t"), and joins the options as the catalog reader does.
+    ''' </summary>
+    Private Sub Load_SifData(ByVal fileName As String, ByVal section As String, ByVal Head As String, ByVal Tail As String, ByRef ONCounter As Integer, ByRef GCounter As Integer,
+                             ByRef Levels() As Integer, ByRef Data As PBComm.cSifDataStructure.SIFDataStructure, ByRef Options As String, ByRef Descriptions As String)
+        Dim g, o As Integer
+        Dim Key As String
+        Dim Value = Function(k As String) cmm.INI_Read(section, Head & k, fileName, "")
+
+        ONCounter = Val(Value(Tail & "ONCounter"))
+        GCounter = Val(Value(Tail & "GtableCounter"))
+        Data.PD = Value(Tail & "PD")
+        Data.PL = Value(Tail & "PL")
+        Data.WT = Value(Tail & "WT")
+        Data.PZ = Value(Tail & "PZ")
+        Data.IM = Value(Tail & "IM")
+        Data.CG = Value(Tail & "CG")
+        Data.VO = Value(Tail & "VO")
+        ReDim Levels(GCounter)
+        ReDim Data.ONs(GCounter, ONCounter)
+        ReDim Data.ODs(GCounter, ONCounter)
+        ReDim Data.OGs(GCounter, ONCounter)
+        ReDim Data.OLs(GCounter, ONCounter)
+        Options = ""
+        Descriptions = ""
+        For g = 1 To GCounter
+            Levels(g) = Val(Value(g & "_" & Tail & "ONGtableCounter"))
+            For o = 1 To Levels(g)
+                Key = g & "_" & o & "_" & Tail
+                Data.ONs(g, o) = Value(Key & "ON")
+                Data.ODs(g, o) = Value(Key & "OD")
+                Data.OGs(g, o) = Value(Key & "OG")
+                Data.OLs(g, o) = Value(Key & "OL")
+                Options = Options & Data.ONs(g, o) & " "
+                Descriptions = Descriptions & Data.ODs(g, o) & " "
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The widths the type is made in: 24 to 48 in steps of 6, where a door frame needs 36 or more.
+    ''' </summary>
+    Private Function WidthOK(ByVal TheWidth As Integer) As Boolean
+        Select Case TheWidth
+            Case cPRIDALINPanel.PanelWidths.PW_24, cPRIDALINPanel.PanelWidths.PW_30
+                Return cPanel(0).Type <> cPRIDALINPanel.PanelTypes.PT_Door
+            Case cPRIDALINPanel.PanelWidths.PW_36, cPRIDALINPanel.PanelWidths.PW_42, cPRIDALINPanel.PanelWidths.PW_48
+                Return True
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' The label of a tile's colour. A fabric tile's colour is labelled by its slot in the colour
+    ''' table (F1 to F10), a new colour taking the next free slot, and has no label once all ten are
+    ''' taken. Other tiles are labelled by their caption.
+    ''' </summary>
+    Private Function FindTileColorLabel(ByVal TheColor As Color, ByVal Index As Integer) As String
+        Dim n As Integer
+
+        If CStr(cTile(Index).Tag) <> "Fabric" Then Return cTile(Index).Caption
+        For n = 1 To 10
+            If ColorText(n) = "" Then
+                ColorColor(n) = TheColor
+                ColorText(n) = "F" & n
+                Return ColorText(n)
+            ElseIf ColorColor(n).ToArgb = TheColor.ToArgb Then
+                Return ColorText(n)
+            End If
+        Next
+        Return ""
+    End Function
+#End Region
+
 #Region "Save .SIF files"
     ''' <summary>
     ''' Writes the project file. Returns False when no path is given, when the user declines the
@@ -307,7 +507,7 @@ Partial Public Class frmPanelBuilder
                         With cTile(Tp)
                             ' Open-back and empty tiles are not ordered parts, so they get no SIF
                             ' item.
-                            If .Placed = True And .Type <> PRIDALINPad.TileTypes.Open_Back And .Type <> PRIDALINPad.TileTypes.Bottom_Open_Back And .Type <> PRIDALINPad.TileTypes.Empty Then
+                            If .Placed = True And .Type <> PRIDALINPad.TileTypes.Open_Back And .Type <> PRIDALINPad.TileTypes.Bottom_Open_Back And .Type <> PRIDALINPad.TileTypes.None_PT Then
                                 PrintLine(F, "PN=" & FindPartNumber_Full(.PartNumber, c))
                                 PrintLine(F, "MC=" & CatalogCode)
                                 PrintLine(F, "QT=1")

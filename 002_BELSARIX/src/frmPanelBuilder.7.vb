@@ -4,6 +4,207 @@ Option Explicit On
 Partial Public Class frmPanelBuilder
     Inherits System.Windows.Forms.Form
 
+#Region "Symbol parts"
+    ' Symbol names follow the top cap's: "-" width "_" height "_" part code "_" 2 or 3 (2D or 3D),
+    ' with no height in a 2D name. The part codes are those of the part numbers.
+
+    ''' <summary>
+    ''' Finds the placed tile on each level (1 to 16) of each side: FoundInside and FoundOutside tell
+    ''' whether there is one, TileInside and TileOutside give its index (0 where there is none).
+    ''' </summary>
+    Private Sub FindInsideOutsideTiles()
+        Dim i As Integer
+
+        ReDim FoundInside(16)
+        ReDim FoundOutside(16)
+        ReDim TileInside(16)
+        ReDim TileOutside(16)
+        For i = 0 To 31
+            With cTile(i)
+                If .Placed And .Level >= 1 And .Level <= 16 Then
+                    If .PanelLocation = DragButton.PBDragButton.PanelLocations.Inside_Panel Then
+                        FoundInside(.Level) = True
+                        TileInside(.Level) = i
+                    Else
+                        FoundOutside(.Level) = True
+                        TileOutside(.Level) = i
+                    End If
+                End If
+            End With
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' True for the ported (electrical) tiles, quad and dual.
+    ''' </summary>
+    Private Function PortedTile(ByVal Index As Integer) As Boolean
+        Select Case cTile(Index).Type
+            Case PRIDALINPad.TileTypes.Quad_Elect_Fab, PRIDALINPad.TileTypes.Quad_Elect_Paint, PRIDALINPad.TileTypes.Dual_Elect_Fab, PRIDALINPad.TileTypes.Dual_Elect_Paint
+                Return True
+        End Select
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Sets PortedInside and PortedOutside when a placed ported tile is on that side.
+    ''' </summary>
+    Private Sub FindPortedSide()
+        Dim i As Integer
+
+        PortedInside = False
+        PortedOutside = False
+        For i = 0 To 31
+            If cTile(i).Placed And PortedTile(i) Then
+                If cTile(i).PanelLocation = DragButton.PBDragButton.PanelLocations.Inside_Panel Then
+                    PortedInside = True
+                Else
+                    PortedOutside = True
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The 2D symbol's components as Save_MSB writes them: the frame, and one for each ported tile
+    ''' found on a level of either side.
+    ''' </summary>
+    Private Function Component2D() As Integer
+        Dim i As Integer
+
+        Component2D = 1
+        For i = 1 To 16
+            If FoundInside(i) AndAlso PortedTile(TileInside(i)) Then Component2D += 1
+            If FoundOutside(i) AndAlso PortedTile(TileOutside(i)) Then Component2D += 1
+        Next
+    End Function
+
+    ''' <summary>
+    ''' The 3D symbol's components as Save_MSB writes them: the frame, its stack-ons, the tiles found
+    ''' inside (but the empty, open back and glass back ones) and outside, and the top cap.
+    ''' </summary>
+    Private Function Component3D() As Integer
+        Dim i As Integer
+
+        Component3D = 2
+        If cPanel(0).StackOnCount = 1 Or cPanel(0).StackOnCount = 2 Then Component3D += cPanel(0).StackOnCount
+        For i = 1 To 16
+            If FoundInside(i) Then
+                Select Case cTile(TileInside(i)).Type
+                    Case PRIDALINPad.TileTypes.None_PT, PRIDALINPad.TileTypes.Open_Back, PRIDALINPad.TileTypes.Bottom_Open_Back, PRIDALINPad.TileTypes.Front_Glass_Back, PRIDALINPad.TileTypes.Bottom_Glass_Back
+                    Case Else
+                        Component3D += 1
+                End Select
+            End If
+            If FoundOutside(i) Then Component3D += 1
+        Next
+    End Function
+
+    ''' <summary>
+    ''' The frame's layer: its name and the CAD colour of a plain (grey) frame.
+    ''' </summary>
+    Private Function LayerColor_Fram(ByVal Door As Boolean) As String
+        If Door Then Return "Door-250"
+        Return "Frame-250"
+    End Function
+
+    ''' <summary>
+    ''' The top cap's layer: a radius cap is painted (grey), a linear cap wood.
+    ''' </summary>
+    Private Function LayerColor_TopCap() As String
+        If cPanel(0).TopCap = "R" Then Return "TopCap-250"
+        Return "TopCap-036"
+    End Function
+
+    ''' <summary>
+    ''' The base frame's part code: FR, or DR with its swing (R or L) for a door.
+    ''' </summary>
+    Private Function FrameCode(ByVal Door As Boolean) As String
+        If Not Door Then Return "FR"
+        If cPanel(0).DoorSwingRight Then Return "DRR"
+        Return "DRL"
+    End Function
+
+    Private Function Symbol2DName(ByVal TheWidth As Integer, ByVal Door As Boolean) As String
+        Return "-" & TheWidth & "__" & FrameCode(Door) & "_2"
+    End Function
+
+    ''' <summary>
+    ''' The 2D symbol of a ported tile: EQ (quad) or ED (dual), then I (inside) or O (outside).
+    ''' </summary>
+    Private Function Symbol2DNameElectrical(ByVal TheWidth As Integer, ByVal QuadIn As Boolean, ByVal DualIn As Boolean, ByVal QuadOut As Boolean, ByVal DualOut As Boolean) As String
+        Dim Code As String
+
+        If QuadIn Or QuadOut Then Code = "EQ" Else Code = "ED"
+        If QuadIn Or DualIn Then Code &= "I" Else Code &= "O"
+        Return "-" & TheWidth & "__" & Code & "_2"
+    End Function
+
+    ''' <summary>
+    ''' The 3D symbol of the base frame (StackOn 0) or of stack-on 1 or 2 (part code BT).
+    ''' </summary>
+    Private Function FindSymbolNm3DFrame(ByVal TheWidth As Integer, ByVal Door As Boolean, ByVal StackOn As Integer) As String
+        If StackOn > 0 Then Return "-" & TheWidth & "_" & cPanel(StackOn).HeightSTR & "_BT_3"
+        Return "-" & TheWidth & "_" & cPanel(0).HeightSTR & "_" & FrameCode(Door) & "_3"
+    End Function
+
+    ''' <summary>
+    ''' The height (inches) a stack-on stands at: the first on the base frame, the second on the
+    ''' first.
+    ''' </summary>
+    Private Function StackOnIPZ(ByVal First As Boolean, ByVal Second As Boolean) As String
+        If Second Then Return CStr(CInt(cPanel(0).HeightSTR) + CInt(cPanel(1).HeightSTR))
+        Return cPanel(0).HeightSTR
+    End Function
+
+    ''' <summary>
+    ''' The 3D symbol of a tile, with its height and the code of its part number.
+    ''' </summary>
+    Private Function FindSymbolNm3DTile(ByVal TheWidth As Integer, ByVal Index As Integer) As String
+        Return "-" & TheWidth & "_" & ConvertTileHeight_TH_STR(cTile(Index).TileHeight) & "_" & Mid(FindPartNumber_Tile(Index, "", ""), 6) & "_3"
+    End Function
+
+    ''' <summary>
+    ''' The height (inches) of a tile's bottom: its level is the 8-inch row of its top.
+    ''' </summary>
+    Private Function NewHeights(ByVal Level As Integer, ByVal TileHeight As PRIDALINPad.TileHeights) As String
+        Return CStr((Level - TileHeight \ PRIDALINPad.TileHeights.TH_8) * 8)
+    End Function
+
+    ''' <summary>
+    ''' Where attribute i of the 2D symbol stands: centred on the width, the two hidden ones on the
+    ''' panel's edge and the shown label (6 high) below it.
+    ''' </summary>
+    Private Sub TextPlacementLocation(ByVal i As Integer, ByVal TheWidth As Integer, ByVal PHeight As Double, ByRef X As Integer, ByRef Y As Integer, ByRef Z As Integer)
+        X = TheWidth \ 2
+        If i = 3 Then
+            Y = -CInt(PHeight) - 6
+        Else
+            Y = 0
+        End If
+        Z = 0
+    End Sub
+
+    ''' <summary>
+    ''' Attribute i of the 2D symbol: 1 the panel type, 2 the width, 3 the shown label (the width and
+    ''' type of the block name); its line position is i, and it is centred.
+    ''' </summary>
+    Private Sub FindAttribute(ByVal i As Integer, ByRef Attr As String, ByRef Position As String, ByRef AttrValue As String, ByRef Justify As String, ByVal TheWidth As Integer)
+        Select Case i
+            Case 1
+                Attr = "TYPE"
+                AttrValue = Trim(cboTypes.Text)
+            Case 2
+                Attr = "WIDTH"
+                AttrValue = CStr(TheWidth)
+            Case 3
+                Attr = "LABEL"
+                AttrValue = TheWidth & Trim(cboTypes.Text)
+        End Select
+        Position = CStr(i)
+        Justify = "C"
+    End Sub
+#End Region
+
 #Region "Save Binary"
 
 #Region "Save MSB"
@@ -337,7 +538,7 @@ Partial Public Class frmPanelBuilder
                                 ' even when FoundInside(lv) is False. TileInside must therefore
                                 ' hold a valid cTile index for every level from 1 to 16, not only
                                 ' the levels where a tile was found.
-                                If FoundInside(lv) And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Blank And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Open_Back And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Bottom_Open_Back And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Front_Glass_Back And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Bottom_Glass_Back Then
+                                If FoundInside(lv) And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.None_PT And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Open_Back And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Bottom_Open_Back And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Front_Glass_Back And cTile(TileInside(lv)).Type <> PRIDALINPad.TileTypes.Bottom_Glass_Back Then
                                     'inside, 3D symbol for the level
                                     j = j + 1
                                     PrintLine(mdsFile, "")

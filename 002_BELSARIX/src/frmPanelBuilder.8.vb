@@ -199,6 +199,20 @@ Partial Public Class frmPanelBuilder
             lblFrameOPT(index).Image = My.Resources.Incomplete
         End If
     End Sub
+    ''' <summary>
+    ''' Runs the catalog reader on a tile's part number, as CatalogView_Panel does for a frame; with
+    ''' edition the tile's chosen options go to the reader. A tile left without options is
+    ''' incomplete.
+    ''' </summary>
+    Private Sub CatalogView_Tile(ByVal index As Integer, Optional ByVal edition As Boolean = False)
+        Call CatalogReader(index, mDeclare.cTile(index).PartNumber, "42", False, False, edition)
+        ' An empty result has already cleared a new tile. Cancel is cleared for the next call.
+        If mDeclare.Cancel Then
+            mDeclare.Cancel = False
+        ElseIf mDeclare.cTile(index).TileON_Counter = 0 Then
+            mDeclare.cTile(index).Complete = False
+        End If
+    End Sub
     Private Sub lblFrameOPT_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblFrame0OPT.MouseMove, lblFrame2OPT.MouseMove, lblFrame1OPT.MouseMove
         ' Tag holds the panel index as text. That index is used for both cPanel and lblFrameOPT.
         selectedPanelIndex = cmm.ConvertStrToInt(CType(sender, Control).Tag.ToString())
@@ -377,6 +391,35 @@ Partial Public Class frmPanelBuilder
         End Select
     End Sub
 
+    ''' <summary>
+    ''' Opens the type selected in the type list (the first one when several are selected).
+    ''' </summary>
+    Private Sub OpenPanelTypeSelected()
+        If lstTypesList.SelectedIndex < 0 Then
+            MsgBox("Please select one type to open.", MsgBoxStyle.Information, STITLE)
+            Exit Sub
+        End If
+        Load_PTY(mDeclare.strTheProjectPath & "\" & lstTypesList.SelectedItem.ToString)
+    End Sub
+
+    ''' <summary>
+    ''' Fills SelectedTypes with the selected type files, each at its list index and "" for the
+    ''' others, and returns how many are selected.
+    ''' </summary>
+    Private Function MultiselectedIndex() As Integer
+        Dim i As Integer
+
+        ReDim mDeclare.SelectedTypes(lstTypesList.Items.Count - 1)
+        For i = 0 To lstTypesList.Items.Count - 1
+            If lstTypesList.GetSelected(i) Then
+                mDeclare.SelectedTypes(i) = lstTypesList.Items.Item(i).ToString
+            Else
+                mDeclare.SelectedTypes(i) = ""
+            End If
+        Next
+        Return lstTypesList.SelectedItems.Count
+    End Function
+
     Private Sub cboTypes_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cboTypes.KeyPress
         ' Handled True discards the key, so characters rejected by InvalidKeyChar never reach the
         ' box.
@@ -542,6 +585,26 @@ End Class
 
 
 #Region " Class cPadProperty : and Base panel Class cPanelType"
+''' <summary>
+''' The base of the property grid objects: the SIF Tag 2 that every element of the type carries.
+''' </summary>
+Public Class cPanelType
+    Private _tag2 As String
+
+    Sub New(ByVal tag2 As String)
+        _tag2 = tag2
+    End Sub
+
+    <System.ComponentModel.Category("SIF Tag"), System.ComponentModel.Browsable(True), System.ComponentModel.DefaultValue("")> _
+    Public Property Tag2() As String
+        Get
+            Return _tag2
+        End Get
+        Set(ByVal value As String)
+            _tag2 = value
+        End Set
+    End Property
+End Class
 Public Class cPadProperty
     Inherits cPanelType
 

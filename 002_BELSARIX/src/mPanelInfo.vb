@@ -65,6 +65,8 @@ Module mPanelInfo
                 Return cPRIDALINPanel.PanelTypes.PT_Standard
             Case "1"
                 Return cPRIDALINPanel.PanelTypes.PT_Door
+            Case "2"
+                Return cPRIDALINPanel.PanelTypes.PT_StackOn
         End Select
     End Function
 
