@@ -610,6 +610,7 @@ Partial Public Class frmPanelBuilder
         lblTotalHeight.Text = "0"
         picDoorO.Visible = False
         picDoorI.Visible = False
+        lblDoorSwingIndicator.Visible = False
         newType = False
         typeChanged = False
     End Sub
