@@ -324,4 +324,15 @@ Partial Public Class frmPanelBuilder
     ''' String.Equals.
     ''' </summary>
     Private FileOpened As String
+
+    Private Sub frmPanelBuilder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        mDeclare.PanelBuilderClosed = False
+    End Sub
+
+    ''' <summary>
+    ''' The project window polls PanelBuilderClosed to come back once the designer is gone.
+    ''' </summary>
+    Private Sub frmPanelBuilder_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        mDeclare.PanelBuilderClosed = True
+    End Sub
 End Class
