@@ -17,7 +17,7 @@ Public Class PBProject
     Private lblWidths As New Label With {.Text = "Widths", .Location = New Point(176, 64), .AutoSize = True}
     Private WithEvents lstTypes As New ListBox With {.Location = New Point(8, 80), .Size = New Size(160, 160)}
     Public lstTypeWidths As New ListBox With {.Location = New Point(176, 80), .Size = New Size(62, 160)}
-    Private picPanelType As New PictureBox With {.Location = New Point(8, 250), .Size = New Size(307, 270), .SizeMode = PictureBoxSizeMode.Zoom, .BorderStyle = BorderStyle.FixedSingle}
+    Private picPanelType As New PictureBox With {.Location = New Point(8, 250), .Size = New Size(307, 270), .SizeMode = PictureBoxSizeMode.Zoom, .BorderStyle = BorderStyle.FixedSingle, .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right}
 
     Private iniPath As String
     Private iniSection As String
@@ -28,6 +28,7 @@ Public Class PBProject
     Public Property ClosePanelBuilder As Boolean
 
     Public Sub New()
+        Size = New Size(323, 529)
         Controls.AddRange(New Control() {lblProject, cmdNewProject, cmdOpenProject, cmdExit, lblTypes, lblWidths, lstTypes, lstTypeWidths, picPanelType})
     End Sub
 
