@@ -4,4 +4,275 @@ Imports System.Drawing.Printing
 Partial Public Class frmPanelBuilder
     Inherits System.Windows.Forms.Form
 
+#Region "File and help"
+
+    Private Sub mnuNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuNew.Click, btNew.Click
+        ClearFrame()
+        cboTypes.Text = ""
+        txtPanelTypeDescription.Text = ""
+    End Sub
+
+    Private Sub mnuOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpen.Click, btOpen.Click
+        OpenPanelTypeSelected()
+    End Sub
+
+    Private Sub mnuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSave.Click, btSave.Click
+        SaveFiles()
+    End Sub
+
+    Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPrint.Click, btPrint.Click
+        DoPrint()
+    End Sub
+
+    Private Sub mnuPrintPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPrintPreview.Click, btPrintPreview.Click
+        DoPrintPreview()
+    End Sub
+
+    Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuClose.Click, btExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
+        MsgBox(STITLE & vbCrLf & "Version " & strVersion, MsgBoxStyle.Information, "About")
+    End Sub
+
+    ''' <summary>
+    ''' The toolbar buttons that have no menu item beside them; the others share their menu item's
+    ''' Click handler.
+    ''' </summary>
+    Private Sub MnuToolBar_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles MnuToolBar.ItemClicked
+        Select Case e.ClickedItem.Name
+            Case "btCatalogView"
+                boolCatalogView = Not boolCatalogView
+                ApplyViewSettings()
+            Case "btHelp"
+                mnuAbout.PerformClick()
+        End Select
+    End Sub
+
+#End Region
+
+#Region "View"
+
+    Private Sub mnuPN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPN.Click, btPN.Click
+        boolViewPartNumber = Not boolViewPartNumber
+        ApplyViewSettings()
+    End Sub
+
+    Private Sub mnuGraphic_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuGraphic.Click, btGraphic.Click
+        boolViewImgOnTile = Not boolViewImgOnTile
+        ApplyViewSettings()
+    End Sub
+
+    Private Sub mnuOnTop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOnTop.Click, btOnTop.Click
+        boolAlwaysOnTop = Not boolAlwaysOnTop
+        ApplyViewSettings()
+    End Sub
+
+    Private Sub mnuStatusbar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuStatusbar.Click, btStatus.Click
+        boolViewStatusBar = Not boolViewStatusBar
+        ApplyViewSettings()
+    End Sub
+
+    Private Sub mnuPath_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPath.Click
+        mnuPath.Checked = Not mnuPath.Checked
+        ApplyViewSettings()
+    End Sub
+
+    ''' <summary>
+    ''' Shows the view settings: the check marks of the menu and the toolbar, the frames' part
+    ''' numbers, the tiles' pictures, always on top, the project path in the title and the status bar.
+    ''' </summary>
+    Private Sub ApplyViewSettings()
+        Dim i As Integer
+
+        mnuPN.Checked = boolViewPartNumber
+        btPN.Checked = boolViewPartNumber
+        mnuGraphic.Checked = boolViewImgOnTile
+        btGraphic.Checked = boolViewImgOnTile
+        mnuOnTop.Checked = boolAlwaysOnTop
+        btOnTop.Checked = boolAlwaysOnTop
+        mnuStatusbar.Checked = boolViewStatusBar
+        btStatus.Checked = boolViewStatusBar
+        btCatalogView.Checked = boolCatalogView
+        For i = 0 To 2
+            lblFramePN(i).Visible = boolViewPartNumber
+        Next
+        For i = 0 To 31
+            cTile(i).Picture = TilePicture()
+        Next
+        Me.TopMost = boolAlwaysOnTop
+        StatusBar.Visible = boolViewStatusBar
+        If mnuPath.Checked Then
+            Me.Text = STITLE & " - " & strTheProjectPath
+        Else
+            Me.Text = STITLE
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The picture a tile shows while graphics on tiles are on (the surface art, a blank placeholder).
+    ''' </summary>
+    Private Function TilePicture() As Image
+        If boolViewImgOnTile Then Return My.Resources.Surface
+        Return Nothing
+    End Function
+
+#End Region
+
+#Region "Panel and tile menus"
+
+    Private Sub mnuProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuProperties.Click, mnuCProperties.Click
+        UpdateFrameProperty(selectedPanelIndex)
+    End Sub
+
+    Private Sub mnuRemoveTop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRemoveTop.Click, mnuCRemoveTop.Click
+        RemoveTopFrame()
+    End Sub
+
+    Private Sub mnuRemoveAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuRemoveAll.Click, mnuCRemoveAll.Click
+        Do While cPanel(0).StackOnCount > 0
+            RemoveTopFrame()
+        Loop
+    End Sub
+
+    Private Sub mnuClearAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuClearAll.Click, mnuCClearAll.Click
+        ClearFrame()
+    End Sub
+
+    ''' <summary>
+    ''' Takes the top stack-on frame off both sides and out of the heights.
+    ''' </summary>
+    Private Sub RemoveTopFrame()
+        Dim n As Integer = cPanel(0).StackOnCount
+
+        If n = 0 Then Exit Sub
+        cPanel(n).Type = cPRIDALINPanel.PanelTypes.PT_None
+        cPanel(n).Height = cPRIDALINPanel.PanelHeights.PH_0
+        cPanel(n).Visible = False
+        OutsidePanel(n).Visible = False
+        InsidePanel(n).Visible = False
+        pnlPartnumber(n).Visible = False
+        lblFramePN(n).Text = ""
+        lblFrameOPT(n).Image = Nothing
+        cPanel(0).StackOnCount = n - 1
+        lblStackOn.Text = "(" & cPanel(0).StackOnCount & ")"
+        lblStackHeight.Text = Find_TotalHeight_StackOnsSTR()
+        lblTotalHeight.Text = CStr(CInt(lblBaseHeight.Text) + CInt(lblStackHeight.Text))
+        typeChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' Matches the outside to the inside: the outside tiles are cleared, and each inside tile is
+    ''' copied to the outside at its level.
+    ''' </summary>
+    Private Sub mnuMatch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMatch.Click, mnuCMatch.Click
+        Dim i As Integer
+        Dim n As Short
+
+        For i = 0 To 31
+            If cTile(i).Placed And cTile(i).PanelLocation = DragButton.PBDragButton.PanelLocations.plOutside Then ClearTile(i)
+        Next
+        For i = 0 To 31
+            If cTile(i).Placed And cTile(i).PanelLocation = DragButton.PBDragButton.PanelLocations.Inside_Panel Then
+                n = AvailableTile()
+                If n = 100 Then Exit For
+                cTile(n).Type = cTile(i).Type
+                cTile(n).ButtonColor = cTile(i).ButtonColor
+                cTile(n).Picture = cTile(i).Picture
+                cTile(n).TileHeight = cTile(i).TileHeight
+                cTile(n).Index = n
+                cTile(n).Level = cTile(i).Level
+                SnapTileIntoPlace(n, DragButton.PBDragButton.PanelLocations.plOutside)
+                cTile(n).Visible = True
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Captures the selected tile, so that Ctrl and a click on a panel insert a copy of it.
+    ''' </summary>
+    Private Sub mnuInsertTile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuInsertTile.Click
+        CaptureTile(intcurrentTile)
+        Status_Text_Icon("Hold Ctrl and click a panel to insert the tile.", Nothing)
+    End Sub
+
+    Private Sub mnuDeleteTile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDeleteTile.Click
+        ClearOppositeGlassOpenTile(intcurrentTile)
+        ClearTile(intcurrentTile)
+        typeChanged = True
+    End Sub
+
+    Private Sub mnuTileProperties_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTileProperties.Click
+        UpdatePadProperty(intcurrentTile)
+    End Sub
+
+    Private Sub mnuEditColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEditColor.Click
+        EditTileColor(cTile(intcurrentTile).ButtonColor, True)
+    End Sub
+
+    ''' <summary>
+    ''' The selected tile's colour becomes the default fabric colour of the status bar swatch.
+    ''' </summary>
+    Private Sub mnuTileToDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuTileToDefault.Click
+        picStatusBarColor.BackColor = cTile(intcurrentTile).ButtonColor
+        My.Settings.FabricColor = picStatusBarColor.BackColor
+        My.Settings.Save()
+    End Sub
+
+    ''' <summary>
+    ''' The selected tile takes the default fabric colour.
+    ''' </summary>
+    Private Sub mnuDefaultToTile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDefaultToTile.Click
+        cTile(intcurrentTile).ButtonColor = picStatusBarColor.BackColor
+        typeChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' SIF Tag 1 of a tile is its colour label or its side and level; the menu shows which.
+    ''' </summary>
+    Private Sub mnuSifSideLevel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSifSideLevel.Click, mnuSIFColor.Click
+        bool_TAG1_IsColor = sender Is mnuSIFColor
+        mnuSIFColor.Checked = bool_TAG1_IsColor
+        mnuSifSideLevel.Checked = Not bool_TAG1_IsColor
+    End Sub
+
+    Private Sub mnuSifTag2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSifTag2.Click
+        strTag2 = InputBox("SIF Tag 2:", STITLE, strTag2)
+    End Sub
+
+#End Region
+
+#Region "Panel types"
+
+    Private Sub lstTypesList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstTypesList.DoubleClick
+        OpenPanelTypeSelected()
+    End Sub
+
+    Private Sub lstTypesList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lstTypesList.KeyDown
+        If e.KeyCode = Keys.Enter Then OpenPanelTypeSelected()
+    End Sub
+
+    ''' <summary>
+    ''' Enter saves the type when the key comes up (txtPanelTypeDescription_KeyUp); the box itself
+    ''' takes no Enter.
+    ''' </summary>
+    Private Sub cboTypes_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboTypes.KeyDown
+        If e.KeyCode = Keys.Enter Then e.SuppressKeyPress = True
+    End Sub
+
+    Private Sub cboTypes_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cboTypes.MouseMove
+        Status_Text_Icon("Type the panel type name. Enter saves the type.", Nothing)
+    End Sub
+
+    Private Sub cboTypes_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboTypes.MouseLeave
+        Status_Text_Icon("", Nothing)
+    End Sub
+
+    Private Sub txtPanelTypeDescription_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPanelTypeDescription.MouseHover
+        ToolTip.SetToolTip(txtPanelTypeDescription, "Panel type description. Enter saves the type.")
+    End Sub
+
+#End Region
+
 End Class

@@ -325,8 +325,112 @@ Partial Public Class frmPanelBuilder
     ''' </summary>
     Private FileOpened As String
 
+    ''' <summary>
+    ''' Makes the frames and the 32 tiles, fills the control arrays, sets the tile level lines from
+    ''' the layout, lists the project's panel types and applies the view settings.
+    ''' </summary>
     Private Sub frmPanelBuilder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Dim i As Integer
+        Dim Bottom As Integer
+        Dim TypeFile As String
+
         mDeclare.PanelBuilderClosed = False
+        cPBAM.PrintPreviewClosed = False
+        cmm = New PBComm.cComm
+        cCursors = New PBComm.cCursor
+        cCopy = New PBComm.cCaptureScreen
+        cPrint = New PBPrint.cPanelTypePreview
+
+        OutsidePanel = New Panel() {OutsidePanel_0, OutsidePanel_1, OutsidePanel_2}
+        InsidePanel = New Panel() {InsidePanel_0, InsidePanel_1, InsidePanel_2}
+        pnlPartnumber = New Panel() {pnlPartnumber0, pnlPartnumber1, pnlPartnumber2}
+        lblFramePN = New Label() {lblFrame0PN, lblFrame1PN, lblFrame2PN}
+        lblFrameOPT = New PictureBox() {lblFrame0OPT, lblFrame1OPT, lblFrame2OPT}
+        TabG = New RadioButton() {TabG_0, TabG_1, TabG_2, TabG_3, TabG_4, TabG_5, TabG_6, TabG_7, TabG_8, TabG_9, TabG_10, TabG_11, TabG_12}
+        Tab_Page = New TabControl() {Tab_Page_0, Tab_Page_1, Tab_Page_2, Tab_Page_3, Tab_Page_4, Tab_Page_5, Tab_Page_6, Tab_Page_7,
+                                     Tab_Page_8, Tab_Page_9, Tab_Page_10, Tab_Page_11, Tab_Page_12}
+        Ex_BaseFrame = New PictureBox() {Ex_BaseFrame_0, Ex_BaseFrame_1, Ex_BaseFrame_2, Ex_BaseFrame_3, Ex_BaseFrame_4, Ex_BaseFrame_5, Ex_BaseFrame_6}
+        Ex_AddFrame = New PictureBox() {Ex_AddFrame_0, Ex_AddFrame_1, Ex_AddFrame_2}
+        panelOptions = New PictureBox() {PanelOptions_0, PanelOptions_1}
+        Tackable = New Label() {Tackable1, Tackable2, Tackable3, Tackable4, Tackable5, Tackable6, Tackable7, Tackable8}
+        Whiteboard = New Label() {WhiteBoard_2, WhiteBoard_3}
+        Dual_Fabric = New Label() {Quad_Fabric_1, Dual_Fabric_1, Quad_Steel_1, Dual_Steel_1}
+        GlassOpen = New Label() {Glass_Frame0, Glass_Frame1, Glass_Frame2, Glass_Frame3, Bottom_Glass0, Bottom_Glass1, Bottom_Glass2, Bottom_Glass3,
+                                 Open_Frame0, Open_Frame1, Bottom_Open0, Bottom_Open1}
+        Perforated = New Label() {Perforated_0, Perforated_1}
+        Laminate = New Label() {Laminate_0, Laminate_1, Laminate_2}
+        Steel = New Label() {Steel_0, Steel_1, Steel_2}
+        Embossed = New Label() {Embossed_0, Embossed_1}
+        ReDim Text_Note(2)
+
+        ' The frame art is missing: each frame picture is a blank placeholder, the chosen (_a) ones too.
+        base34_a = My.Resources.Surface
+        base42_a = My.Resources.Surface
+        base50_a = My.Resources.Surface
+        base58_a = My.Resources.Surface
+        base66_a = My.Resources.Surface
+        base82_a = My.Resources.Surface
+        Doora = My.Resources.Surface
+        Door_Out_K = My.Resources.Surface
+        Door_In_K = My.Resources.Surface
+        Door_Out_L = My.Resources.Surface
+        Door_In_L = My.Resources.Surface
+        ReDim imgBaseFrame(6)
+        For i = 0 To 6
+            imgBaseFrame(i) = My.Resources.Surface
+        Next
+        ReDim imgStackon(2)
+        For i = 0 To 2
+            imgStackon(i) = My.Resources.Surface
+            Ex_AddFrame(i).Image = imgStackon(i)
+        Next
+
+        ReDim cPanel(2)
+        For i = 0 To 2
+            cPanel(i) = New cPRIDALINPanel
+        Next
+        ' The tiles lie in pnlDesign, over pnltype that holds the frames.
+        ReDim cTile(31)
+        For i = 0 To 31
+            cTile(i) = New PRIDALINPad
+            pnlDesign.Controls.Add(cTile(i))
+            ClearTile(i)
+        Next
+        panelLeft = pnltype.Left
+        panelTop = pnltype.Top
+        ' Level k's line is k rows of 8 inches above the base's bottom, which stands on the legs.
+        Bottom = OutsidePanel_Lag.Top + panelTop
+        Tile_Level1 = Bottom - PRIDALINPad.TileHeights.TH_8
+        Tile_Level2 = Bottom - 2 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level3 = Bottom - 3 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level4 = Bottom - 4 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level5 = Bottom - 5 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level6 = Bottom - 6 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level7 = Bottom - 7 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level8 = Bottom - 8 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level9 = Bottom - 9 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level10 = Bottom - 10 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level11 = Bottom - 11 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level12 = Bottom - 12 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level13 = Bottom - 13 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level14 = Bottom - 14 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level15 = Bottom - 15 * PRIDALINPad.TileHeights.TH_8
+        Tile_Level16 = Bottom - 16 * PRIDALINPad.TileHeights.TH_8
+        ClearFrame()
+
+        TypeFile = Dir(strTheProjectPath & "\*.pty")
+        Do While TypeFile <> ""
+            lstTypesList.Items.Add(TypeFile)
+            cboTypes.Items.Add(Microsoft.VisualBasic.Left(TypeFile, Len(TypeFile) - 4))
+            TypeFile = Dir()
+        Loop
+
+        picStatusBarColor.BackColor = My.Settings.FabricColor
+        boolViewPartNumber = True
+        boolViewImgOnTile = True
+        boolViewStatusBar = True
+        ApplyViewSettings()
+        TabG_0.Checked = True
     End Sub
 
     ''' <summary>
@@ -334,5 +438,15 @@ Partial Public Class frmPanelBuilder
     ''' </summary>
     Private Sub frmPanelBuilder_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         mDeclare.PanelBuilderClosed = True
+    End Sub
+
+    ''' <summary>
+    ''' While the designer is hidden for the print preview, it tells its callers whether the preview
+    ''' has closed ([Print] PrintClosed, written by the preview) and then comes back.
+    ''' </summary>
+    Private Sub Timer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer.Tick
+        If Me.Visible Or Not PrintPreview Then Exit Sub
+        cPBAM.PrintPreviewClosed = cmm.INI_Read("Print", "PrintClosed", strPathINI, "") = "True"
+        If cPBAM.PrintPreviewClosed Then Me.Visible = True
     End Sub
 End Class
