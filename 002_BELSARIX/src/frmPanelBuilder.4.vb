@@ -80,6 +80,53 @@ Partial Public Class frmPanelBuilder
         End If
     End Sub
 
+    Private Sub InsidePanel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InsidePanel_0.MouseDown, InsidePanel_1.MouseDown, InsidePanel_2.MouseDown
+
+        ' Only the left button inserts. The right button is left for the panel menu.
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+        InsertTile(PanelLocations.Inside_Panel)
+
+    End Sub
+
+    ''' <summary>
+    ''' The inside twin of OutsidePanel_MouseMove: the same tile position, accepted area and checks,
+    ''' on the inside panel under the mouse.
+    ''' </summary>
+    Private Sub InsidePanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InsidePanel_0.MouseMove, InsidePanel_1.MouseMove, InsidePanel_2.MouseMove
+        Dim p As Panel
+        Dim panelL As Integer
+        Dim panelT As Integer
+        Dim tileL As Integer
+        Dim tileT As Integer
+        Dim tileBot As Integer
+
+        If Captured = False Then
+            Cursor = Cursors.Default
+            Status_Text_Icon("Right click for panel options.", Nothing)
+            Exit Sub
+        End If
+
+        p = InsidePanel(CType(sender, Panel).Tag)
+        tileL = e.X + panelLeft + p.Left - 24
+        tileT = e.Y + panelTop + p.Top - 24
+        tileBot = tileT + cTile(Captured_index).Height
+        panelT = p.Top + panelTop - 8
+        panelL = p.Left + panelLeft - 8
+
+        If CtrL_Down Then
+            Insert_Level = mTileInfo.CheckTileLevel(tileT)
+            StatusBar.Items.Item(2).Text = Insert_Level.ToString
+            StatusBar.Items.Item(1).Text = "Inside"
+            If tileBot < panelT + p.Height + 20 And tileT > panelT And tileL >= panelL And tileL < panelL + p.Width + 20 And p.Visible = True Then
+                p.Cursor = InsertStatus(Not BadInsertionPoint(tileL, tileT, tileBot))
+            Else
+                p.Cursor = InsertStatus(False)
+            End If
+        Else
+            p.Cursor = Cursors.Arrow
+        End If
+    End Sub
+
     ''' <summary>
     ''' Besides choosing the cursor, this sets Ctrl_Insert. InsertTile refuses to insert unless the
     ''' last check here was good.
@@ -100,7 +147,7 @@ Partial Public Class frmPanelBuilder
     ''' A Ctrl press counts only while a tile is captured, and it ends dragging. Any other key
     ''' clears the Ctrl state. Key up always clears it.
     ''' </summary>
-    Private Sub frmBuilder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmBuilder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.ControlKey And Captured Then
             CtrL_Down = True
@@ -111,7 +158,7 @@ Partial Public Class frmPanelBuilder
 
     End Sub
 
-    Private Sub frmBuilder_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmBuilder_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         CtrL_Down = False
     End Sub
 
@@ -213,7 +260,7 @@ Partial Public Class frmPanelBuilder
     ''' given its type and height.
     ''' </summary>
     Private Sub Ex_BaseFrame_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Ex_BaseFrame_6.MouseDown,
-        Ex_BaseFrame_5.MouseDown, Ex_BaseFrame_4.MouseDown, Ex_BaseFrame_3.MouseDown
+        Ex_BaseFrame_5.MouseDown, Ex_BaseFrame_4.MouseDown, Ex_BaseFrame_3.MouseDown, Ex_BaseFrame_2.MouseDown, Ex_BaseFrame_1.MouseDown, Ex_BaseFrame_0.MouseDown
         Dim p As cPRIDALINPanel
         If wait = True Then Exit Sub
 
@@ -260,7 +307,7 @@ Partial Public Class frmPanelBuilder
     End Sub
 
     Private Sub Ex_BaseFrame_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Ex_BaseFrame_6.MouseMove,
-        Ex_BaseFrame_5.MouseMove, Ex_BaseFrame_4.MouseMove, Ex_BaseFrame_3.MouseMove
+        Ex_BaseFrame_5.MouseMove, Ex_BaseFrame_4.MouseMove, Ex_BaseFrame_3.MouseMove, Ex_BaseFrame_2.MouseMove, Ex_BaseFrame_1.MouseMove, Ex_BaseFrame_0.MouseMove
 
         If wait = True Then
             Cursor = Cursors.Default
@@ -443,6 +490,50 @@ Partial Public Class frmPanelBuilder
 
     End Sub
 
+    ''' <summary>
+    ''' A palette tile pressed takes a free tile of its type (its Tag) and height (its own height, 2.5
+    ''' pixels an inch) and captures it, so that Ctrl and a click on a panel insert it.
+    ''' </summary>
+    Private Sub PaletteTile_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tackable1.MouseDown, Tackable2.MouseDown, Tackable3.MouseDown, Tackable4.MouseDown, Tackable5.MouseDown,
+        Tackable6.MouseDown, Tackable7.MouseDown, Tackable8.MouseDown, Quad_Fabric_1.MouseDown, Dual_Fabric_1.MouseDown,
+        Quad_Steel_1.MouseDown, Dual_Steel_1.MouseDown, Laminate_0.MouseDown, Laminate_1.MouseDown, Laminate_2.MouseDown,
+        Ex_Veneer_0.MouseDown, Ex_Veneer_1.MouseDown, Ex_Veneer_2.MouseDown, Steel_0.MouseDown, Steel_1.MouseDown,
+        Steel_2.MouseDown, Perforated_0.MouseDown, Perforated_1.MouseDown, Embossed_0.MouseDown, Embossed_1.MouseDown,
+        Utility_1.MouseDown, WhiteBoard_2.MouseDown, WhiteBoard_3.MouseDown, Off_Modular_MID_1.MouseDown,
+        Off_Modular_MID_2.MouseDown, Off_Modular_MID_3.MouseDown, Off_Modular_MID_4.MouseDown, Off_Modular_MID_5.MouseDown,
+        Off_Modular_MID_6.MouseDown, Off_Modular_MID_7.MouseDown, Off_Modular_MID_8.MouseDown, Off_Modular_Top1.MouseDown,
+        Off_Modular_Top2.MouseDown, Off_Modular_Top3.MouseDown, Off_Modular_Top4.MouseDown, Off_Modular_Top5.MouseDown,
+        Off_Modular_Top6.MouseDown, Off_Modular_Top7.MouseDown, Off_Modular_Top8.MouseDown, Glass_Frame0.MouseDown,
+        Glass_Frame1.MouseDown, Glass_Frame2.MouseDown, Glass_Frame3.MouseDown, Bottom_Glass0.MouseDown, Bottom_Glass1.MouseDown,
+        Bottom_Glass2.MouseDown, Bottom_Glass3.MouseDown, Open_Frame0.MouseDown, Open_Frame1.MouseDown, Bottom_Open0.MouseDown,
+        Bottom_Open1.MouseDown
+        Dim i As Short = mTileInfo.AvailableTile()
+
+        If i = 100 Then Exit Sub
+        cTile(i).Type = CType(sender, Label).Tag
+        cTile(i).TileHeight = CType(sender, Label).Height
+        cTile(i).Picture = TilePicture()
+        CaptureTile(i)
+        Status_Text_Icon("Hold Ctrl and click a panel to insert the tile.", Nothing)
+    End Sub
+
+    Private Sub PaletteTile_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tackable1.MouseMove, Tackable2.MouseMove, Tackable3.MouseMove, Tackable4.MouseMove, Tackable5.MouseMove,
+        Tackable6.MouseMove, Tackable7.MouseMove, Tackable8.MouseMove, Quad_Fabric_1.MouseMove, Dual_Fabric_1.MouseMove,
+        Quad_Steel_1.MouseMove, Dual_Steel_1.MouseMove, Laminate_0.MouseMove, Laminate_1.MouseMove, Laminate_2.MouseMove,
+        Ex_Veneer_0.MouseMove, Ex_Veneer_1.MouseMove, Ex_Veneer_2.MouseMove, Steel_0.MouseMove, Steel_1.MouseMove,
+        Steel_2.MouseMove, Perforated_0.MouseMove, Perforated_1.MouseMove, Embossed_0.MouseMove, Embossed_1.MouseMove,
+        Utility_1.MouseMove, WhiteBoard_2.MouseMove, WhiteBoard_3.MouseMove, Off_Modular_MID_1.MouseMove,
+        Off_Modular_MID_2.MouseMove, Off_Modular_MID_3.MouseMove, Off_Modular_MID_4.MouseMove, Off_Modular_MID_5.MouseMove,
+        Off_Modular_MID_6.MouseMove, Off_Modular_MID_7.MouseMove, Off_Modular_MID_8.MouseMove, Off_Modular_Top1.MouseMove,
+        Off_Modular_Top2.MouseMove, Off_Modular_Top3.MouseMove, Off_Modular_Top4.MouseMove, Off_Modular_Top5.MouseMove,
+        Off_Modular_Top6.MouseMove, Off_Modular_Top7.MouseMove, Off_Modular_Top8.MouseMove, Glass_Frame0.MouseMove,
+        Glass_Frame1.MouseMove, Glass_Frame2.MouseMove, Glass_Frame3.MouseMove, Bottom_Glass0.MouseMove, Bottom_Glass1.MouseMove,
+        Bottom_Glass2.MouseMove, Bottom_Glass3.MouseMove, Open_Frame0.MouseMove, Open_Frame1.MouseMove, Bottom_Open0.MouseMove,
+        Bottom_Open1.MouseMove
+        Cursor = Cursors.Hand
+        Status_Text_Icon("Click to pick this tile.", Nothing)
+    End Sub
+
     Private Sub TabG_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabG_0.MouseLeave, TabG_1.MouseLeave, TabG_2.MouseLeave, TabG_3.MouseLeave,
         TabG_4.MouseLeave, TabG_5.MouseLeave, TabG_6.MouseLeave, TabG_7.MouseLeave, TabG_8.MouseLeave,
         TabG_9.MouseLeave, TabG_10.MouseLeave, TabG_11.MouseLeave, TabG_12.MouseLeave
@@ -476,7 +567,7 @@ Partial Public Class frmPanelBuilder
         Tab_Page(n).BringToFront()
     End Sub
 
-    Private Sub PanaelOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PanelOptions_0.Click, PanelOptions_1.Click
+    Private Sub PanaelOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PanelOptions_0.Click, PanelOptions_1.Click, mnuPanelOptions.Click, mnuCPanel.Click
         If OutsidePanel_0.Visible = True Then ShowPanelOptions(False)
     End Sub
 
@@ -490,7 +581,7 @@ Partial Public Class frmPanelBuilder
 
     Private Sub Tab_Page_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Tab_Page_0.MouseMove, Tab_Page_1.MouseMove, Tab_Page_2.MouseMove, Tab_Page_3.MouseMove,
                    Tab_Page_4.MouseMove, Tab_Page_5.MouseMove, Tab_Page_6.MouseMove, Tab_Page_7.MouseMove,
-                   Tab_Page_8.MouseMove, Tab_Page_10.MouseMove, Tab_Page_11.MouseMove, Tab_Page_12.MouseMove,
+                   Tab_Page_8.MouseMove, Tab_Page_9.MouseMove, Tab_Page_10.MouseMove, Tab_Page_11.MouseMove, Tab_Page_12.MouseMove,
                    TabPage0.MouseMove
         PanelOptionPage(False)
         Cursor = Cursors.Default
@@ -498,7 +589,7 @@ Partial Public Class frmPanelBuilder
 
     Private Sub whitePage_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabPage0.MouseMove, TabPage1.MouseMove, TabPage2.MouseMove, TabPage3.MouseMove,
         TabPage4.MouseMove, TabPage5.MouseMove, TabPage6.MouseMove, TabPage8.MouseMove, TabPage9.MouseMove,
-        TabPage10.MouseMove, TabPage11.MouseMove, TabPage12.MouseMove, TabPage13.MouseMove, TabPage14.MouseMove
+        TabPage10.MouseMove, TabPage11.MouseMove, TabPage12.MouseMove, TabPage13.MouseMove, TabPage14.MouseMove, TabPage15.MouseMove, TabPage16.MouseMove
 
         PanelOptionPage(False)
         Cursor = Cursors.Default
@@ -542,7 +633,7 @@ Partial Public Class frmPanelBuilder
     ''' The color returned from the editor is written to settings and saved at once, so it carries
     ''' over to the next run.
     ''' </summary>
-    Private Sub picStatusBarColor_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub picStatusBarColor_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles picStatusBarColor.Click
         EditTileColor(picStatusBarColor.BackColor, False)
         My.Settings.FabricColor = picStatusBarColor.BackColor
         My.Settings.Save()

@@ -332,7 +332,7 @@ Partial Public Class frmPanelBuilder
         End If
     End Sub
 
-    Private Sub tlbPanelType_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub tlbPanelType_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles tlbPanelType.ItemClicked
         Dim Selection As String = e.ClickedItem.Tag.ToString
 
         ' Dispatch is on the toolbar item's Tag text, so items must carry exactly these tags.
@@ -426,7 +426,7 @@ Partial Public Class frmPanelBuilder
         e.Handled = PBComm.cValidation.InvalidKeyChar(e)
     End Sub
 
-    Private Sub frmPanelBuilder_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmPanelBuilder_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
             If PrintPreview Then
                 PrintPreview = False
@@ -497,7 +497,7 @@ Partial Public Class frmPanelBuilder
     End Sub
     Private Sub UpdateToptrimProperty()
     End Sub
-    Private Sub ElementPropertyGrid_PropertyValueChanged(ByVal s As Object, ByVal e As System.Windows.Forms.PropertyValueChangedEventArgs)
+    Private Sub ElementPropertyGrid_PropertyValueChanged(ByVal s As Object, ByVal e As System.Windows.Forms.PropertyValueChangedEventArgs) Handles ElementPropertyGrid.PropertyValueChanged
 
         With mDeclare.cTile(intcurrentTile)
 
@@ -516,7 +516,7 @@ Partial Public Class frmPanelBuilder
         End With
     End Sub
 
-    Private Sub ElementPropertyGrid_SelectedGridItemChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.SelectedGridItemChangedEventArgs)
+    Private Sub ElementPropertyGrid_SelectedGridItemChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.SelectedGridItemChangedEventArgs) Handles ElementPropertyGrid.SelectedGridItemChanged
         ' newProperty is True while a property object is being swapped in. This keeps selection
         ' changes raised by the swap from opening the catalogue or the colour editor.
         If newProperty Then Exit Sub ' to make sure that the selected index is not triggred with value changed events
@@ -555,7 +555,7 @@ Partial Public Class frmPanelBuilder
         newProperty = False
     End Sub
 
-    Private Sub PanelPropertyGrid_PropertyValueChanged(ByVal s As Object, ByVal e As System.Windows.Forms.PropertyValueChangedEventArgs)
+    Private Sub PanelPropertyGrid_PropertyValueChanged(ByVal s As Object, ByVal e As System.Windows.Forms.PropertyValueChangedEventArgs) Handles PanelPropertyGrid.PropertyValueChanged
         If e.ChangedItem.PropertyDescriptor.Name = "Tag2" Then
             strTag2 = e.ChangedItem.Value.ToString()
         End If
@@ -563,7 +563,7 @@ Partial Public Class frmPanelBuilder
         mDeclare.typeChanged = True
     End Sub
 
-    Private Sub PanelPropertyGrid_SelectedGridItemChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.SelectedGridItemChangedEventArgs)
+    Private Sub PanelPropertyGrid_SelectedGridItemChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.SelectedGridItemChangedEventArgs) Handles PanelPropertyGrid.SelectedGridItemChanged
         If newProperty Then Exit Sub    ' to make sure that the selected index is not triggered with value changed events
         ' Category rows have no PropertyDescriptor, so they must be skipped before its Name is
         ' read.
