@@ -7,8 +7,7 @@ Imports BELSARIX.mDeclare
 
 ''' <summary>
 ''' The panel type files and the symbol rules of the designer, run through frmPanelBuilder's own
-''' methods on a shown form that holds its declared controls and the arrays and objects its Load
-''' sets up.
+''' methods on a shown form.
 ''' </summary>
 Public Class BELSARIXTests
     Implements IDisposable
@@ -17,44 +16,17 @@ Public Class BELSARIXTests
     Private ReadOnly designer As New frmPanelBuilder
 
     Public Sub New()
-        Const flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly
-        Dim controls As New List(Of Control)
-        For Each p As PropertyInfo In GetType(frmPanelBuilder).GetProperties(flags)
-            If GetType(Control).IsAssignableFrom(p.PropertyType) AndAlso Not GetType(ToolStripDropDown).IsAssignableFrom(p.PropertyType) AndAlso p.CanWrite Then
-                controls.Add(CType(Activator.CreateInstance(p.PropertyType), Control))
-                p.SetValue(designer, controls.Last())
-            End If
-        Next
-        designer.StatusBar.Items.Add("")
-        designer.OutsidePanel_Lag.Top = 400
-        designer.InsidePanel_Lag.Top = 400
-        SetField("OutsidePanel", {designer.OutsidePanel_0, designer.OutsidePanel_1, designer.OutsidePanel_2})
-        SetField("InsidePanel", {designer.InsidePanel_0, designer.InsidePanel_1, designer.InsidePanel_2})
-        SetField("pnlPartnumber", {designer.pnlPartnumber0, designer.pnlPartnumber1, designer.pnlPartnumber2})
-        SetField("lblFramePN", {designer.lblFrame0PN, designer.lblFrame1PN, designer.lblFrame2PN})
-        SetField("lblFrameOPT", {designer.lblFrame0OPT, designer.lblFrame1OPT, designer.lblFrame2OPT})
-        SetField("Ex_BaseFrame", {designer.Ex_BaseFrame_0, designer.Ex_BaseFrame_1, designer.Ex_BaseFrame_2, designer.Ex_BaseFrame_3, designer.Ex_BaseFrame_4, designer.Ex_BaseFrame_5, designer.Ex_BaseFrame_6})
-        SetField("imgBaseFrame", New Bitmap(6) {})
-        SetField("cmm", New PBComm.cComm)
-        cPanel = {New cPRIDALINPanel, New cPRIDALINPanel, New cPRIDALINPanel}
-        cTile = Enumerable.Range(0, 32).Select(Function(i) New PRIDALINPad).ToArray()
-        designer.Controls.AddRange(controls.Concat(cTile).ToArray())
         strTheProjectPath = folder
         strThe3DSym_Dir = folder & "\3DSYM"
         strTheSIFFiles_Dir = folder & "\SIFFILES"
         Directory.CreateDirectory(strThe3DSym_Dir)
         Directory.CreateDirectory(strTheSIFFiles_Dir)
         designer.Show()
-        Run("ClearFrame")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         designer.Close()
         Directory.Delete(folder, True)
-    End Sub
-
-    Private Sub SetField(ByVal name As String, ByVal value As Object)
-        GetType(frmPanelBuilder).GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(designer, value)
     End Sub
 
     Private Function Run(ByVal name As String, ByVal ParamArray args() As Object) As Object
@@ -179,5 +151,93 @@ Public Class BELSARIXTests
         Assert.Equal("F1", Run("FindTileColorLabel", Color.FromArgb(255, 0, 0), 1))
         Assert.Equal("Steel", Run("FindTileColorLabel", Color.Red, 2))
         Assert.Equal({"F1", "F2", ""}, ColorText.Skip(1).Take(3))
+    End Sub
+
+    ''' <summary>
+    ''' cPBAM opens the designer with every declared control made, its control arrays and picture
+    ''' arrays filled, its tiles in the design area, the tile levels from its layout and the
+    ''' project's types listed; Close ends it and tells the project window.
+    ''' </summary>
+    <Fact>
+    Public Sub TheDesignerOpensWholeThroughCPBAM()
+        Const flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly
+        Dim comm As New PBComm.cComm
+        Dim ini As String = comm.iniPath("BELSARIX")
+        Dim oldPath As String = comm.INI_Read("BELSARIX", "Project Path", ini, "")
+        File.WriteAllText(folder & "\T1.pty", "")
+        comm.INI_Write("BELSARIX", "Project Path", folder, ini)
+        Try
+            Using New Dialogs(Sub(f As frmPanelBuilder)
+                                  Try
+                                      Dim missing As New List(Of String)
+                                      For Each p As PropertyInfo In GetType(frmPanelBuilder).GetProperties(flags)
+                                          If GetType(System.ComponentModel.Component).IsAssignableFrom(p.PropertyType) AndAlso p.Name <> "_AISPAD" AndAlso p.GetValue(f) Is Nothing Then missing.Add(p.Name)
+                                      Next
+                                      For Each fi As FieldInfo In GetType(frmPanelBuilder).GetFields(flags)
+                                          Dim items As Array = TryCast(fi.GetValue(f), Array)
+                                          If fi.FieldType.IsArray AndAlso Not fi.FieldType.GetElementType().IsValueType AndAlso fi.FieldType <> GetType(String()) AndAlso (items Is Nothing OrElse items.Cast(Of Object).Contains(Nothing)) Then missing.Add(fi.Name)
+                                      Next
+                                      Assert.Empty(missing)
+                                      Assert.Equal(3, cPanel.Length)
+                                      Assert.Equal(32, cTile.Count(Function(t) t.Parent Is f.pnlDesign AndAlso Not t.Visible))
+                                      Assert.Equal({"T1.pty"}, f.lstTypesList.Items.Cast(Of String))
+                                      Assert.Equal(f.pnltype.Top + f.OutsidePanel_Lag.Top - 20, CInt(Tile_Level1))
+                                      Assert.Equal(7S, mTileInfo.CheckTileLevel(Tile_Level7 + 5))
+                                      Assert.False(New cPBAM().PanelClosed)
+                                  Finally
+                                      f.mnuClose.PerformClick()
+                                  End Try
+                              End Sub)
+                Call New cPBAM().LaunchPanelBuilder(True, False)
+            End Using
+        Finally
+            comm.INI_Write("BELSARIX", "Project Path", oldPath, ini)
+        End Try
+        Assert.True(New cPBAM().PanelClosed)
+    End Sub
+
+    ''' <summary>
+    ''' The view toggles of the menu and the toolbar show and hide what they name, and the toolbar's
+    ''' Help button opens About.
+    ''' </summary>
+    <Fact>
+    Public Sub TheViewTogglesAndAboutWork()
+        Run("SetPanelFrameHeights", 0, cPRIDALINPanel.PanelHeights.PH_34)
+        Assert.True(designer.lblFrame0PN.Visible)
+        designer.mnuPN.PerformClick()
+        designer.mnuGraphic.PerformClick()
+        designer.mnuStatusbar.PerformClick()
+        designer.mnuOnTop.PerformClick()
+        designer.mnuPath.PerformClick()
+        Assert.False(designer.lblFrame0PN.Visible)
+        Assert.True(cTile.All(Function(t) t.Picture Is Nothing))
+        Assert.False(designer.StatusBar.Visible)
+        Assert.True(designer.TopMost)
+        Assert.EndsWith(folder, designer.Text)
+        designer.btPN.PerformClick()
+        Assert.True(designer.lblFrame0PN.Visible)
+        Assert.True(designer.mnuPN.Checked)
+        Using New Dialogs("OK")
+            Dialogs.Click(designer.btHelp)
+            Dialogs.Settle()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Hidden for the print preview, the designer comes back once the preview has written
+    ''' PrintClosed=True, and cPBAM tells it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheDesignerComesBackWhenThePreviewCloses()
+        strPathINI = folder & "\BELSARIX.ini"
+        GetType(frmPanelBuilder).GetField("PrintPreview", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(designer, True)
+        designer.Visible = False
+        Dialogs.Settle(700)
+        Assert.False(designer.Visible)
+        Assert.False(cPBAM.PrintPreviewClosed)
+        Call New PBComm.cComm().INI_Write("Print", "PrintClosed", "True", strPathINI)
+        Dialogs.Settle(700)
+        Assert.True(designer.Visible)
+        Assert.True(cPBAM.PrintPreviewClosed)
     End Sub
 End Class
