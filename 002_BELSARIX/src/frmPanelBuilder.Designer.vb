@@ -1253,7 +1253,7 @@ Partial Class frmPanelBuilder
         '
         Me.Quad_Fabric_1.Location = New System.Drawing.Point(10, 175)
         Me.Quad_Fabric_1.Name = "Quad_Fabric_1"
-        Me.Quad_Fabric_1.Size = New System.Drawing.Size(34, 20)
+        Me.Quad_Fabric_1.Size = New System.Drawing.Size(70, 20)
         Me.Quad_Fabric_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Quad_Fabric_1.Text = "Quad Fabric"
         Me.Quad_Fabric_1.Tag = PRIDALINPad.TileTypes.Quad_Elect_Fab
@@ -1267,48 +1267,48 @@ Partial Class frmPanelBuilder
         '
         'Dual_Fabric_1
         '
-        Me.Dual_Fabric_1.Location = New System.Drawing.Point(52, 175)
+        Me.Dual_Fabric_1.Location = New System.Drawing.Point(90, 175)
         Me.Dual_Fabric_1.Name = "Dual_Fabric_1"
-        Me.Dual_Fabric_1.Size = New System.Drawing.Size(34, 20)
+        Me.Dual_Fabric_1.Size = New System.Drawing.Size(70, 20)
         Me.Dual_Fabric_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Dual_Fabric_1.Text = "Dual Fabric"
         Me.Dual_Fabric_1.Tag = PRIDALINPad.TileTypes.Dual_Elect_Fab
         '
         'Label7
         '
-        Me.Label7.Location = New System.Drawing.Point(52, 198)
+        Me.Label7.Location = New System.Drawing.Point(90, 198)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(38, 15)
         Me.Label7.Text = "8"""
         '
         'Quad_Steel_1
         '
-        Me.Quad_Steel_1.Location = New System.Drawing.Point(94, 175)
+        Me.Quad_Steel_1.Location = New System.Drawing.Point(170, 175)
         Me.Quad_Steel_1.Name = "Quad_Steel_1"
-        Me.Quad_Steel_1.Size = New System.Drawing.Size(34, 20)
+        Me.Quad_Steel_1.Size = New System.Drawing.Size(70, 20)
         Me.Quad_Steel_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Quad_Steel_1.Text = "Quad Steel"
         Me.Quad_Steel_1.Tag = PRIDALINPad.TileTypes.Quad_Elect_Paint
         '
         'Label6
         '
-        Me.Label6.Location = New System.Drawing.Point(94, 198)
+        Me.Label6.Location = New System.Drawing.Point(170, 198)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(38, 15)
         Me.Label6.Text = "8"""
         '
         'Dual_Steel_1
         '
-        Me.Dual_Steel_1.Location = New System.Drawing.Point(136, 175)
+        Me.Dual_Steel_1.Location = New System.Drawing.Point(250, 175)
         Me.Dual_Steel_1.Name = "Dual_Steel_1"
-        Me.Dual_Steel_1.Size = New System.Drawing.Size(34, 20)
+        Me.Dual_Steel_1.Size = New System.Drawing.Size(70, 20)
         Me.Dual_Steel_1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.Dual_Steel_1.Text = "Dual Steel"
         Me.Dual_Steel_1.Tag = PRIDALINPad.TileTypes.Dual_Elect_Paint
         '
         'Label5
         '
-        Me.Label5.Location = New System.Drawing.Point(136, 198)
+        Me.Label5.Location = New System.Drawing.Point(250, 198)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(38, 15)
         Me.Label5.Text = "8"""
@@ -2450,63 +2450,63 @@ Partial Class frmPanelBuilder
         Me.Label20.Location = New System.Drawing.Point(10, 190)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(330, 15)
-        Me.Label20.Text = "Up to 2 stack-ons, 130"" in all."
+        Me.Label20.Text = "Stack-ons stand on the base frame."
         '
         'Label61
         '
-        Me.Label61.Location = New System.Drawing.Point(200, 30)
+        Me.Label61.Location = New System.Drawing.Point(190, 30)
         Me.Label61.Name = "Label61"
-        Me.Label61.Size = New System.Drawing.Size(140, 15)
-        Me.Label61.Text = "Total height:"
+        Me.Label61.Size = New System.Drawing.Size(160, 15)
+        Me.Label61.Text = "Fits when the total is:"
         '
         'Label79
         '
-        Me.Label79.Location = New System.Drawing.Point(200, 48)
+        Me.Label79.Location = New System.Drawing.Point(190, 48)
         Me.Label79.Name = "Label79"
-        Me.Label79.Size = New System.Drawing.Size(140, 15)
-        Me.Label79.Text = "34"""
+        Me.Label79.Size = New System.Drawing.Size(160, 15)
+        Me.Label79.Text = "24"" up to 106"""
         '
         'Label80
         '
-        Me.Label80.Location = New System.Drawing.Point(200, 63)
+        Me.Label80.Location = New System.Drawing.Point(190, 63)
         Me.Label80.Name = "Label80"
-        Me.Label80.Size = New System.Drawing.Size(140, 15)
-        Me.Label80.Text = "42"""
+        Me.Label80.Size = New System.Drawing.Size(160, 15)
+        Me.Label80.Text = "16"" up to 114"""
         '
         'Label81
         '
-        Me.Label81.Location = New System.Drawing.Point(200, 78)
+        Me.Label81.Location = New System.Drawing.Point(190, 78)
         Me.Label81.Name = "Label81"
-        Me.Label81.Size = New System.Drawing.Size(140, 15)
-        Me.Label81.Text = "50"""
+        Me.Label81.Size = New System.Drawing.Size(160, 15)
+        Me.Label81.Text = "8"" under 130"""
         '
         'Label82
         '
-        Me.Label82.Location = New System.Drawing.Point(200, 93)
+        Me.Label82.Location = New System.Drawing.Point(190, 93)
         Me.Label82.Name = "Label82"
-        Me.Label82.Size = New System.Drawing.Size(140, 15)
-        Me.Label82.Text = "58"""
+        Me.Label82.Size = New System.Drawing.Size(160, 15)
+        Me.Label82.Text = "At most 2 stack-ons."
         '
         'Label83
         '
-        Me.Label83.Location = New System.Drawing.Point(200, 108)
+        Me.Label83.Location = New System.Drawing.Point(190, 108)
         Me.Label83.Name = "Label83"
-        Me.Label83.Size = New System.Drawing.Size(140, 15)
-        Me.Label83.Text = "66"""
+        Me.Label83.Size = New System.Drawing.Size(160, 15)
+        Me.Label83.Text = "Options menu:"
         '
         'Label84
         '
-        Me.Label84.Location = New System.Drawing.Point(200, 123)
+        Me.Label84.Location = New System.Drawing.Point(190, 123)
         Me.Label84.Name = "Label84"
-        Me.Label84.Size = New System.Drawing.Size(140, 15)
-        Me.Label84.Text = "82"""
+        Me.Label84.Size = New System.Drawing.Size(160, 15)
+        Me.Label84.Text = "Remove Top takes"
         '
         'Label85
         '
-        Me.Label85.Location = New System.Drawing.Point(200, 138)
+        Me.Label85.Location = New System.Drawing.Point(190, 138)
         Me.Label85.Name = "Label85"
-        Me.Label85.Size = New System.Drawing.Size(140, 15)
-        Me.Label85.Text = "130"" at most"
+        Me.Label85.Size = New System.Drawing.Size(160, 15)
+        Me.Label85.Text = "the top one off."
         '
         'TabPage12
         '
