@@ -14,15 +14,21 @@ Partial Public Class frmPanelBuilder
 
 #End Region
 
-    Private Sub OutsidePanel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseDown, OutsidePanel_1.MouseDown, OutsidePanel_2.MouseDown
+    Private Sub OutsidePanel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseDown, OutsidePanel_1.MouseDown, OutsidePanel_2.MouseDown,
+        InsidePanel_0.MouseDown, InsidePanel_1.MouseDown, InsidePanel_2.MouseDown
 
         ' Only the left button inserts. The right button is left for the panel menu.
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        InsertTile(PanelLocations.plOutside)
+        If Array.IndexOf(InsidePanel, sender) >= 0 Then InsertTile(PanelLocations.Inside_Panel) Else InsertTile(PanelLocations.plOutside)
 
     End Sub
 
-    Private Sub OutsidePanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseMove, OutsidePanel_1.MouseMove, OutsidePanel_2.MouseMove
+    ''' <summary>
+    ''' Serves the inside panels as well: the tile position, accepted area and checks are those of
+    ''' the panel under the mouse.
+    ''' </summary>
+    Private Sub OutsidePanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseMove, OutsidePanel_1.MouseMove, OutsidePanel_2.MouseMove,
+        InsidePanel_0.MouseMove, InsidePanel_1.MouseMove, InsidePanel_2.MouseMove
         Dim panelL As Integer
         Dim panelR As Integer
         Dim panelT As Integer
@@ -31,7 +37,7 @@ Partial Public Class frmPanelBuilder
         Dim tileL As Integer
         Dim tileT As Integer
         Dim tileBot As Integer
-        Dim n As Integer
+        Dim p As Panel
 
         If Captured = False Then
             Cursor = Cursors.Default
@@ -39,23 +45,22 @@ Partial Public Class frmPanelBuilder
             Exit Sub
         End If
 
-        ' Each outside panel's Tag holds its index in OutsidePanel.
-        n = CType(sender, Panel).Tag
-        OutsidePanel(n).Focus()
+        p = CType(sender, Panel)
+        p.Focus()
 
         ' Puts the tile in the same space as panelLeft/panelTop. Example: e.X = 30, panelLeft =
         ' 100 and panel Left = 10 give tileL = 116.
-        tileL = e.X + panelLeft + OutsidePanel(n).Left - 24
+        tileL = e.X + panelLeft + p.Left - 24
         tileR = tileL + cTile(Captured_index).Width
-        tileT = e.Y + panelTop + OutsidePanel(n).Top - 24 ' 24 consider the outside panels Top is starting at 0.
+        tileT = e.Y + panelTop + p.Top - 24 ' 24 consider the outside panels Top is starting at 0.
         tileBot = tileT + cTile(Captured_index).Height
 
         ' The accepted area is widened by 8 pixels before the panel and 12 after it (the extra 20
         ' less the 8). Example: Top 0, panelTop 50 and Height 200 give panelT 42 and panelBot 262.
-        panelT = OutsidePanel(n).Top + panelTop - 8
-        panelBot = panelT + OutsidePanel(n).Height + 20
-        panelL = OutsidePanel(n).Left + panelLeft - 8
-        panelR = panelL + OutsidePanel(n).Width + 20
+        panelT = p.Top + panelTop - 8
+        panelBot = panelT + p.Height + 20
+        panelL = p.Left + panelLeft - 8
+        panelR = panelL + p.Width + 20
 
         ' Placement is checked only while Ctrl is held. Without Ctrl the plain arrow is shown.
         If CtrL_Down Then
@@ -63,64 +68,17 @@ Partial Public Class frmPanelBuilder
             ' location and item 2 shows the level.
             Insert_Level = mTileInfo.CheckTileLevel(tileT)
             StatusBar.Items.Item(2).Text = Insert_Level.ToString
-            StatusBar.Items.Item(1).Text = "Outside"
+            If Array.IndexOf(InsidePanel, p) >= 0 Then StatusBar.Items.Item(1).Text = "Inside" Else StatusBar.Items.Item(1).Text = "Outside"
             ' Only the tile's left edge is tested horizontally. Vertically, both edges must be
             ' strictly inside the widened bounds.
-            If tileBot < panelBot And tileT > panelT And tileL >= panelL And tileL < panelR And OutsidePanel(n).Visible = True Then
+            If tileBot < panelBot And tileT > panelT And tileL >= panelL And tileL < panelR And p.Visible = True Then
                 If BadInsertionPoint(tileL, tileT, tileBot) = True Then
-                    OutsidePanel(n).Cursor = InsertStatus(False)
+                    p.Cursor = InsertStatus(False)
                 Else
-                    OutsidePanel(n).Cursor = InsertStatus(True)
+                    p.Cursor = InsertStatus(True)
                 End If
             Else
                 Cursor = InsertStatus(False)
-            End If
-        Else
-            OutsidePanel(n).Cursor = Cursors.Arrow
-        End If
-    End Sub
-
-    Private Sub InsidePanel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InsidePanel_0.MouseDown, InsidePanel_1.MouseDown, InsidePanel_2.MouseDown
-
-        ' Only the left button inserts. The right button is left for the panel menu.
-        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
-        InsertTile(PanelLocations.Inside_Panel)
-
-    End Sub
-
-    ''' <summary>
-    ''' The inside twin of OutsidePanel_MouseMove: the same tile position, accepted area and checks,
-    ''' on the inside panel under the mouse.
-    ''' </summary>
-    Private Sub InsidePanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles InsidePanel_0.MouseMove, InsidePanel_1.MouseMove, InsidePanel_2.MouseMove
-        Dim p As Panel
-        Dim panelL As Integer
-        Dim panelT As Integer
-        Dim tileL As Integer
-        Dim tileT As Integer
-        Dim tileBot As Integer
-
-        If Captured = False Then
-            Cursor = Cursors.Default
-            Status_Text_Icon("Right click for panel options.", Nothing)
-            Exit Sub
-        End If
-
-        p = InsidePanel(CType(sender, Panel).Tag)
-        tileL = e.X + panelLeft + p.Left - 24
-        tileT = e.Y + panelTop + p.Top - 24
-        tileBot = tileT + cTile(Captured_index).Height
-        panelT = p.Top + panelTop - 8
-        panelL = p.Left + panelLeft - 8
-
-        If CtrL_Down Then
-            Insert_Level = mTileInfo.CheckTileLevel(tileT)
-            StatusBar.Items.Item(2).Text = Insert_Level.ToString
-            StatusBar.Items.Item(1).Text = "Inside"
-            If tileBot < panelT + p.Height + 20 And tileT > panelT And tileL >= panelL And tileL < panelL + p.Width + 20 And p.Visible = True Then
-                p.Cursor = InsertStatus(Not BadInsertionPoint(tileL, tileT, tileBot))
-            Else
-                p.Cursor = InsertStatus(False)
             End If
         Else
             p.Cursor = Cursors.Arrow
