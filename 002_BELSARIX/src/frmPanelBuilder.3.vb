@@ -1,3 +1,4 @@
+Imports DragButton.PBDragButton
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Printing
 
@@ -141,12 +142,16 @@ Partial Public Class frmPanelBuilder
     End Sub
 
     ''' <summary>
-    ''' Takes the top stack-on frame off both sides and out of the heights.
+    ''' Takes the top stack-on frame, with the tiles on it, off both sides and out of the heights.
     ''' </summary>
     Private Sub RemoveTopFrame()
         Dim n As Integer = cPanel(0).StackOnCount
+        Dim i As Integer
 
         If n = 0 Then Exit Sub
+        For i = 0 To 31
+            If cTile(i).Placed And cTile(i).Top < OutsidePanel(n - 1).Top + panelTop Then ClearTile(i)
+        Next
         cPanel(n).Type = cPRIDALINPanel.PanelTypes.PT_None
         cPanel(n).Height = cPRIDALINPanel.PanelHeights.PH_0
         cPanel(n).Visible = False
@@ -163,8 +168,8 @@ Partial Public Class frmPanelBuilder
     End Sub
 
     ''' <summary>
-    ''' Matches the outside to the inside: the outside tiles are cleared, and each inside tile is
-    ''' copied to the outside at its level.
+    ''' Matches the outside to the inside: the outside tiles are cleared, with the backs of their glass
+    ''' and open tiles, and each inside tile is copied to the outside at its level.
     ''' </summary>
     Private Sub mnuMatch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMatch.Click, mnuCMatch.Click
         Dim i As Integer
@@ -173,6 +178,7 @@ Partial Public Class frmPanelBuilder
         For i = 0 To 31
             If cTile(i).Placed And cTile(i).PanelLocation = DragButton.PBDragButton.PanelLocations.plOutside Then ClearTile(i)
         Next
+        CheckGlassOpenTile()
         For i = 0 To 31
             If cTile(i).Placed And cTile(i).PanelLocation = DragButton.PBDragButton.PanelLocations.Inside_Panel Then
                 n = AvailableTile()
@@ -239,6 +245,116 @@ Partial Public Class frmPanelBuilder
 
     Private Sub mnuSifTag2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSifTag2.Click
         strTag2 = InputBox("SIF Tag 2:", STITLE, strTag2)
+    End Sub
+
+#End Region
+
+#Region "Placed tiles"
+
+    ''' <summary>
+    ''' A placed tile pressed becomes the current tile, which the tile menu and the Pad grid act on;
+    ''' the left button starts moving it.
+    ''' </summary>
+    Private Sub _AISPAD_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        _AISPAD = CType(sender, PRIDALINPad)
+        intcurrentTile = Array.IndexOf(cTile, _AISPAD)
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+        Dragging = True
+        mouseX = e.X
+        mouseY = e.Y
+        DragX = _AISPAD.Left
+        DragY = _AISPAD.Top
+        _AISPAD.BringToFront()
+    End Sub
+
+    Private Sub _AISPAD_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        If Not Dragging Or sender IsNot _AISPAD Then
+            Cursor = Cursors.Default
+            Status_Text_Icon("Drag to move the tile. Right click for the tile menu.", Nothing)
+            Exit Sub
+        End If
+        _AISPAD.Left += e.X - mouseX
+        _AISPAD.Top += e.Y - mouseY
+        m_Drag = m_Drag Or Math.Abs(_AISPAD.Left - DragX) + Math.Abs(_AISPAD.Top - DragY) > TILEDRIFTALLOWANCE
+    End Sub
+
+    ''' <summary>
+    ''' A tile dropped on a frame snaps into the level of its top on that side; dropped anywhere
+    ''' else, or where it would clash with another tile, it goes back. Pressed without moving, it
+    ''' shows its properties.
+    ''' </summary>
+    Private Sub _AISPAD_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        Dim drop As Point
+        Dim oldLevel As Integer
+        Dim oldLocation As PanelLocations
+        Dim frame As Panel = Nothing
+
+        If Not Dragging Then Exit Sub
+        Dragging = False
+        If Not m_Drag Then
+            _AISPAD.Left = DragX
+            _AISPAD.Top = DragY
+            UpdatePadProperty(intcurrentTile)
+            Exit Sub
+        End If
+        m_Drag = False
+        drop = pnltype.PointToClient(_AISPAD.PointToScreen(e.Location))
+        For Each p As Panel In OutsidePanel.Concat(InsidePanel)
+            If p.Visible And p.Bounds.Contains(drop) Then frame = p
+        Next
+        With _AISPAD
+            oldLevel = .Level
+            oldLocation = .PanelLocation
+            .Level = CheckTileLevel(.Top)
+            SnapTileIntoPlace(intcurrentTile, If(Array.IndexOf(InsidePanel, frame) >= 0, PanelLocations.Inside_Panel, PanelLocations.plOutside))
+            .Placed = False
+            If frame Is Nothing OrElse BadInsertionPoint(.Left, .Top, .Top + .Height) OrElse CheckIfTileOnOppositeSide(intcurrentTile) Then
+                .Placed = True
+                .Level = oldLevel
+                SnapTileIntoPlace(intcurrentTile, oldLocation)
+                Status_Text_Icon("The tile cannot go there.", My.Resources.Button_Red)
+            Else
+                .Placed = True
+                CheckGlassOpenTile()
+                PlaceGlassOpenBack(intcurrentTile)
+                typeChanged = True
+            End If
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' A glass or open tile shows through the panel: the inside takes its back at the same level.
+    ''' </summary>
+    Private Sub PlaceGlassOpenBack(ByVal Index As Short)
+        Dim n As Short
+
+        If cTile(Index).PanelLocation <> PanelLocations.plOutside Then Exit Sub
+        n = AvailableTile()
+        If n = 100 Then Exit Sub
+        Select Case cTile(Index).Type
+            Case PRIDALINPad.TileTypes.Front_Glass
+                cTile(n).Type = PRIDALINPad.TileTypes.Front_Glass_Back
+            Case PRIDALINPad.TileTypes.Bottom_Glass
+                cTile(n).Type = PRIDALINPad.TileTypes.Bottom_Glass_Back
+            Case PRIDALINPad.TileTypes.Open_Frame
+                cTile(n).Type = PRIDALINPad.TileTypes.Open_Back
+            Case PRIDALINPad.TileTypes.Bottom_Open
+                cTile(n).Type = PRIDALINPad.TileTypes.Bottom_Open_Back
+            Case Else
+                Exit Sub
+        End Select
+        cTile(n).Picture = cTile(Index).Picture
+        cTile(n).TileHeight = cTile(Index).TileHeight
+        cTile(n).Level = cTile(Index).Level
+        SnapTileIntoPlace(n, PanelLocations.Inside_Panel)
+        cTile(n).Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' The tile menu acts on the tile pressed to open it; only a fabric tile's colour can be edited.
+    ''' </summary>
+    Private Sub mnuPopupTile_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles mnuPopupTile.Opening
+        mnuTileColor.Enabled = cTile(intcurrentTile).Tag.ToString() = "Fabric"
     End Sub
 
 #End Region

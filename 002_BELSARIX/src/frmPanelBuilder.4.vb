@@ -78,7 +78,7 @@ Partial Public Class frmPanelBuilder
                     p.Cursor = InsertStatus(True)
                 End If
             Else
-                Cursor = InsertStatus(False)
+                p.Cursor = InsertStatus(False)
             End If
         Else
             p.Cursor = Cursors.Arrow
@@ -206,6 +206,12 @@ Partial Public Class frmPanelBuilder
         ' Snapping happens before the tile is made visible.
         SnapTileIntoPlace(Ctrt, TheLocation)
         newPad.Visible = True
+        If CheckIfTileOnOppositeSide(Ctrt) Then
+            ClearTile(Ctrt)
+            Status_Text_Icon("Glass and open tiles go outside, across from no other tile.", My.Resources.Button_Red)
+        Else
+            PlaceGlassOpenBack(Ctrt)
+        End If
 
         newPad = Nothing
 

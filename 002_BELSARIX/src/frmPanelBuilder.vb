@@ -395,6 +395,10 @@ Partial Public Class frmPanelBuilder
             cTile(i) = New PRIDALINPad
             pnlDesign.Controls.Add(cTile(i))
             ClearTile(i)
+            cTile(i).ContextMenuStrip = mnuPopupTile
+            AddHandler cTile(i).MouseDown, AddressOf _AISPAD_MouseDown
+            AddHandler cTile(i).MouseMove, AddressOf _AISPAD_MouseMove
+            AddHandler cTile(i).MouseUp, AddressOf _AISPAD_MouseUp
         Next
         panelLeft = pnltype.Left
         panelTop = pnltype.Top
