@@ -19,12 +19,14 @@ Public Class BELSARIXTests
         strTheProjectPath = folder
         strThe3DSym_Dir = folder & "\3DSYM"
         strTheSIFFiles_Dir = folder & "\SIFFILES"
+        strPathINI = folder & "\BELSARIX.ini"
         Directory.CreateDirectory(strThe3DSym_Dir)
         Directory.CreateDirectory(strTheSIFFiles_Dir)
         designer.Show()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        preview?.Close()
         designer.Close()
         Directory.Delete(folder, True)
     End Sub
@@ -32,6 +34,33 @@ Public Class BELSARIXTests
     Private Function Run(ByVal name As String, ByVal ParamArray args() As Object) As Object
         Return GetType(frmPanelBuilder).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(designer, args)
     End Function
+
+    Private ReadOnly tag2 As FieldInfo = GetType(frmPanelBuilder).GetField("strTag2", BindingFlags.Instance Or BindingFlags.NonPublic)
+
+    ''' <summary>Raises target's event through its On method, as the user's action on it does.</summary>
+    Private Shared Sub Raise(ByVal target As Object, ByVal onEvent As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    ''' <summary>Clicks a button of the panel types page's toolbar (some sit in its overflow).</summary>
+    Private Sub ClickType(ByVal item As ToolStripItem)
+        Raise(designer.tlbPanelType, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+    End Sub
+
+    Private preview As Form
+
+    ''' <summary>The print preview that is open, its panel type and note, and its page count.</summary>
+    Private Function Previewed() As String()
+        preview = Application.OpenForms("frmPrintPreview")
+        Dim text = Function(name As String) preview.Controls.Find(name, True)(0).Text
+        Return {text("lblPanelType"), text("txtNote_1"), text("lblN")}
+    End Function
+
+    ''' <summary>Closes the print preview with its X button and lets the designer come back.</summary>
+    Private Sub ClosePreview()
+        Dialogs.Click(preview.Controls.OfType(Of ToolStrip)().SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)()).First(Function(i) i.Name = "X"))
+        Dialogs.Settle(800)
+    End Sub
 
     ''' <summary>
     ''' Gives frame or tile Index the options of a catalog out file, as the catalog reader does.
@@ -72,9 +101,10 @@ Public Class BELSARIXTests
         Run("SnapTileIntoPlace", 7S, DragButton.PBDragButton.PanelLocations.Inside_Panel)
         cTile(7).Visible = True
         ReadCatalog(7, False, "PN=P-M2TEQ08xx", "PD=Quad tile", "PO=", "OG=Paint", "ON=P1", "OD=Paint one")
+        tag2.SetValue(designer, "G7")
         designer.cboTypes.Text = name
         designer.txtPanelTypeDescription.Text = "Door with stack-on"
-        Run("SaveFiles")
+        Dialogs.Click(designer.btSave)
     End Sub
 
     ''' <summary>
@@ -101,15 +131,188 @@ Public Class BELSARIXTests
         Assert.Contains("P-M2BT24xx", saved(2))
         Assert.Contains("P-M2TTK16xx", saved(7))
 
-        Run("ClearFrame")
-        Assert.NotEqual(saved, Design())
-        Assert.True(CBool(Run("Load_PTY", folder & "\D1.pty")))
-
-        Assert.Equal(saved, Design())
+        ' A double-click or Enter in the type list, the toolbars and the menu open the selected type.
+        designer.lstTypesList.SelectedItem = "D1.pty"
+        For Each open As Action In {Sub() Raise(designer.lstTypesList, "OnDoubleClick", EventArgs.Empty), Sub() Dialogs.KeyDown(designer.lstTypesList, Keys.Enter),
+                                    Sub() Dialogs.Click(designer.btOpen), Sub() designer.mnuOpen.PerformClick(), Sub() ClickType(designer.btnOpenPanelType)}
+            Run("ClearFrame")
+            designer.cboTypes.Text = ""
+            designer.txtPanelTypeDescription.Text = ""
+            tag2.SetValue(designer, "")
+            Assert.NotEqual(saved, Design())
+            open()
+            Assert.Equal(saved, Design())
+            Assert.Equal({"D1", "Door with stack-on", "G7"}, {designer.cboTypes.Text, designer.txtPanelTypeDescription.Text, tag2.GetValue(designer)})
+        Next
         Assert.Equal("D1 GR K2 ", cPanel(0).FrameOptions)
         Assert.Equal("P1 ", cTile(7).TileOptions)
-        Assert.Equal("D1", designer.cboTypes.Text)
-        Assert.Equal("Door with stack-on", designer.txtPanelTypeDescription.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NewClearsThePanel()
+        SaveDoorType("D1")
+        Dialogs.Click(designer.btNew)
+        Assert.True(cPanel.All(Function(p) Not p.Visible AndAlso p.PartNumber = "") AndAlso cTile.All(Function(t) Not t.Placed AndAlso Not t.Visible))
+        Assert.False(designer.OutsidePanel_0.Visible Or designer.InsidePanel_1.Visible Or designer.picDoorO.Visible)
+        Assert.Equal({"", "", "0"}, {designer.cboTypes.Text, designer.txtPanelTypeDescription.Text, designer.lblTotalHeight.Text})
+    End Sub
+
+    ''' <summary>
+    ''' Enter in the description saves a new type. Saving over it asks: Cancel keeps the file,
+    ''' Replace (Yes) writes it again, Save As (No) writes it under the name asked for, and refuses a
+    ''' name with a character that a file name can't hold, as the type name box refuses the key.
+    ''' An empty name is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub SaveWritesTheTypeAndAsksBeforeReplacingIt()
+        Dim description = Function(name As String) File.ReadAllLines(folder & "\" & name & ".pty").Single(Function(l) l.StartsWith("Panel Type Discription="))
+        Dim saveAs = Function(name As String) New Dialogs("No", Sub(f As Form)
+                                                                   Dialogs.Find(Of TextBox)(f, Function(t) True).Text = name
+                                                                   Dialogs.Press(f, "OK")
+                                                               End Sub)
+        designer.cboTypes.Text = "E1"
+        designer.txtPanelTypeDescription.Text = "first"
+        Raise(designer.txtPanelTypeDescription, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+        Assert.Equal(5, Directory.GetFiles(strTheSIFFiles_Dir, "*E1.sif").Length)
+        Assert.True(File.Exists(strThe3DSym_Dir & "\E1.msb"))
+
+        designer.txtPanelTypeDescription.Text = "second"
+        Using New Dialogs("Cancel")
+            Dialogs.Click(designer.btSave)
+        End Using
+        Assert.Equal("Panel Type Discription=first", description("E1"))
+        Using New Dialogs("Yes")
+            designer.mnuSave.PerformClick()
+        End Using
+        Assert.Equal("Panel Type Discription=second", description("E1"))
+        Using saveAs("E/2")
+            Raise(designer.cboTypes, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+        End Using
+        Using saveAs("E2")
+            ClickType(designer.btnSavePanelType)
+        End Using
+        Assert.Equal({"E1.pty", "E2.pty"}, Directory.GetFiles(folder, "*.pty").Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+        Assert.Equal(5, Directory.GetFiles(strTheSIFFiles_Dir, "*E2.sif").Length)
+        Assert.True(File.Exists(strThe3DSym_Dir & "\E2.msb"))
+        Assert.Equal({"E1.pty", "E2.pty"}, designer.lstTypesList.Items.Cast(Of String))
+
+        Dim key As New KeyPressEventArgs("?"c)
+        Raise(designer.cboTypes, "OnKeyPress", key)
+        Assert.True(key.Handled)
+        designer.cboTypes.Text = " "
+        Using New Dialogs("OK")
+            Dialogs.Click(designer.btSave)
+        End Using
+        Assert.Equal(2, Directory.GetFiles(folder, "*.pty").Length)
+    End Sub
+
+    ''' <summary>
+    ''' Delete asks, then removes the selected types from the list and their files; the open type
+    ''' deleted, the panel is cleared. Select selects every type and Refresh keeps them listed.
+    ''' </summary>
+    <Fact>
+    Public Sub DeleteRemovesTheSelectedTypesAndTheirFiles()
+        For Each name As String In {"K1", "K2", "K3"}
+            designer.cboTypes.Text = name
+            Run("SaveFiles")
+        Next
+        Run("SetPanelFrameHeights", 0, cPRIDALINPanel.PanelHeights.PH_34)
+        ClickType(designer.ToolStripButton6)
+        Assert.Equal(3, designer.lstTypesList.SelectedItems.Count)
+        ClickType(designer.mnuRefreshType)
+        Assert.Equal({"K1.pty", "K2.pty", "K3.pty"}, designer.lstTypesList.Items.Cast(Of String))
+
+        designer.lstTypesList.SetSelected(0, False)
+        Using New Dialogs("No")
+            ClickType(designer.mnuDeleteType)
+        End Using
+        Assert.Equal(3, Directory.GetFiles(folder, "*.pty").Length)
+        Using New Dialogs("Yes")
+            ClickType(designer.mnuDeleteType)
+        End Using
+        Assert.Equal({"K1.pty"}, designer.lstTypesList.Items.Cast(Of String))
+        Assert.Equal({"K1.pty", "K1.msb", "24K1.sif", "30K1.sif", "36K1.sif", "42K1.sif", "48K1.sif"}.OrderBy(Function(f) f), Directory.GetFiles(folder, "*", SearchOption.AllDirectories).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+        Assert.False(cPanel(0).Visible)
+    End Sub
+
+    ''' <summary>
+    ''' Opened by cPBAM as the project window does, the designer previews its type only once saved:
+    ''' it hides while the preview shows the type with its notes, and comes back with its design
+    ''' once the preview has closed (PrintClosed=True), which cPBAM tells.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintPreviewHidesTheDesignerUntilThePreviewCloses()
+        Dim comm As New PBComm.cComm
+        Dim ini As String = comm.iniPath("BELSARIX")
+        Dim oldIni As String = If(File.Exists(ini), File.ReadAllText(ini), Nothing)
+        Dim shown As frmPanelBuilder = Nothing
+        SaveDoorType("D1")
+        File.AppendAllLines(folder & "\D1.pty", {"[Notes]", "Notes_0=first note"})
+        comm.INI_Write("BELSARIX", "Project Path", folder, ini)
+        comm.INI_Write("BELSARIX", "SIF Path", strTheSIFFiles_Dir, ini)
+        comm.INI_Write("BELSARIX", "3DSym Path", strThe3DSym_Dir, ini)
+        Try
+            Using New Dialogs(Sub(f As frmPanelBuilder)
+                                  shown = f
+                                  f.lstTypesList.SelectedIndex = 0
+                                  Dialogs.KeyDown(f.lstTypesList, Keys.Enter)
+                                  typeChanged = True
+                                  Dialogs.Click(f.btPrintPreview)
+                                  typeChanged = False
+                                  Dialogs.Click(f.btPrintPreview)
+                              End Sub, "OK")
+                Call New cPBAM().LaunchPanelBuilder(True, False)
+            End Using
+            Assert.False(shown.Visible Or cPBAM.PrintPreviewClosed)
+            Assert.Equal({"D1", "first note", "1"}, Previewed())
+            ClosePreview()
+            Assert.True(shown.Visible And cPBAM.PrintPreviewClosed)
+            Assert.Equal({"D1.pty"}, shown.lstTypesList.Items.Cast(Of String))
+            Assert.Equal("P-M2BT24xx", shown.lblFrame1PN.Text)
+            shown.mnuClose.PerformClick()
+        Finally
+            If oldIni Is Nothing Then File.Delete(ini) Else File.WriteAllText(ini, oldIni)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The panel types page previews the selected types, a page each, and asks for a selection first.
+    ''' </summary>
+    <Fact>
+    Public Sub PreviewOfTheSelectedTypesHasAPageForEach()
+        SaveDoorType("D1")
+        Dialogs.Click(designer.btNew)
+        designer.cboTypes.Text = "E0"
+        Run("SaveFiles")
+        Using New Dialogs("OK")
+            ClickType(designer.btnPreviewPanelType)
+        End Using
+        designer.lstTypesList.SetSelected(0, True)
+        designer.lstTypesList.SetSelected(1, True)
+        ClickType(designer.btnPreviewPanelType)
+        Assert.False(designer.Visible)
+        Assert.Equal({"D1", "", "2"}, Previewed())
+        ClosePreview()
+        Assert.True(designer.Visible)
+    End Sub
+
+    ''' <summary>
+    ''' Print asks which of the project's types to print, and opens the print preview of those, from
+    ''' which they are printed.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintPreviewsTheTypesChosenInThePrintSelection()
+        SaveDoorType("D1")
+        designer.cboTypes.Text = "S1"
+        Run("SaveFiles")
+        Using New Dialogs(Sub(f)
+                              Dim types As CheckedListBox = Dialogs.Find(Of CheckedListBox)(f, Function(l) True)
+                              types.SetItemChecked(types.Items.IndexOf("S1.pty"), True)
+                              Dialogs.Press(f, "OK")
+                          End Sub)
+            Dialogs.Click(designer.btPrint)
+        End Using
+        Assert.Equal({"S1", "", "1"}, Previewed())
     End Sub
 
     <Fact>
@@ -221,23 +424,5 @@ Public Class BELSARIXTests
             Dialogs.Click(designer.btHelp)
             Dialogs.Settle()
         End Using
-    End Sub
-
-    ''' <summary>
-    ''' Hidden for the print preview, the designer comes back once the preview has written
-    ''' PrintClosed=True, and cPBAM tells it.
-    ''' </summary>
-    <Fact>
-    Public Sub TheDesignerComesBackWhenThePreviewCloses()
-        strPathINI = folder & "\BELSARIX.ini"
-        GetType(frmPanelBuilder).GetField("PrintPreview", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(designer, True)
-        designer.Visible = False
-        Dialogs.Settle(700)
-        Assert.False(designer.Visible)
-        Assert.False(cPBAM.PrintPreviewClosed)
-        Call New PBComm.cComm().INI_Write("Print", "PrintClosed", "True", strPathINI)
-        Dialogs.Settle(700)
-        Assert.True(designer.Visible)
-        Assert.True(cPBAM.PrintPreviewClosed)
     End Sub
 End Class

@@ -24,8 +24,8 @@ Partial Public Class frmPanelBuilder
                     If .Caption.Trim <> "" Then
                         If .GTable_Counter > 0 Then
                             d = d + 1
-                            ' The outer array is grown to m + 1 entries only when a row is found,
-                            ' and Preserve keeps the rows of earlier panel types.
+                            ' The outer array is grown to m + 1 entries, and Preserve keeps the
+                            ' rows of earlier panel types.
                             ReDim Preserve PanelOptionPreview(m)
                             ReDim Preserve PanelOptionPreview(m).Side(d)
                             ReDim Preserve PanelOptionPreview(m).PN(d)
@@ -105,7 +105,9 @@ Partial Public Class frmPanelBuilder
                 End With
             End If
         Next Index
-        ' ItemCount holds the last row index, one less than the number of rows.
+        ' ItemCount holds the last row index, one less than the number of rows. A type without
+        ' rows still takes its entry.
+        If PanelOptionPreview.Length <= m Then ReDim Preserve PanelOptionPreview(m)
         PanelOptionPreview(m).ItemCount = d
     End Sub
 

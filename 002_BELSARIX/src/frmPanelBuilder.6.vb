@@ -118,6 +118,10 @@ Partial Public Class frmPanelBuilder
                 ColorColor(t) = ColorTranslator.FromOle(CInt(Val(Value("Color", "Color_" & t & "_Color"))))
                 ColorText(t) = Value("Color", "Color_" & t & "_Text")
             Next
+            ' The notes that the print preview saved into the file, for the next preview.
+            For t = 0 To 2
+                Text_Note(t) = Value("Notes", "Notes_" & t)
+            Next
             FileOpened = fileName
             newType = False
             typeChanged = False

@@ -334,6 +334,9 @@ Partial Public Class frmPanelBuilder
         Dim Bottom As Integer
         Dim TypeFile As String
 
+        ' Hidden for the print preview, the form ends its ShowDialog and loads again when it comes
+        ' back: the design and the type list stay as they are.
+        If cmm IsNot Nothing Then Exit Sub
         mDeclare.PanelBuilderClosed = False
         cPBAM.PrintPreviewClosed = False
         cmm = New PBComm.cComm
