@@ -42,9 +42,12 @@ Public Class BELSARIXTests
         target.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
-    ''' <summary>Clicks a button of the panel types page's toolbar (some sit in its overflow).</summary>
+    ''' <summary>
+    ''' Clicks a button of the panel types page's toolbar, or of its overflow drop-down where the
+    ''' button sits there.
+    ''' </summary>
     Private Sub ClickType(ByVal item As ToolStripItem)
-        Raise(designer.tlbPanelType, "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+        Raise(item.GetCurrentParent(), "OnItemClicked", New ToolStripItemClickedEventArgs(item))
     End Sub
 
     Private preview As Form
@@ -208,7 +211,8 @@ Public Class BELSARIXTests
 
     ''' <summary>
     ''' Delete asks, then removes the selected types from the list and their files; the open type
-    ''' deleted, the panel is cleared. Select selects every type and Refresh keeps them listed.
+    ''' deleted, the panel is cleared. Select selects every type and Refresh keeps them listed; both
+    ''' sit in the toolbar's overflow.
     ''' </summary>
     <Fact>
     Public Sub DeleteRemovesTheSelectedTypesAndTheirFiles()
@@ -217,6 +221,7 @@ Public Class BELSARIXTests
             Run("SaveFiles")
         Next
         Run("SetPanelFrameHeights", 0, cPRIDALINPanel.PanelHeights.PH_34)
+        ClickType(designer.tlbPanelType.OverflowButton)
         ClickType(designer.ToolStripButton6)
         Assert.Equal(3, designer.lstTypesList.SelectedItems.Count)
         ClickType(designer.mnuRefreshType)

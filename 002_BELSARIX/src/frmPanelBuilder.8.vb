@@ -333,9 +333,10 @@ Partial Public Class frmPanelBuilder
     End Sub
 
     Private Sub tlbPanelType_ItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles tlbPanelType.ItemClicked
-        Dim Selection As String = e.ClickedItem.Tag.ToString
+        Dim Selection As String = CStr(e.ClickedItem.Tag)
 
-        ' Dispatch is on the toolbar item's Tag text, so items must carry exactly these tags.
+        ' Dispatch is on the toolbar item's Tag text, so items must carry exactly these tags. The
+        ' overflow button, which holds the items that don't fit, has none and does nothing here.
         Select Case Selection
             Case "Save"
                 'call the save details proc

@@ -434,6 +434,9 @@ Partial Public Class frmPanelBuilder
         boolViewStatusBar = True
         ApplyViewSettings()
         TabG_0.Checked = True
+        ' The panel types buttons that don't fit the page sit in the overflow drop-down, whose clicks
+        ' Mono raises there, not on the toolbar.
+        AddHandler tlbPanelType.OverflowButton.DropDown.ItemClicked, AddressOf tlbPanelType_ItemClicked
     End Sub
 
     ''' <summary>
