@@ -281,7 +281,8 @@ Public Class BELSARIXTests
     End Sub
 
     ''' <summary>
-    ''' The panel types page previews the selected types, a page each, and asks for a selection first.
+    ''' The panel types page previews the selected types, a page each (a type without option rows
+    ''' too), and asks for a selection first.
     ''' </summary>
     <Fact>
     Public Sub PreviewOfTheSelectedTypesHasAPageForEach()
