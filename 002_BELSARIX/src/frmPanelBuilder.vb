@@ -334,6 +334,9 @@ Partial Public Class frmPanelBuilder
         Dim Bottom As Integer
         Dim TypeFile As String
 
+        ' Hidden for the print preview, the form ends its ShowDialog and loads again when it comes
+        ' back: the design and the type list stay as they are.
+        If cmm IsNot Nothing Then Exit Sub
         mDeclare.PanelBuilderClosed = False
         cPBAM.PrintPreviewClosed = False
         cmm = New PBComm.cComm
@@ -435,6 +438,9 @@ Partial Public Class frmPanelBuilder
         boolViewStatusBar = True
         ApplyViewSettings()
         TabG_0.Checked = True
+        ' The panel types buttons that don't fit the page sit in the overflow drop-down, whose clicks
+        ' Mono raises there, not on the toolbar.
+        AddHandler tlbPanelType.OverflowButton.DropDown.ItemClicked, AddressOf tlbPanelType_ItemClicked
     End Sub
 
     ''' <summary>
