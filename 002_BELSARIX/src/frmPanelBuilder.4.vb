@@ -205,7 +205,7 @@ Partial Public Class frmPanelBuilder
         newPad.PanelLocation = TheLocation
         ' Snapping happens before the tile is made visible.
         SnapTileIntoPlace(Ctrt, TheLocation)
-        newPad.Visible = True
+        newPad.Visible = newPad.Placed
 
         newPad = Nothing
 
@@ -306,7 +306,6 @@ Partial Public Class frmPanelBuilder
         End With
         lblStackOn.Text = "(" & cPanel(0).StackOnCount & ")"
         CatalogView_Panel(cPanel(0).StackOnCount, boolCatalogView, False)
-        IncompleteOptions(cPanel(0).StackOnCount)
 
     End Sub
 

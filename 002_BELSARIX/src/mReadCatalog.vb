@@ -186,12 +186,20 @@ Module mReadCatalog
                     mTileInfo.ClearTile(Index)
                 End If
                 Cancel = True
+                FileReader.Close()
+                File.Delete(sTempfilenameX)
+                File.Delete(sTempFileNameY)
                 Exit Sub
             End If
         Else
             ' When editing, a result without options leaves the existing panel or tile data
             ' unchanged.
-            If TotalOptionCount = 0 Then Exit Sub
+            If TotalOptionCount = 0 Then
+                FileReader.Close()
+                File.Delete(sTempfilenameX)
+                File.Delete(sTempFileNameY)
+                Exit Sub
+            End If
         End If
 
         ' These arrays are indexed from 1 by table and by option number within the table. Row and
@@ -311,18 +319,15 @@ Module mReadCatalog
                     ReDim .sifData.OGs(TotalGCount, TotalOptionCount)
                     ReDim .sifData.OLs(TotalGCount, TotalOptionCount)
 
+                    .Complete = True
                     For c = 1 To .GTable_Counter
                         .FrameON_Level(c) = OnLevel(c)
                         For o = 1 To .FrameON_Level(c)
 
                             .sifData.ONs(c, o) = strONs(c, o)
-                            ' An option name of "?" or "??" clears Complete. Each option
-                            ' overwrites the flag, so the value for the last option is the one
-                            ' kept.
+                            ' An option name of "?" or "??" clears Complete.
                             If .sifData.ONs(c, o) = "??" Or .sifData.ONs(c, o) = "?" Then
                                 .Complete = False
-                            Else
-                                .Complete = True
                             End If
                             .sifData.ODs(c, o) = strODs(c, o)
                             ' The names are joined with a trailing space, for example "AB CD ".
@@ -361,6 +366,7 @@ Module mReadCatalog
                 ReDim .sifData.OGs(TotalGCount, TotalOptionCount)
                 ReDim .sifData.OLs(TotalGCount, TotalOptionCount)
 
+                .Complete = True
                 For c = 1 To .GTable_Counter
                     .TileON_Level(c) = OnLevel(c)
                     For o = 1 To OnLevel(c)
@@ -368,8 +374,6 @@ Module mReadCatalog
                         .sifData.ONs(c, o) = strONs(c, o)
                         If .sifData.ONs(c, o) = "??" Or .sifData.ONs(c, o) = "?" Then
                             .Complete = False
-                        Else
-                            .Complete = True
                         End If
                         .sifData.ODs(c, o) = strODs(c, o)
                         .sifData.OLs(c, o) = strOLs(c, o)

@@ -17,9 +17,9 @@ Public Class cCatalogReader
 
     ''' <summary>
     ''' Asks the catalog reader of catalogCode for partNumber, with the options in optionsFile, and
-    ''' returns when outFile is written. No reader is joined yet, so outFile stays as the caller made
-    ''' it, and an empty out file reads as cancelled.
+    ''' returns when outFile is written; an empty out file reads as cancelled.
     ''' </summary>
     Public Shared Sub GetCatalogReader(ByVal catalogCode As String, ByVal partNumber As String, ByVal outFile As String, ByVal optionsFile As String, ByVal inProjectSpec As Boolean)
+        CatalogReader.Reader.Read(catalogCode, partNumber, outFile, optionsFile)
     End Sub
 End Class
