@@ -104,32 +104,33 @@ Public Class Reader
     ''' keeps what the lists show and returns True.
     ''' </summary>
     Private Shared Function Choose(ByVal partNumber As String, ByVal data As List(Of String), ByVal groups As List(Of OptionGroup)) As Boolean
-        Dim window As New Form With {.Text = "Catalog - " & partNumber, .FormBorderStyle = FormBorderStyle.FixedDialog, .MaximizeBox = False, .MinimizeBox = False, .ShowInTaskbar = False, .StartPosition = FormStartPosition.CenterScreen}
-        Dim lists As New List(Of ComboBox)
-        Dim y As Integer = 10
+        Using window As New Form With {.Text = "Catalog - " & partNumber, .FormBorderStyle = FormBorderStyle.FixedDialog, .MaximizeBox = False, .MinimizeBox = False, .ShowInTaskbar = False, .StartPosition = FormStartPosition.CenterScreen}
+            Dim lists As New List(Of ComboBox)
+            Dim y As Integer = 10
 
-        window.Controls.Add(New Label With {.Text = String.Join(vbCrLf, data.Select(Function(d) d.Substring(d.IndexOf("="c) + 1))), .Location = New Point(10, y), .Size = New Size(380, 15 * data.Count + 5)})
-        y += 15 * data.Count + 15
-        For Each group As OptionGroup In groups
-            Dim list As New ComboBox With {.Name = group.Name, .DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(140, y), .Width = 250}
-            list.Items.AddRange(group.Options.ToArray())
-            list.SelectedIndex = group.Chosen
-            window.Controls.Add(New Label With {.Text = group.Name, .Location = New Point(10, y + 3), .Size = New Size(130, 20)})
-            window.Controls.Add(list)
-            lists.Add(list)
-            y += 28
-        Next
-        Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(230, y + 10)}
-        Dim cancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel, .Location = New Point(315, y + 10)}
-        window.Controls.AddRange(New Control() {ok, cancel})
-        window.AcceptButton = ok
-        window.CancelButton = cancel
-        window.ClientSize = New Size(400, y + 45)
+            window.Controls.Add(New Label With {.Text = String.Join(vbCrLf, data.Select(Function(d) d.Substring(d.IndexOf("="c) + 1))), .Location = New Point(10, y), .Size = New Size(380, 15 * data.Count + 5)})
+            y += 15 * data.Count + 15
+            For Each group As OptionGroup In groups
+                Dim list As New ComboBox With {.Name = group.Name, .DropDownStyle = ComboBoxStyle.DropDownList, .Location = New Point(140, y), .Width = 250}
+                list.Items.AddRange(group.Options.ToArray())
+                list.SelectedIndex = group.Chosen
+                window.Controls.Add(New Label With {.Text = group.Name, .Location = New Point(10, y + 3), .Size = New Size(130, 20)})
+                window.Controls.Add(list)
+                lists.Add(list)
+                y += 28
+            Next
+            Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Location = New Point(230, y + 10)}
+            Dim cancel As New Button With {.Text = "Cancel", .DialogResult = DialogResult.Cancel, .Location = New Point(315, y + 10)}
+            window.Controls.AddRange(New Control() {ok, cancel})
+            window.AcceptButton = ok
+            window.CancelButton = cancel
+            window.ClientSize = New Size(400, y + 45)
 
-        If window.ShowDialog() <> DialogResult.OK Then Return False
-        For i As Integer = 0 To groups.Count - 1
-            groups(i).Chosen = lists(i).SelectedIndex
-        Next
+            If window.ShowDialog() <> DialogResult.OK Then Return False
+            For i As Integer = 0 To groups.Count - 1
+                groups(i).Chosen = lists(i).SelectedIndex
+            Next
+        End Using
         Return True
     End Function
 End Class
