@@ -136,7 +136,8 @@ Public Class CatalogViewTests
     ''' <summary>
     ''' A tile placed with Catalog View on takes its description and options; left with a group
     ''' unchosen it is incomplete (its marker red), and choosing it from the Options row of the pad
-    ''' grid completes it. The marker's tip lists the options.
+    ''' grid completes it. The marker's tip lists the options; Cancel in the tile menu's Catalog View keeps
+    ''' them.
     ''' </summary>
     <Fact>
     Public Sub APlacedTileGetsItsOptionsFromTheCatalog()
@@ -168,6 +169,13 @@ Public Class CatalogViewTests
         Raise(marker, "OnMouseHover", EventArgs.Empty)
         Assert.Contains("Paint", tile.ToolTip.GetToolTip(marker))
         Assert.StartsWith("Electrical tile", tile.ToolTip.GetToolTip(marker))
+
+        Using New Dialogs("Cancel")
+            Dialogs.Click(designer.mnuCatalogView_Tile)
+            Dialogs.Settle()
+        End Using
+        Assert.Equal("PT C1 ", tile.TileOptions)
+        Assert.True(tile.Complete)
     End Sub
 
     ''' <summary>
