@@ -179,6 +179,28 @@ Public Class CatalogViewTests
     End Sub
 
     ''' <summary>
+    ''' With Catalog View on, an open tile takes its options and keeps its back inside, which has no
+    ''' part number to look up.
+    ''' </summary>
+    <Fact>
+    Public Sub AnOpenTileKeepsItsBack()
+        ChooseBaseFrame("OK")
+        Dialogs.Click(designer.btCatalogView)
+        Raise(designer.Open_Frame0, "OnMouseDown", Mouse(5, 5))
+        Dialogs.KeyDown(designer, Keys.ControlKey)
+        Using New Dialogs("OK")
+            Raise(designer.OutsidePanel_0, "OnMouseMove", Mouse(40, 60))
+            Raise(designer.OutsidePanel_0, "OnMouseDown", Mouse(40, 60))
+            Dialogs.Settle()
+        End Using
+        Assert.Equal("Open frame tile, 08"" high, 42"" wide", cTile(0).sifData.PD)
+        Assert.True(cTile(0).Placed)
+        Assert.Equal(PRIDALINPad.TileTypes.Open_Back, cTile(1).Type)
+        Assert.True(cTile(1).Placed)
+        Assert.True(cTile(1).Visible)
+    End Sub
+
+    ''' <summary>
     ''' A catalog that lacks the part gives an empty result: the base frame stays incomplete, and a
     ''' new tile is cleared off the panel.
     ''' </summary>

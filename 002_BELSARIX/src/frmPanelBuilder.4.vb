@@ -78,7 +78,7 @@ Partial Public Class frmPanelBuilder
                     p.Cursor = InsertStatus(True)
                 End If
             Else
-                Cursor = InsertStatus(False)
+                p.Cursor = InsertStatus(False)
             End If
         Else
             p.Cursor = Cursors.Arrow
@@ -206,6 +206,12 @@ Partial Public Class frmPanelBuilder
         ' Snapping happens before the tile is made visible.
         SnapTileIntoPlace(Ctrt, TheLocation)
         newPad.Visible = newPad.Placed
+        If CheckIfTileOnOppositeSide(Ctrt) Then
+            ClearTile(Ctrt)
+            Status_Text_Icon("Glass and open tiles go outside, across from no other tile.", My.Resources.Button_Red)
+        Else
+            PlaceGlassOpenBack(Ctrt)
+        End If
 
         newPad = Nothing
 
@@ -756,7 +762,7 @@ Partial Public Class frmPanelBuilder
     ''' Puts tile Index on the outside or inside frames: its top on the line of its level (raised
     ''' until the whole tile stands on the frames) and its left on the panel's left. A tile placed
     ''' for the first time gets its part number and its options, from the catalog when Catalog View
-    ''' is on, else marked incomplete.
+    ''' is on and it has a part number (an open tile's back has none), else marked incomplete.
     ''' </summary>
     Private Sub SnapTileIntoPlace(ByVal Index As Short, ByVal TheLocation As PanelLocations)
         Dim LevelTop() As Short = {0, Tile_Level1, Tile_Level2, Tile_Level3, Tile_Level4, Tile_Level5, Tile_Level6, Tile_Level7, Tile_Level8,
@@ -776,7 +782,7 @@ Partial Public Class frmPanelBuilder
                 .Placed = True
                 .PartNumber = FindPartNumber_Tile(Index, ConvertTileHeight_TH_STR(.TileHeight), "xx")
                 typeChanged = True
-                If boolCatalogView Then
+                If boolCatalogView And .PartNumber <> "" Then
                     CatalogView_Tile(Index, False)
                 Else
                     IncompleteOptions_tile(Index)
