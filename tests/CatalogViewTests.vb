@@ -54,6 +54,22 @@ Public Class CatalogViewTests
     End Sub
 
     ''' <summary>
+    ''' Chooses the base frame, turns Catalog View on with the toolbar and Ctrl-inserts a copy of the
+    ''' palette tile on the outside; the catalog reader's windows are answered by answers.
+    ''' </summary>
+    Private Sub PlaceTile(ByVal paletteTile As Control, ByVal ParamArray answers() As Object)
+        ChooseBaseFrame("OK")
+        Dialogs.Click(designer.btCatalogView)
+        Raise(paletteTile, "OnMouseDown", Mouse(5, 5))
+        Dialogs.KeyDown(designer, Keys.ControlKey)
+        Using New Dialogs(answers)
+            Raise(designer.OutsidePanel_0, "OnMouseMove", Mouse(40, 60))
+            Raise(designer.OutsidePanel_0, "OnMouseDown", Mouse(40, 60))
+            Dialogs.Settle()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Selects the Options row of a property grid, as a click on it does.
     ''' </summary>
     Private Shared Sub SelectOptionsRow(ByVal grid As PropertyGrid)
@@ -136,20 +152,12 @@ Public Class CatalogViewTests
     ''' <summary>
     ''' A tile placed with Catalog View on takes its description and options; left with a group
     ''' unchosen it is incomplete (its marker red), and choosing it from the Options row of the pad
-    ''' grid completes it. The marker's tip lists the options; Cancel in the tile menu's Catalog View keeps
-    ''' them.
+    ''' grid completes it. The marker's tip lists the options; Cancel in the tile menu's Catalog View
+    ''' keeps them.
     ''' </summary>
     <Fact>
     Public Sub APlacedTileGetsItsOptionsFromTheCatalog()
-        ChooseBaseFrame("OK")
-        Dialogs.Click(designer.btCatalogView)
-        Raise(designer.Quad_Steel_1, "OnMouseDown", Mouse(5, 5))
-        Dialogs.KeyDown(designer, Keys.ControlKey)
-        Using New Dialogs("OK")
-            Raise(designer.OutsidePanel_0, "OnMouseMove", Mouse(40, 60))
-            Raise(designer.OutsidePanel_0, "OnMouseDown", Mouse(40, 60))
-            Dialogs.Settle()
-        End Using
+        PlaceTile(designer.Quad_Steel_1, "OK")
         Dim tile As PRIDALINPad = cTile(0)
         Dim marker As PictureBox = tile.Controls.OfType(Of PictureBox).Single()
         Assert.True(tile.Placed)
@@ -184,15 +192,7 @@ Public Class CatalogViewTests
     ''' </summary>
     <Fact>
     Public Sub AnOpenTileKeepsItsBack()
-        ChooseBaseFrame("OK")
-        Dialogs.Click(designer.btCatalogView)
-        Raise(designer.Open_Frame0, "OnMouseDown", Mouse(5, 5))
-        Dialogs.KeyDown(designer, Keys.ControlKey)
-        Using New Dialogs("OK")
-            Raise(designer.OutsidePanel_0, "OnMouseMove", Mouse(40, 60))
-            Raise(designer.OutsidePanel_0, "OnMouseDown", Mouse(40, 60))
-            Dialogs.Settle()
-        End Using
+        PlaceTile(designer.Open_Frame0, "OK")
         Assert.Equal("Open frame tile, 08"" high, 42"" wide", cTile(0).sifData.PD)
         Assert.True(cTile(0).Placed)
         Assert.Equal(PRIDALINPad.TileTypes.Open_Back, cTile(1).Type)
@@ -207,16 +207,12 @@ Public Class CatalogViewTests
     <Fact>
     Public Sub APartTheCatalogLacksLeavesTheFrameIncompleteAndClearsTheTile()
         CatalogCode = "NONE"
-        Dialogs.Click(designer.btCatalogView)
+        PlaceTile(designer.Tackable2)
+        Assert.False(cTile(0).Placed)
+        Assert.False(cTile(0).Visible)
+
         ChooseBaseFrame("OK")
         Assert.False(cPanel(0).Complete)
         Assert.Equal("?? ", cPanel(0).FrameOptions)
-
-        Raise(designer.Tackable2, "OnMouseDown", Mouse(5, 5))
-        Dialogs.KeyDown(designer, Keys.ControlKey)
-        Raise(designer.OutsidePanel_0, "OnMouseMove", Mouse(40, 60))
-        Raise(designer.OutsidePanel_0, "OnMouseDown", Mouse(40, 60))
-        Assert.False(cTile(0).Placed)
-        Assert.False(cTile(0).Visible)
     End Sub
 End Class
