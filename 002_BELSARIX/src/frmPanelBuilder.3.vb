@@ -190,7 +190,7 @@ Partial Public Class frmPanelBuilder
                 cTile(n).Index = n
                 cTile(n).Level = cTile(i).Level
                 SnapTileIntoPlace(n, DragButton.PBDragButton.PanelLocations.plOutside)
-                cTile(n).Visible = True
+                cTile(n).Visible = cTile(n).Placed
             End If
         Next
     End Sub
@@ -347,7 +347,7 @@ Partial Public Class frmPanelBuilder
         cTile(n).TileHeight = cTile(Index).TileHeight
         cTile(n).Level = cTile(Index).Level
         SnapTileIntoPlace(n, PanelLocations.Inside_Panel)
-        cTile(n).Visible = True
+        cTile(n).Visible = cTile(n).Placed
     End Sub
 
     ''' <summary>
