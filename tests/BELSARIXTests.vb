@@ -10,25 +10,11 @@ Imports BELSARIX.mDeclare
 ''' methods on a shown form.
 ''' </summary>
 Public Class BELSARIXTests
-    Implements IDisposable
+    Inherits DesignerTest
 
-    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "belsarix" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly designer As New frmPanelBuilder
-
-    Public Sub New()
-        strTheProjectPath = folder
-        strThe3DSym_Dir = folder & "\3DSYM"
-        strTheSIFFiles_Dir = folder & "\SIFFILES"
-        strPathINI = folder & "\BELSARIX.ini"
-        Directory.CreateDirectory(strThe3DSym_Dir)
-        Directory.CreateDirectory(strTheSIFFiles_Dir)
-        designer.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         preview?.Close()
-        designer.Close()
-        Directory.Delete(folder, True)
+        MyBase.Dispose()
     End Sub
 
     Private Function Run(ByVal name As String, ByVal ParamArray args() As Object) As Object
@@ -37,17 +23,12 @@ Public Class BELSARIXTests
 
     Private ReadOnly tag2 As FieldInfo = GetType(frmPanelBuilder).GetField("strTag2", BindingFlags.Instance Or BindingFlags.NonPublic)
 
-    ''' <summary>Raises target's event through its On method, as the user's action on it does.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal onEvent As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(onEvent, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
-
     ''' <summary>
     ''' Clicks a button of the panel types page's toolbar, or of its overflow drop-down where the
     ''' button sits there.
     ''' </summary>
     Private Sub ClickType(ByVal item As ToolStripItem)
-        Raise(item.GetCurrentParent(), "OnItemClicked", New ToolStripItemClickedEventArgs(item))
+        Dialogs.Raise(item.GetCurrentParent(), "OnItemClicked", New ToolStripItemClickedEventArgs(item))
     End Sub
 
     Private preview As Form
@@ -136,7 +117,7 @@ Public Class BELSARIXTests
 
         ' A double-click or Enter in the type list, the toolbars and the menu open the selected type.
         designer.lstTypesList.SelectedItem = "D1.pty"
-        For Each open As Action In {Sub() Raise(designer.lstTypesList, "OnDoubleClick", EventArgs.Empty), Sub() Dialogs.KeyDown(designer.lstTypesList, Keys.Enter),
+        For Each open As Action In {Sub() Dialogs.Raise(designer.lstTypesList, "OnDoubleClick", EventArgs.Empty), Sub() Dialogs.KeyDown(designer.lstTypesList, Keys.Enter),
                                     Sub() Dialogs.Click(designer.btOpen), Sub() designer.mnuOpen.PerformClick(), Sub() ClickType(designer.btnOpenPanelType)}
             Run("ClearFrame")
             designer.cboTypes.Text = ""
@@ -175,7 +156,7 @@ Public Class BELSARIXTests
                                                                End Sub)
         designer.cboTypes.Text = "E1"
         designer.txtPanelTypeDescription.Text = "first"
-        Raise(designer.txtPanelTypeDescription, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+        Dialogs.Raise(designer.txtPanelTypeDescription, "OnKeyUp", New KeyEventArgs(Keys.Enter))
         Assert.Equal(5, Directory.GetFiles(strTheSIFFiles_Dir, "*E1.sif").Length)
         Assert.True(File.Exists(strThe3DSym_Dir & "\E1.msb"))
 
@@ -189,7 +170,7 @@ Public Class BELSARIXTests
         End Using
         Assert.Equal("Panel Type Discription=second", description("E1"))
         Using saveAs("E/2")
-            Raise(designer.cboTypes, "OnKeyUp", New KeyEventArgs(Keys.Enter))
+            Dialogs.Raise(designer.cboTypes, "OnKeyUp", New KeyEventArgs(Keys.Enter))
         End Using
         Using saveAs("E2")
             ClickType(designer.btnSavePanelType)
@@ -200,7 +181,7 @@ Public Class BELSARIXTests
         Assert.Equal({"E1.pty", "E2.pty"}, designer.lstTypesList.Items.Cast(Of String))
 
         Dim key As New KeyPressEventArgs("?"c)
-        Raise(designer.cboTypes, "OnKeyPress", key)
+        Dialogs.Raise(designer.cboTypes, "OnKeyPress", key)
         Assert.True(key.Handled)
         designer.cboTypes.Text = " "
         Using New Dialogs("OK")

@@ -24,10 +24,6 @@ Public Class CatalogViewTests
         designer.Close()
     End Sub
 
-    Private Shared Sub Raise(ByVal target As Control, ByVal onEvent As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
-
     Private Shared Function Mouse(ByVal x As Integer, ByVal y As Integer) As MouseEventArgs
         Return New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
     End Function
@@ -48,7 +44,7 @@ Public Class CatalogViewTests
     ''' </summary>
     Private Sub ChooseBaseFrame(ByVal ParamArray answers() As Object)
         Using New Dialogs(answers)
-            Raise(designer.Ex_BaseFrame_5, "OnMouseDown", Mouse(5, 5))
+            Dialogs.Raise(designer.Ex_BaseFrame_5, "OnMouseDown", Mouse(5, 5))
             Dialogs.Settle()
         End Using
     End Sub
@@ -60,11 +56,11 @@ Public Class CatalogViewTests
     Private Sub PlaceTile(ByVal paletteTile As Control, ByVal ParamArray answers() As Object)
         ChooseBaseFrame("OK")
         Dialogs.Click(designer.btCatalogView)
-        Raise(paletteTile, "OnMouseDown", Mouse(5, 5))
+        Dialogs.Raise(paletteTile, "OnMouseDown", Mouse(5, 5))
         Dialogs.KeyDown(designer, Keys.ControlKey)
         Using New Dialogs(answers)
-            Raise(designer.OutsidePanel_0, "OnMouseMove", Mouse(40, 60))
-            Raise(designer.OutsidePanel_0, "OnMouseDown", Mouse(40, 60))
+            Dialogs.Raise(designer.OutsidePanel_0, "OnMouseMove", Mouse(40, 60))
+            Dialogs.Raise(designer.OutsidePanel_0, "OnMouseDown", Mouse(40, 60))
             Dialogs.Settle()
         End Using
     End Sub
@@ -93,7 +89,7 @@ Public Class CatalogViewTests
             Assert.Equal("Levelling glides", .sifData.ODs(2, 2))
             Assert.True(.Complete)
         End With
-        Raise(designer.lblFrame0OPT, "OnMouseHover", EventArgs.Empty)
+        Dialogs.Raise(designer.lblFrame0OPT, "OnMouseHover", EventArgs.Empty)
         Assert.StartsWith("Base frame, 82"" high, 42"" wide", designer.ToolTip.GetToolTip(designer.lblFrame0OPT))
         Assert.Contains("Levelling glides", designer.ToolTip.GetToolTip(designer.lblFrame0OPT))
     End Sub
@@ -109,7 +105,7 @@ Public Class CatalogViewTests
 
         Dim menu As ContextMenuStrip = CType(designer.mnuCatalogView_Panel.Owner, ContextMenuStrip)
         For Each answer As Object In {"OK", Choose("Frame Finish", "BK")}
-            Raise(designer.lblFrame0OPT, "OnMouseMove", Mouse(2, 2))
+            Dialogs.Raise(designer.lblFrame0OPT, "OnMouseMove", Mouse(2, 2))
             menu.Show(designer.pnlDesign, 10, 10)
             Using New Dialogs(answer)
                 Dialogs.Click(designer.mnuCatalogView_Panel)
@@ -131,8 +127,8 @@ Public Class CatalogViewTests
         ChooseBaseFrame("OK")
         Dialogs.Click(designer.btCatalogView)
         Using New Dialogs("OK")
-            Raise(designer.Ex_AddFrame_0, "OnMouseMove", Mouse(5, 5))
-            Raise(designer.Ex_AddFrame_0, "OnMouseDown", Mouse(5, 5))
+            Dialogs.Raise(designer.Ex_AddFrame_0, "OnMouseMove", Mouse(5, 5))
+            Dialogs.Raise(designer.Ex_AddFrame_0, "OnMouseDown", Mouse(5, 5))
             Dialogs.Settle()
         End Using
         Assert.Equal("Stack-on frame, 24"" high, 42"" wide", cPanel(1).sifData.PD)
@@ -140,7 +136,7 @@ Public Class CatalogViewTests
         Assert.True(cPanel(1).Complete)
         Assert.False(cPanel(0).Complete)
 
-        Raise(designer.lblFrame1OPT, "OnMouseMove", Mouse(2, 2))
+        Dialogs.Raise(designer.lblFrame1OPT, "OnMouseMove", Mouse(2, 2))
         designer.mnuCProperties.PerformClick()
         Using New Dialogs(Choose("Frame Finish", "WH"))
             SelectOptionsRow(designer.PanelPropertyGrid)
@@ -174,7 +170,7 @@ Public Class CatalogViewTests
         Assert.Equal("PT C1 ", tile.TileOptions)
         Assert.True(tile.Complete)
         Assert.Equal(Drawing.Color.LimeGreen, marker.BackColor)
-        Raise(marker, "OnMouseHover", EventArgs.Empty)
+        Dialogs.Raise(marker, "OnMouseHover", EventArgs.Empty)
         Assert.Contains("Paint", tile.ToolTip.GetToolTip(marker))
         Assert.StartsWith("Electrical tile", tile.ToolTip.GetToolTip(marker))
 

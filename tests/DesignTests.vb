@@ -12,24 +12,12 @@ Imports PanelLocations = DragButton.PBDragButton.PanelLocations
 ''' palette, frames and tiles of a shown designer.
 ''' </summary>
 Public Class DesignTests
-    Implements IDisposable
+    Inherits DesignerTest
 
-    Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "design" & Guid.NewGuid().ToString("N"))
-    Private ReadOnly designer As New frmPanelBuilder
     Private ReadOnly fabricColor As Color = BELSARIX.My.MySettings.Default.FabricColor
 
-    Public Sub New()
-        strTheProjectPath = folder
-        strThe3DSym_Dir = folder & "\3DSYM"
-        strTheSIFFiles_Dir = folder & "\SIFFILES"
-        Directory.CreateDirectory(strThe3DSym_Dir)
-        Directory.CreateDirectory(strTheSIFFiles_Dir)
-        designer.Show()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        designer.Close()
-        Directory.Delete(folder, True)
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         BELSARIX.My.MySettings.Default.FabricColor = fabricColor
         BELSARIX.My.MySettings.Default.Save()
     End Sub

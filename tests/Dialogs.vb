@@ -54,7 +54,7 @@ Friend Class Dialogs
         Raise(target, "OnKeyDown", New KeyEventArgs(key))
     End Sub
 
-    Public Shared Sub Raise(ByVal target As Control, ByVal onEvent As String, ByVal e As EventArgs)
+    Public Shared Sub Raise(ByVal target As Object, ByVal onEvent As String, ByVal e As EventArgs)
         target.GetType().GetMethod(onEvent, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
     End Sub
 
