@@ -47,16 +47,6 @@ Public Class BELSARIXTests
     End Sub
 
     ''' <summary>
-    ''' Gives frame or tile Index the options of a catalog out file, as the catalog reader does.
-    ''' </summary>
-    Private Sub ReadCatalog(ByVal index As Integer, ByVal isFrame As Boolean, ByVal ParamArray lines() As String)
-        Dim outFile As String = Path.Combine(folder, "out.txt")
-        File.WriteAllLines(outFile, lines)
-        File.WriteAllText(Path.Combine(folder, "opt.txt"), "")
-        mReadCatalog.ReadCatalogTempFile(index, outFile, Path.Combine(folder, "opt.txt"), isFrame)
-    End Sub
-
-    ''' <summary>
     ''' A door type with a stack-on, its frames' options from the catalog, and a fabric tile outside
     ''' and a steel tile inside, saved by the Save job as type name.
     ''' </summary>

@@ -1,5 +1,4 @@
 Option Explicit On
-Imports System.Reflection
 Imports System.Windows.Forms
 Imports BELSARIX
 Imports BELSARIX.mDeclare
@@ -9,24 +8,17 @@ Imports BELSARIX.mDeclare
 ''' MTX catalog: the toolbar toggle, the context menus and the Options rows of the property grids.
 ''' </summary>
 Public Class CatalogViewTests
-    Implements IDisposable
-
-    Private ReadOnly designer As New frmPanelBuilder
+    Inherits DesignerTest
 
     Public Sub New()
         CatalogCode = "MTX"
-        designer.Show()
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         boolCatalogView = False
         CatalogCode = "MTX"
-        designer.Close()
+        MyBase.Dispose()
     End Sub
-
-    Private Shared Function Mouse(ByVal x As Integer, ByVal y As Integer) As MouseEventArgs
-        Return New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)
-    End Function
 
     ''' <summary>
     ''' Chooses a group's option in the catalog reader's window by its code, and presses OK.
@@ -40,47 +32,23 @@ Public Class CatalogViewTests
     End Function
 
     ''' <summary>
-    ''' Clicks the 82" base frame of the palette; the panel options dialog is answered by answers(0).
-    ''' </summary>
-    Private Sub ChooseBaseFrame(ByVal ParamArray answers() As Object)
-        Using New Dialogs(answers)
-            Dialogs.Raise(designer.Ex_BaseFrame_5, "OnMouseDown", Mouse(5, 5))
-            Dialogs.Settle()
-        End Using
-    End Sub
-
-    ''' <summary>
     ''' Chooses the base frame, turns Catalog View on with the toolbar and Ctrl-inserts a copy of the
     ''' palette tile on the outside; the catalog reader's windows are answered by answers.
     ''' </summary>
-    Private Sub PlaceTile(ByVal paletteTile As Control, ByVal ParamArray answers() As Object)
-        ChooseBaseFrame("OK")
+    Private Sub PlaceTile(ByVal paletteTile As Label, ByVal ParamArray answers() As Object)
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         Dialogs.Click(designer.btCatalogView)
-        Dialogs.Raise(paletteTile, "OnMouseDown", Mouse(5, 5))
-        Dialogs.KeyDown(designer, Keys.ControlKey)
         Using New Dialogs(answers)
-            Dialogs.Raise(designer.OutsidePanel_0, "OnMouseMove", Mouse(40, 60))
-            Dialogs.Raise(designer.OutsidePanel_0, "OnMouseDown", Mouse(40, 60))
+            Insert(paletteTile, designer.OutsidePanel_0, 3)
             Dialogs.Settle()
         End Using
-    End Sub
-
-    ''' <summary>
-    ''' Selects the Options row of a property grid, as a click on it does.
-    ''' </summary>
-    Private Shared Sub SelectOptionsRow(ByVal grid As PropertyGrid)
-        Dim root As GridItem = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing
-            root = root.Parent
-        Loop
-        root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).First(Function(i) i.Label = "Options").Select()
     End Sub
 
     <Fact>
     Public Sub TheBaseFrameGetsItsDescriptionOptionsAndMarkFromTheCatalog()
         Dialogs.Click(designer.btCatalogView)
         Assert.True(designer.btCatalogView.Checked)
-        ChooseBaseFrame("OK", "OK")
+        ChooseBase(designer.Ex_BaseFrame_5, "OK", "OK")
 
         With cPanel(0)
             Assert.Equal("P-MLFR82xx", .PartNumber)
@@ -100,12 +68,12 @@ Public Class CatalogViewTests
     ''' </summary>
     <Fact>
     Public Sub TheFramesContextMenuEditsItsOptions()
-        ChooseBaseFrame("OK")
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         Assert.False(cPanel(0).Complete)
 
         Dim menu As ContextMenuStrip = CType(designer.mnuCatalogView_Panel.Owner, ContextMenuStrip)
         For Each answer As Object In {"OK", Choose("Frame Finish", "BK")}
-            Dialogs.Raise(designer.lblFrame0OPT, "OnMouseMove", Mouse(2, 2))
+            Mouse(designer.lblFrame0OPT, "OnMouseMove", 2, 2)
             menu.Show(designer.pnlDesign, 10, 10)
             Using New Dialogs(answer)
                 Dialogs.Click(designer.mnuCatalogView_Panel)
@@ -124,11 +92,10 @@ Public Class CatalogViewTests
     ''' </summary>
     <Fact>
     Public Sub AStackOnGetsItsOptionsFromTheCatalog()
-        ChooseBaseFrame("OK")
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         Dialogs.Click(designer.btCatalogView)
         Using New Dialogs("OK")
-            Dialogs.Raise(designer.Ex_AddFrame_0, "OnMouseMove", Mouse(5, 5))
-            Dialogs.Raise(designer.Ex_AddFrame_0, "OnMouseDown", Mouse(5, 5))
+            AddStackOn(designer.Ex_AddFrame_0)
             Dialogs.Settle()
         End Using
         Assert.Equal("Stack-on frame, 24"" high, 42"" wide", cPanel(1).sifData.PD)
@@ -136,10 +103,10 @@ Public Class CatalogViewTests
         Assert.True(cPanel(1).Complete)
         Assert.False(cPanel(0).Complete)
 
-        Dialogs.Raise(designer.lblFrame1OPT, "OnMouseMove", Mouse(2, 2))
+        Mouse(designer.lblFrame1OPT, "OnMouseMove", 2, 2)
         designer.mnuCProperties.PerformClick()
         Using New Dialogs(Choose("Frame Finish", "WH"))
-            SelectOptionsRow(designer.PanelPropertyGrid)
+            Edit(designer.PanelPropertyGrid, "Options")
             Dialogs.Settle()
         End Using
         Assert.Equal("WH LG ", cPanel(1).FrameOptions)
@@ -164,7 +131,7 @@ Public Class CatalogViewTests
 
         designer.mnuTileProperties.PerformClick()
         Using New Dialogs(Choose("Surface", "PT"))
-            SelectOptionsRow(designer.ElementPropertyGrid)
+            Edit(designer.ElementPropertyGrid, "Options")
             Dialogs.Settle()
         End Using
         Assert.Equal("PT C1 ", tile.TileOptions)
@@ -207,7 +174,7 @@ Public Class CatalogViewTests
         Assert.False(cTile(0).Placed)
         Assert.False(cTile(0).Visible)
 
-        ChooseBaseFrame("OK")
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         Assert.False(cPanel(0).Complete)
         Assert.Equal("?? ", cPanel(0).FrameOptions)
     End Sub

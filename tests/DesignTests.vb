@@ -22,41 +22,6 @@ Public Class DesignTests
         BELSARIX.My.MySettings.Default.Save()
     End Sub
 
-    Private Shared Sub Mouse(ByVal target As Control, ByVal onEvent As String, Optional ByVal x As Integer = 5, Optional ByVal y As Integer = 5, Optional ByVal button As MouseButtons = MouseButtons.Left)
-        Dialogs.Raise(target, onEvent, New MouseEventArgs(button, 1, x, y, 0))
-    End Sub
-
-    ''' <summary>Clicks a base frame of the palette and takes the options dialog as it comes.</summary>
-    Private Sub ChooseBase(ByVal frame As PictureBox)
-        Using New Dialogs("OK")
-            Mouse(frame, "OnMouseDown")
-        End Using
-    End Sub
-
-    Private Sub AddStackOn(ByVal frame As PictureBox)
-        Mouse(frame, "OnMouseMove")
-        Mouse(frame, "OnMouseDown")
-    End Sub
-
-    ''' <summary>
-    ''' Holds Ctrl and clicks frame where the captured tile's top falls on level; returns the tile
-    ''' placed, or Nothing.
-    ''' </summary>
-    Private Function CtrlClick(ByVal frame As Panel, ByVal level As Integer) As PRIDALINPad
-        Dim before As PRIDALINPad() = cTile.Where(Function(t) t.Visible).ToArray()
-        Dim y As Integer = designer.OutsidePanel_Lag.Top - 20 * level - frame.Top + 24
-        Dialogs.KeyDown(designer, Keys.ControlKey)
-        Mouse(frame, "OnMouseMove", 30, y)
-        Mouse(frame, "OnMouseDown", 30, y)
-        Dialogs.Raise(designer, "OnKeyUp", New KeyEventArgs(Keys.ControlKey))
-        Return cTile.Except(before).FirstOrDefault(Function(t) t.Visible)
-    End Function
-
-    Private Function Insert(ByVal palette As Label, ByVal frame As Panel, ByVal level As Integer) As PRIDALINPad
-        Mouse(palette, "OnMouseDown")
-        Return CtrlClick(frame, level)
-    End Function
-
     ''' <summary>Presses the tile at a corner, moves the mouse by dx, dy and lets go.</summary>
     Private Shared Sub Drag(ByVal tile As PRIDALINPad, ByVal dx As Integer, ByVal dy As Integer)
         Mouse(tile, "OnMouseDown")
@@ -82,56 +47,29 @@ Public Class DesignTests
     End Sub
 
     ''' <summary>
-    ''' Clicks the row name of grid, from its category row, and types value in it when one is given.
-    ''' </summary>
-    Private Shared Sub Edit(ByVal grid As PropertyGrid, ByVal name As String, Optional ByVal value As Object = Nothing)
-        Dim root As GridItem = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing
-            root = root.Parent
-        Loop
-        Dim row As GridItem = root.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).Single(Function(r) r.Label = name)
-        Dim old As Object = row.Value
-        row.Parent.Select()
-        row.Select()
-        If value Is Nothing Then Exit Sub
-        row.PropertyDescriptor.SetValue(grid.SelectedObject, value)
-        GetType(PropertyGrid).GetMethod("OnPropertyValueChanged", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New PropertyValueChangedEventArgs(row, old)})
-    End Sub
-
-    Private Sub ReadCatalog(ByVal index As Integer, ByVal isFrame As Boolean, ByVal ParamArray lines() As String)
-        File.WriteAllLines(folder & "\out.txt", lines)
-        File.WriteAllText(folder & "\opt.txt", "")
-        mReadCatalog.ReadCatalogTempFile(index, folder & "\out.txt", folder & "\opt.txt", isFrame)
-    End Sub
-
-    ''' <summary>
     ''' A base frame from the palette clears the panel, opens the options dialog and stands at its
     ''' height with the part number of the options chosen; a door shows its swing. Cancelled, the
     ''' frame keeps the options it had; the palette's options button changes them.
     ''' </summary>
     <Fact>
     Public Sub ABaseFrameFromThePaletteTakesItsOptions()
-        ChooseBase(designer.Ex_BaseFrame_2)
+        ChooseBase(designer.Ex_BaseFrame_2, "OK")
         Assert.Equal({"50", "P-MLFR50xx", "50"}, {cPanel(0).HeightSTR, designer.lblFrame0PN.Text, designer.lblTotalHeight.Text})
         Assert.True(designer.OutsidePanel_0.Visible And designer.InsidePanel_0.Visible)
         Assert.False(cPanel(0).Complete)
 
-        Using New Dialogs(Sub(f As frmPanelOptions)
-                              f.Radius_TopCap.Checked = True
-                              f.Door_RightSwing.Checked = True
-                              f.Door_Knob.Checked = True
-                              Dialogs.Press(f, "OK")
-                          End Sub)
-            Mouse(designer.Ex_BaseFrame_6, "OnMouseDown")
-        End Using
+        ChooseBase(designer.Ex_BaseFrame_6, Sub(f As frmPanelOptions)
+                                                f.Radius_TopCap.Checked = True
+                                                f.Door_RightSwing.Checked = True
+                                                f.Door_Knob.Checked = True
+                                                Dialogs.Press(f, "OK")
+                                            End Sub)
         Assert.Equal(cPRIDALINPanel.PanelTypes.PT_Door, cPanel(0).Type)
         Assert.Equal({"R", "True", "True", "82"}, {cPanel(0).TopCap, cPanel(0).DoorSwingRight.ToString, cPanel(0).DoorKnob.ToString, designer.lblTotalHeight.Text})
         Assert.True(designer.picDoorO.Visible)
         Assert.Equal("Right Swing", designer.lblDoorSwingIndicator.Text)
 
-        Using New Dialogs("Cancel")
-            Mouse(designer.Ex_BaseFrame_0, "OnMouseDown")
-        End Using
+        ChooseBase(designer.Ex_BaseFrame_0, "Cancel")
         Assert.Equal({"P-M2FR34xx", "34"}, {designer.lblFrame0PN.Text, designer.lblTotalHeight.Text})
         Assert.False(designer.picDoorO.Visible)
         typeChanged = False
@@ -154,7 +92,7 @@ Public Class DesignTests
         AddStackOn(designer.Ex_AddFrame_0)
         Assert.Equal(0, cPanel(0).StackOnCount)
 
-        ChooseBase(designer.Ex_BaseFrame_5)
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         AddStackOn(designer.Ex_AddFrame_0)
         AddStackOn(designer.Ex_AddFrame_1)
         AddStackOn(designer.Ex_AddFrame_2)
@@ -174,7 +112,7 @@ Public Class DesignTests
     ''' </summary>
     <Fact>
     Public Sub ATileOfEachKindIsPlacedOnEitherSideAtItsLevel()
-        ChooseBase(designer.Ex_BaseFrame_5)
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         For Each palette As Label In {designer.Tackable2, designer.Quad_Fabric_1, designer.Dual_Steel_1, designer.Laminate_0, designer.Ex_Veneer_0, designer.Steel_0,
                                       designer.Perforated_0, designer.Embossed_0, designer.Utility_1, designer.WhiteBoard_2, designer.Off_Modular_MID_1, designer.Off_Modular_Top1}
             For Each frame As Panel In {designer.OutsidePanel_0, designer.InsidePanel_0}
@@ -205,7 +143,7 @@ Public Class DesignTests
     ''' </summary>
     <Fact>
     Public Sub APlacedTileIsMovedOrGoesBack()
-        ChooseBase(designer.Ex_BaseFrame_5)
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         Dim tile As PRIDALINPad = Insert(designer.Tackable2, designer.OutsidePanel_0, 2)
         typeChanged = False
 
@@ -228,7 +166,7 @@ Public Class DesignTests
     ''' </summary>
     <Fact>
     Public Sub TheTileMenuDeletesInsertsAndColours()
-        ChooseBase(designer.Ex_BaseFrame_5)
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         Dim tile As PRIDALINPad = Insert(designer.Tackable2, designer.OutsidePanel_0, 2)
         Dim glass As PRIDALINPad = Insert(designer.Glass_Frame0, designer.OutsidePanel_0, 5)
 
@@ -263,7 +201,7 @@ Public Class DesignTests
     ''' </summary>
     <Fact>
     Public Sub TheFrameMenusRemoveMatchAndClear()
-        ChooseBase(designer.Ex_BaseFrame_3)
+        ChooseBase(designer.Ex_BaseFrame_3, "OK")
         AddStackOn(designer.Ex_AddFrame_0)
         AddStackOn(designer.Ex_AddFrame_2)
         Dim high As PRIDALINPad = Insert(designer.Tackable1, designer.OutsidePanel_2, 11)
@@ -295,7 +233,7 @@ Public Class DesignTests
     ''' </summary>
     <Fact>
     Public Sub ThePropertyGridsShowAndEditTheSelectedElement()
-        ChooseBase(designer.Ex_BaseFrame_5)
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         AddStackOn(designer.Ex_AddFrame_0)
         Mouse(designer.lblFrame1PN, "OnMouseMove")
         designer.mnuCProperties.PerformClick()
@@ -324,7 +262,7 @@ Public Class DesignTests
     ''' </summary>
     <Fact>
     Public Sub TheSifOptionsChooseWhatTheTagsCarry()
-        ChooseBase(designer.Ex_BaseFrame_5)
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         Insert(designer.Tackable2, designer.InsidePanel_0, 3)
         designer.cboTypes.Text = "S1"
         Using New Dialogs(Sub(f As Form)
@@ -352,7 +290,7 @@ Public Class DesignTests
     ''' </summary>
     <Fact>
     Public Sub OptionTipsAndMarksShowTheOptions()
-        ChooseBase(designer.Ex_BaseFrame_5)
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
         Dim tile As PRIDALINPad = Insert(designer.Tackable2, designer.OutsidePanel_0, 2)
         Dim marker As PictureBox = tile.Controls.OfType(Of PictureBox).Single()
         Assert.NotNull(designer.lblFrame0OPT.Image)
