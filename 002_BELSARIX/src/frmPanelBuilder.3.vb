@@ -152,18 +152,10 @@ Partial Public Class frmPanelBuilder
         For i = 0 To 31
             If cTile(i).Placed And cTile(i).Top < OutsidePanel(n - 1).Top + panelTop Then ClearTile(i)
         Next
-        cPanel(n).Type = cPRIDALINPanel.PanelTypes.PT_None
-        cPanel(n).Height = cPRIDALINPanel.PanelHeights.PH_0
-        cPanel(n).Visible = False
-        OutsidePanel(n).Visible = False
-        InsidePanel(n).Visible = False
-        pnlPartnumber(n).Visible = False
-        lblFramePN(n).Text = ""
-        lblFrameOPT(n).Image = Nothing
+        ClearPanelFrame(n)
         cPanel(0).StackOnCount = n - 1
         lblStackOn.Text = "(" & cPanel(0).StackOnCount & ")"
-        lblStackHeight.Text = Find_TotalHeight_StackOnsSTR()
-        lblTotalHeight.Text = CStr(CInt(lblBaseHeight.Text) + CInt(lblStackHeight.Text))
+        ShowHeights()
         typeChanged = True
     End Sub
 

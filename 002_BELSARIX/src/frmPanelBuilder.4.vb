@@ -631,24 +631,7 @@ Partial Public Class frmPanelBuilder
             ClearTile(i)
         Next
         For i = 0 To 2
-            With cPanel(i)
-                .Type = cPRIDALINPanel.PanelTypes.PT_None
-                .Height = cPRIDALINPanel.PanelHeights.PH_0
-                .Visible = False
-                .PartNumber = ""
-                .Complete = False
-                .FrameON_Counter = 0
-                .GTable_Counter = 0
-                .FrameON_Level = Nothing
-                .FrameOptions = ""
-                .FrameOptionDescriptions = ""
-                .sifData = Nothing
-            End With
-            OutsidePanel(i).Visible = False
-            InsidePanel(i).Visible = False
-            pnlPartnumber(i).Visible = False
-            lblFramePN(i).Text = ""
-            lblFrameOPT(i).Image = Nothing
+            ClearPanelFrame(i)
         Next
         For i = 0 To Ex_BaseFrame.Length - 1
             Ex_BaseFrame(i).Image = imgBaseFrame(i)
@@ -667,6 +650,30 @@ Partial Public Class frmPanelBuilder
         lblDoorSwingIndicator.Visible = False
         newType = False
         typeChanged = False
+    End Sub
+
+    ''' <summary>
+    ''' Takes frame Index off both sides, with its part number and options.
+    ''' </summary>
+    Private Sub ClearPanelFrame(ByVal Index As Integer)
+        With cPanel(Index)
+            .Type = cPRIDALINPanel.PanelTypes.PT_None
+            .Height = cPRIDALINPanel.PanelHeights.PH_0
+            .Visible = False
+            .PartNumber = ""
+            .Complete = False
+            .FrameON_Counter = 0
+            .GTable_Counter = 0
+            .FrameON_Level = Nothing
+            .FrameOptions = ""
+            .FrameOptionDescriptions = ""
+            .sifData = Nothing
+        End With
+        OutsidePanel(Index).Visible = False
+        InsidePanel(Index).Visible = False
+        pnlPartnumber(Index).Visible = False
+        lblFramePN(Index).Text = ""
+        lblFrameOPT(Index).Image = Nothing
     End Sub
 
     ''' <summary>
@@ -727,6 +734,13 @@ Partial Public Class frmPanelBuilder
                 lblDoorSwingIndicator.Text = "Left Swing"
             End If
         End If
+        ShowHeights()
+    End Sub
+
+    ''' <summary>
+    ''' The height labels: the base, the stack-ons together, and their total.
+    ''' </summary>
+    Private Sub ShowHeights()
         lblBaseHeight.Text = cPanel(0).HeightSTR
         lblStackHeight.Text = Find_TotalHeight_StackOnsSTR()
         lblTotalHeight.Text = CStr(CInt(lblBaseHeight.Text) + CInt(lblStackHeight.Text))
