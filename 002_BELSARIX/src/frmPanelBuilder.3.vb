@@ -175,14 +175,7 @@ Partial Public Class frmPanelBuilder
             If cTile(i).Placed And cTile(i).PanelLocation = DragButton.PBDragButton.PanelLocations.Inside_Panel Then
                 n = AvailableTile()
                 If n = 100 Then Exit For
-                cTile(n).Type = cTile(i).Type
-                cTile(n).ButtonColor = cTile(i).ButtonColor
-                cTile(n).Picture = cTile(i).Picture
-                cTile(n).TileHeight = cTile(i).TileHeight
-                cTile(n).Index = n
-                cTile(n).Level = cTile(i).Level
-                SnapTileIntoPlace(n, DragButton.PBDragButton.PanelLocations.plOutside)
-                cTile(n).Visible = cTile(n).Placed
+                CopyTile(i, n, cTile(i).Level, PanelLocations.plOutside)
             End If
         Next
     End Sub

@@ -178,7 +178,6 @@ Partial Public Class frmPanelBuilder
     ''' the last mouse move.
     ''' </summary>
     Private Sub InsertTile(ByVal TheLocation As PanelLocations)
-        Dim newPad As PRIDALINPad
         Dim Ctrt As Short
 
         If Captured = False Then Exit Sub
@@ -191,21 +190,7 @@ Partial Public Class frmPanelBuilder
             Exit Sub
         End If
 
-        newPad = cTile(Ctrt)
-        newPad.Enabled = True
-        newPad.Type = cTile(Captured_index).Type
-        newPad.Picture = cTile(Captured_index).Picture
-        newPad.ButtonColor = cTile(Captured_index).ButtonColor
-        newPad.ACADColor = cTile(Captured_index).ACADColor
-        newPad.StackOnLevel = cTile(Captured_index).StackOnLevel
-        newPad.Height = cTile(Captured_index).Height
-        newPad.TileHeight = cTile(Captured_index).TileHeight
-        newPad.Index = Ctrt
-        newPad.Level = Insert_Level
-        newPad.PanelLocation = TheLocation
-        ' Snapping happens before the tile is made visible.
-        SnapTileIntoPlace(Ctrt, TheLocation)
-        newPad.Visible = newPad.Placed
+        CopyTile(Captured_index, Ctrt, Insert_Level, TheLocation)
         If CheckIfTileOnOppositeSide(Ctrt) Then
             ClearTile(Ctrt)
             Status_Text_Icon("Glass and open tiles go outside, across from no other tile.", My.Resources.Button_Red)
@@ -213,8 +198,29 @@ Partial Public Class frmPanelBuilder
             PlaceGlassOpenBack(Ctrt)
         End If
 
-        newPad = Nothing
+    End Sub
 
+    ''' <summary>
+    ''' Gives the free tile Index the look and size of tile Source and snaps it in at Level on
+    ''' TheLocation.
+    ''' </summary>
+    Private Sub CopyTile(ByVal Source As Integer, ByVal Index As Short, ByVal Level As Integer, ByVal TheLocation As PanelLocations)
+        Dim newPad As PRIDALINPad = cTile(Index)
+
+        newPad.Enabled = True
+        newPad.Type = cTile(Source).Type
+        newPad.Picture = cTile(Source).Picture
+        newPad.ButtonColor = cTile(Source).ButtonColor
+        newPad.ACADColor = cTile(Source).ACADColor
+        newPad.StackOnLevel = cTile(Source).StackOnLevel
+        newPad.Height = cTile(Source).Height
+        newPad.TileHeight = cTile(Source).TileHeight
+        newPad.Index = Index
+        newPad.Level = Level
+        newPad.PanelLocation = TheLocation
+        ' Snapping happens before the tile is made visible.
+        SnapTileIntoPlace(Index, TheLocation)
+        newPad.Visible = newPad.Placed
     End Sub
 
 #Region "Outside panel related"
