@@ -293,21 +293,22 @@ Public Class BELSARIXTests
     End Sub
 
     <Fact>
-    Public Sub ADoorIsMadeFrom36InchesAndAStandardFrameInEveryWidth()
+    Public Sub ADoorAndAStandardFrameAreMadeInEveryWidth()
         SaveDoorType("D1")
-        Assert.Equal({"36D1.sif", "42D1.sif", "48D1.sif"}, Directory.GetFiles(strTheSIFFiles_Dir).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
+        Assert.Equal({"24D1.sif", "30D1.sif", "36D1.sif", "42D1.sif", "48D1.sif"}, Directory.GetFiles(strTheSIFFiles_Dir).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
         Dim msb As String() = File.ReadAllLines(strThe3DSym_Dir & "\D1.msb")
-        Assert.Contains("NumSym=6", msb)
-        Assert.Equal({"PW=36", "PW=36", "PW=42", "PW=42", "PW=48", "PW=48"}, msb.Where(Function(l) l.StartsWith("PW=")))
+        Assert.Contains("NumSym=10", msb)
+        Assert.Equal({"PW=24", "PW=24", "PW=30", "PW=30", "PW=36", "PW=36", "PW=42", "PW=42", "PW=48", "PW=48"}, msb.Where(Function(l) l.StartsWith("PW=")))
         Assert.Equal("-36__DRR_2", Run("Symbol2DName", 36, True))
+        Assert.Contains("SN=-24_82_DRR_3", msb)
         Assert.Contains("SN=-42__EQI_2", msb)
         Assert.Contains("SN=-48_82_DRR_3", msb)
         Assert.Contains("SN=-48_24_BT_3", msb)
         Assert.Contains("SN=-36_08_EQ_3", msb)
-        Assert.Contains("SN=-36_16_TK_3", msb)
+        Assert.Contains("SN=-30_16_TK_3", msb)
         Assert.Contains("IP=18,1.6563,24", msb)
         ' Each symbol holds as many components as its NumComp says.
-        For n As Integer = 1 To 6
+        For n As Integer = 1 To 10
             Dim section As String = "[Comp_" & n & "_"
             Assert.Equal("NumComp=" & msb.Count(Function(l) l.StartsWith(section)), msb(Array.IndexOf(msb, "[Sym_" & n & "]") + 1))
         Next
@@ -397,9 +398,14 @@ Public Class BELSARIXTests
         designer.btPN.PerformClick()
         Assert.True(designer.lblFrame0PN.Visible)
         Assert.True(designer.mnuPN.Checked)
-        Using New Dialogs("OK")
+        Dim about As String = Nothing
+        Using New Dialogs(Sub(f)
+                              about = f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
+                              Dialogs.Press(f, "OK")
+                          End Sub)
             Dialogs.Click(designer.btHelp)
             Dialogs.Settle()
         End Using
+        Assert.StartsWith("About: ProjectPanel for PRIDALIN Matrix" & vbCrLf & "Version ", about)
     End Sub
 End Class

@@ -132,11 +132,18 @@ Public Class PBPrintTests
         Assert.Equal("Project Panel", shown.Document.DocumentName)
     End Sub
 
+    ''' <summary>
+    ''' Print, also after a Print Preview, writes a page for each type, drawn as a picture of the
+    ''' page, as the preview shows it (the printer's own text would land elsewhere).
+    ''' </summary>
     <Fact>
     Public Sub PrintWritesEveryTypeToThePrinter()
         Dim printed As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim before As Integer = If(Directory.Exists(printed), Directory.GetFiles(printed).Length, 0)
         OpenPreview()
+        Using New Dialogs("OK", "Yes", Sub(f) f.Close())
+            Dialogs.Click(Item("Printpreview"))
+        End Using
         Using New Dialogs("OK", "No")
             Dialogs.Click(Item("Print"))
         End Using
@@ -144,8 +151,10 @@ Public Class PBPrintTests
         Do While Now < until AndAlso (Not Directory.Exists(printed) OrElse Directory.GetFiles(printed).Length = before)
             Dialogs.Settle(500)
         Loop
+        Assert.Equal(before + 1, Directory.GetFiles(printed).Length)
         Dim pdf As String = Directory.GetFiles(printed).OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
         Assert.Equal(2, Matches(pdf, "/Type\s*/Page(?!s)"))
+        Assert.Equal(0, Matches(pdf, "/Font"))
     End Sub
     <Fact>
     Public Sub PageSetupTakesTheChosenPage()
@@ -156,6 +165,8 @@ Public Class PBPrintTests
                           End Sub)
             Item("mnuPageSetup").PerformClick()
         End Using
+        Dim document As Printing.PrintDocument = preview.GetType().GetProperty("myPrintDocument", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(preview)
+        Assert.True(document.DefaultPageSettings.Landscape)
     End Sub
 
     <Fact>
@@ -235,7 +246,7 @@ Public Class PBPrintTests
         OpenPreview()
         Export("ExcelApp", "New Workbook")
         Assert.Equal({"A1"}, Pasted("Book1.xls"))
-        Export("ExcelApp", "Exist Workbook", folder & "\Book1.xls")
+        Export("ExcelApp", "Exist Workbook", folder & "/Book1.xls")
         Assert.Equal({"A1", "A1"}, Pasted("Book1.xls"))
     End Sub
 
@@ -244,7 +255,7 @@ Public Class PBPrintTests
         OpenPreview()
         Export("WordApp", "New Document")
         Assert.Equal({"end"}, Pasted("Document1.doc"))
-        Export("WordApp", "Exist Document", folder & "\Document1.doc")
+        Export("WordApp", "Exist Document", folder & "/Document1.doc")
         Assert.Equal({"end", "end"}, Pasted("Document1.doc"))
     End Sub
 

@@ -92,10 +92,10 @@ Public Class frmExportToExcel
             .InitialDirectory = strTheProjectPath
             .DefaultExt = ".xls"
             If openFileDialog1.ShowDialog() = DialogResult.OK Then
-                ' InStrRev is 1-based and Substring is 0-based. For "C:\a\b.xls", index is 5, the
-                ' file name is "b.xls", and FilePath keeps the trailing slash as "C:\a\". Save
-                ' relies on that slash.
-                index = InStrRev(openFileDialog1.FileName, "\")
+                ' index counts the characters up to the last "\" or "/" (the dialog may give either).
+                ' For "C:\a\b.xls", index is 5, the file name is "b.xls", and FilePath keeps the
+                ' trailing slash as "C:\a\". Save relies on that slash.
+                index = openFileDialog1.FileName.LastIndexOfAny({"\"c, "/"c}) + 1
                 fileName = openFileDialog1.FileName.Substring(index)
                 FilePath = New String(openFileDialog1.FileName.ToCharArray(0, index))
                 ' Picking the workbook already shown returns False, so it is not opened a second

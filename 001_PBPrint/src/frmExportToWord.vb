@@ -38,9 +38,10 @@ Public Class frmExportToWord
             .InitialDirectory = strTheProjectPath
             .DefaultExt = ".doc"
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' InStrRev is 1-based, so for "C:\a\b.doc" pos is 5, giving the name "b.doc" and
-                ' the folder "C:\a\" with its trailing slash, which SaveDoc joins with DocName.
-                pos = InStrRev(.FileName, "\")
+                ' pos counts the characters up to the last "\" or "/" (the dialog may give either),
+                ' so for "C:\a\b.doc" pos is 5, giving the name "b.doc" and the folder "C:\a\" with
+                ' its trailing slash, which SaveDoc joins with DocName.
+                pos = .FileName.LastIndexOfAny({"\"c, "/"c}) + 1
                 strFileName = .FileName.Substring(pos)
                 FilePath = New String(.FileName.ToCharArray(0, pos))
                 ' Choosing the document already shown does nothing and does not reopen it.

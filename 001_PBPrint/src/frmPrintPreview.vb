@@ -207,6 +207,7 @@ Public Class frmPrintPreview
     Private Sub DoPrintPreview()
         If Wait Then Return
         If Not SetupThePrinting() Then Return 'Return if setup is canceled
+        Dim controller As PrintController = myPrintDocument.PrintController
         Dim myPrintPreview As New PrintPreviewDialog
         With myPrintPreview
             .Document = myPrintDocument
@@ -221,6 +222,8 @@ Public Class frmPrintPreview
             .Text = "Print Preview"
             .ShowDialog()
         End With
+        ' Mono's preview leaves its own print controller on the document; Print needs the one it had.
+        myPrintDocument.PrintController = controller
     End Sub
 
     ''' <summary>
@@ -320,29 +323,36 @@ Public Class frmPrintPreview
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub MyPrint_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles myPrintDocument.PrintPage
+        ' Mono's printer graphics place text in another unit than shapes and pictures. So the page
+        ' is drawn in hundredths of an inch on a bitmap at the printer's resolution, and the bitmap
+        ' is drawn over the page when this call ends.
+        Dim page As New Bitmap(CInt(e.PageBounds.Width * e.Graphics.DpiX / 100), CInt(e.PageBounds.Height * e.Graphics.DpiY / 100))
+        page.SetResolution(100, 100)
+        Dim g As Graphics = Graphics.FromImage(page)
+        g.ScaleTransform(e.Graphics.DpiX / 100, e.Graphics.DpiY / 100)
         Try
             ' Each PrintPage call draws one physical page, then sets HasMorePages and exits.
             ' Next_Type and more carry the position into the next call.
             For i As Integer = Next_Type To mPublic.TypeIndex - 1
                 With MyPrint
-                    .Calculate(e.Graphics)
-                    .DrawPageNumber(e.Graphics)
+                    .Calculate(g)
+                    .DrawPageNumber(g)
                     ' The legends, panel drawing and notes are drawn only on a type's first page.
                     ' Continuation pages carry the page number and the rest of the grid.
                     If more = False Then
                         If boolShowSurfaceColor Then
-                            .DrawSurfaceImage(e.Graphics, boolShowSurfaceColor)
+                            .DrawSurfaceImage(g, boolShowSurfaceColor)
                         End If
                         If booShowFabricColorLegend Then
-                            .DrawFabricLedgend(e.Graphics, booShowFabricColorLegend)
+                            .DrawFabricLedgend(g, booShowFabricColorLegend)
                         End If
-                        .DrawPanelType(e.Graphics, i, boolShowPageNum)
-                        .DrawNotes(e.Graphics, boolShowNote, i)
+                        .DrawPanelType(g, i, boolShowPageNum)
+                        .DrawNotes(g, boolShowNote, i)
                     End If
 
                     ' Rows come from OptionGridRows, which PaintAllPages fills when the form is
                     ' shown. Printing before that has no row counts to draw.
-                    more = .DrawDataGridView(e.Graphics, i, 5, mPublic.OptionGridRows(i))
+                    more = .DrawDataGridView(g, i, 5, mPublic.OptionGridRows(i))
                     If more = True Then
                         e.HasMorePages = True
                         Exit Sub
@@ -364,6 +374,10 @@ Public Class frmPrintPreview
             Next_Type = 0
         Catch ex As Exception
             MessageBox.Show(ex.Message & vbCr & ex.ToString, "Print error")
+        Finally
+            g.Dispose()
+            e.Graphics.DrawImage(page, e.PageBounds)
+            page.Dispose()
         End Try
     End Sub
 

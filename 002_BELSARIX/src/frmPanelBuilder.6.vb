@@ -173,13 +173,11 @@ Partial Public Class frmPanelBuilder
     End Sub
 
     ''' <summary>
-    ''' The widths the type is made in: 24 to 48 in steps of 6, where a door frame needs 36 or more.
+    ''' The widths the type is made in: 24 to 48 in steps of 6, for every frame.
     ''' </summary>
     Private Function WidthOK(ByVal TheWidth As Integer) As Boolean
         Select Case TheWidth
-            Case cPRIDALINPanel.PanelWidths.PW_24, cPRIDALINPanel.PanelWidths.PW_30
-                Return cPanel(0).Type <> cPRIDALINPanel.PanelTypes.PT_Door
-            Case cPRIDALINPanel.PanelWidths.PW_36, cPRIDALINPanel.PanelWidths.PW_42, cPRIDALINPanel.PanelWidths.PW_48
+            Case cPRIDALINPanel.PanelWidths.PW_24, cPRIDALINPanel.PanelWidths.PW_30, cPRIDALINPanel.PanelWidths.PW_36, cPRIDALINPanel.PanelWidths.PW_42, cPRIDALINPanel.PanelWidths.PW_48
                 Return True
         End Select
         Return False
