@@ -9,7 +9,8 @@ Module Host
         Dim exchangeFile As String = If(args.Length > 0, args(0), Path.GetTempFileName())
         Call New PBSPC.cProjectPanel().LaunchPanelBuilder(exchangeFile, "BELSARIX")
         ' While the designer is open the project window is hidden and waits for it (PrintPreview).
-        Do While Application.OpenForms.Count > 0 OrElse PBSPC.cPanelBuilder.PrintPreview
+        ' The loop goes on while a window is shown: a print preview can leave a hidden form open.
+        Do While Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible) OrElse PBSPC.cPanelBuilder.PrintPreview
             Application.DoEvents()
             Threading.Thread.Sleep(20)
         Loop

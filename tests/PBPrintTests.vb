@@ -45,7 +45,7 @@ Public Class PBPrintTests
         Dim legend(count - 1, 1) As String
         For i As Integer = 0 To count - 1
             options(i).ItemCount = 0
-            options(i).Side = {"L"} : options(i).PN = {"PN" & i} : options(i).OC = {"OC"} : options(i).OD = {"Option"}
+            options(i).Side = {"L"} : options(i).PN = {"PN" & i} : options(i).OC = {"OC"} : options(i).OD = {String.Join(Environment.NewLine, {"Option", "Frame", "Glides", "Top cap"})}
             options(i).UL = {"1"} : options(i).IndexLevel = {1}
             legend(i, 0) = "Fabric 1,Fabric 2" : legend(i, 1) = "Fabric 1,Fabric 2"
         Next
@@ -130,6 +130,12 @@ Public Class PBPrintTests
             Dialogs.Click(Item("Printpreview"))
         End Using
         Assert.Equal("Project Panel", shown.Document.DocumentName)
+        ' The pages draw each option row in the recorded height and the grid's DefaultCellStyle font.
+        Dim heights As Integer(,) = GetType(PBPrint.cPanelTypePreview).Assembly.GetType("PBPrint.mPublic").GetField("OptionGridRowHeight").GetValue(Nothing)
+        Dim grid As DataGridView = preview.Controls.Find("grdOption", True)(0)
+        Using g As Graphics = grid.CreateGraphics()
+            Assert.True(g.MeasureString(grid(3, 0).Value, grid.DefaultCellStyle.Font).Height <= heights(0, 0))
+        End Using
     End Sub
 
     ''' <summary>
@@ -314,10 +320,12 @@ Public Class PBPrintTests
     Public Sub ClosingWithExitOrXWritesPrintClosed()
         For Each close As String In {"mnuExit", "X"}
             comm.INI_Write("Print", "PrintClosed", "False", ini)
-            OpenPreview()
+            Dim handle As IntPtr = OpenPreview().Handle
             Dialogs.Click(Item(close))
             Dialogs.Settle()
             Assert.Null(Application.OpenForms("frmPrintPreview"))
+            ' No window is left on the closed form's handle: Form.ActiveForm would fail on it.
+            Assert.Null(NativeWindow.FromHandle(handle))
             Assert.Equal("True", comm.INI_Read("Print", "PrintClosed", ini, ""))
         Next
     End Sub

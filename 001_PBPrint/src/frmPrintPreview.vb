@@ -996,6 +996,11 @@ Public Class frmPrintPreview
                 mPublic.OptionGridData(i, 5, g) = grdOption(5, g).Value
                 mPublic.OptionGridData(i, 0, g) = grdOption(0, g).Value
                 mPublic.OptionGridRowHeight(i, g) = grdOption.Rows(g).Height
+                ' Printing draws the cells in the grid's DefaultCellStyle font, not in the rows'
+                ' font that sized the row, so the recorded height also holds each cell's lines in it.
+                For c As Integer = 0 To 4
+                    mPublic.OptionGridRowHeight(i, g) = Math.Max(mPublic.OptionGridRowHeight(i, g), TextRenderer.MeasureText(CStr(grdOption(c, g).Value), grdOption.DefaultCellStyle.Font).Height)
+                Next
             Next
             mPublic.OptionGridColWidth(i, 0) = grdOption.Columns(0).Width
             mPublic.OptionGridColWidth(i, 1) = grdOption.Columns(1).Width
