@@ -13,9 +13,10 @@ Public Class cDisableCloseButton
 
     Public Sub DisableCloseButton(ByVal hWnd As IntPtr)
         AssignHandle(hWnd)
-        AddHandler CType(Control.FromHandle(hWnd), Form).FormClosing, AddressOf Form_Closing
+        Dim form As Form = CType(Control.FromHandle(hWnd), Form)
+        AddHandler form.FormClosing, AddressOf Form_Closing
         ' Let go of the handle with the form, or a closed form's handle would still find this window.
-        AddHandler Control.FromHandle(hWnd).HandleDestroyed, Sub() ReleaseHandle()
+        AddHandler form.HandleDestroyed, Sub() ReleaseHandle()
     End Sub
 
     ' The close command goes on to the form as a close message, which Form_Closing then refuses.
