@@ -37,7 +37,7 @@ Public Class PBPrintTests
     End Function
 
     ''' <summary>Opens the preview of the given types as the designer does, and waits until it is shown.</summary>
-    Private Function OpenPreview(Optional ByVal types As String() = Nothing, Optional ByVal isProjectSpc As Boolean = False) As Form
+    Private Function OpenPreview(Optional ByVal types As String() = Nothing, Optional ByVal isProjectSpc As Boolean = False, Optional ByVal colors As String = Nothing, Optional ByVal inFolder As String = Nothing) As Form
         types = If(types, {"A", "B"})
         Dim count As Integer = types.Length
         Dim options(count - 1) As cPanelBuilder.PanelOptionPreviewType
@@ -49,9 +49,9 @@ Public Class PBPrintTests
             options(i).UL = {"1"} : options(i).IndexLevel = {1}
             legend(i, 0) = "Fabric 1,Fabric 2" : legend(i, 1) = "Fabric 1,Fabric 2"
         Next
-        Dim files As String() = types.Select(Function(t) folder & "\" & t & ".pty").ToArray()
+        Dim files As String() = types.Select(Function(t) If(inFolder, folder & "\") & t & ".pty").ToArray()
         Dim pictures As Bitmap() = types.Select(Function(t, i) Picture(If(i = 0, Color.Red, Color.Blue))).ToArray()
-        Assert.True(New PBPrint.cPanelTypePreview().LoadPrintPreview(pictures, String.Join(";", types.Select(Function(t) "1|1")), String.Join(";", types.Select(Function(t) "a|b")), files, legend, 710, Picture(Color.Green), notes, 0, count, types, options, SystemIcons.Application, ini, isProjectSpc, 530, False))
+        Assert.True(New PBPrint.cPanelTypePreview().LoadPrintPreview(pictures, String.Join(";", types.Select(Function(t) "1|1")), If(colors, String.Join(";", types.Select(Function(t) "a|b"))), files, legend, 710, Picture(Color.Green), notes, 0, count, types, options, SystemIcons.Application, ini, isProjectSpc, 530, colors IsNot Nothing))
         preview = Application.OpenForms("frmPrintPreview")
         Dialogs.Settle()
         Return preview
@@ -78,11 +78,14 @@ Public Class PBPrintTests
 
     <Fact>
     Public Sub PagesMoveWithTheButtonsAndTheKeys()
-        OpenPreview()
+        OpenPreview(colors:="a|;a|b")
         Assert.Equal({"1", "A"}, {Text("lblM"), Text("lblPanelType")})
+        Assert.False(preview.Controls.Find("lblColorText_In0", True)(0).Visible)
         Using New Dialogs("OK")
             Item("NextPage").PerformClick()
             Assert.Equal({"2", "B"}, {Text("lblM"), Text("lblPanelType")})
+            ' The colour label that A leaves empty shows B's text.
+            Assert.True(preview.Controls.Find("lblColorText_In0", True)(0).Visible)
             Item("NextPage").PerformClick()
             Assert.Equal("2", Text("lblM"))
         End Using
@@ -101,7 +104,8 @@ Public Class PBPrintTests
     End Sub
     <Fact>
     Public Sub OneTypeHidesOnlyTheNavigation()
-        OpenPreview({"A"})
+        ' A type file named without its folder opens too.
+        OpenPreview({"A"}, inFolder:="")
         Assert.True(Item("PDF").Available)
         Assert.False(Item("PrePage").Available Or Item("First").Available Or Item("NextPage").Available Or Item("Last").Available)
     End Sub
@@ -208,6 +212,49 @@ Public Class PBPrintTests
         For Each type As String In {"A", "B"}
             Assert.Equal(1, Matches(folder & "\" & type & ".pdf", "/Subtype\s*/Image"))
         Next
+        ' A PDF that can't be written is reported.
+        File.Delete(folder & "/A.pdf")
+        Directory.CreateDirectory(folder & "/A.pdf")
+        Using New Dialogs(Sub(f)
+                              Assert.Equal("PDF Error", f.Text)
+                              Dialogs.Press(f, "OK")
+                          End Sub)
+            Dialogs.Click(Item("PDF"))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The printed grid is split into column ranges that each fit between the margins, past a
+    ''' hidden column and an empty database cell; without page numbers too, the pages end; centred,
+    ''' a range sits halfway between the margins.
+    ''' </summary>
+    <Fact>
+    Public Sub PrintedGridIsSplitIntoRangesCentredBetweenTheMargins()
+        OpenPreview()
+        Dim grid As New DataGridView With {.ColumnCount = 4, .AllowUserToAddRows = False}
+        grid.Columns(0).Visible = False
+        For Each column As DataGridViewColumn In grid.Columns
+            column.Width = 400
+        Next
+        grid.Rows.Add("L", DBNull.Value, "b", "c")
+        Dim lefts As New List(Of Single)
+        Using none As New Dialogs(), page As New Bitmap(10, 10), g As Graphics = Graphics.FromImage(page)
+            For Each margin As Integer In {0, 100}
+                Dim document As New Printing.PrintDocument
+                document.DefaultPageSettings.Margins = New Printing.Margins(margin, 100 - margin, 40, 40)
+                Dim print As New PBPrint.cPrintPreview(grid, document, True, False)
+                Dim pages As Integer = 0
+                Do
+                    print.Calculate(g)
+                    print.DrawPageNumber(g)
+                    pages += 1
+                Loop While print.DrawDataGridView(g, 0, 5, 1) AndAlso pages < 5
+                Assert.Equal(3, pages)
+                print.DrawSurfaceImage(g, True)
+                lefts.Add(print.CurrentX)
+            Next
+        End Using
+        Assert.Equal(100.0F, lefts(1) - lefts(0))
     End Sub
 
     ''' <summary>
@@ -288,6 +335,9 @@ Public Class PBPrintTests
     <Fact>
     Public Sub ViewTogglesAreSavedAndAppliedAtTheNextPreview()
         OpenPreview()
+        ' With the note box shown, the options panel below it ends inside the window.
+        Dim options As Control = preview.Controls.Find("pnlOptions", True)(0)
+        Assert.True(options.Bottom <= options.Parent.ClientSize.Height)
         For Each toggle As String() In {({"mnuSurface", "Surface Color"}), ({"mnuFab", "Fabric Color"}), ({"mnuPageNumber", "Page Label"}), ({"mnuNoteBox", "Note TextBox"}), ({"mnuCharge", "Charge"})}
             Item(toggle(0)).PerformClick()
             Assert.Equal("False", comm.INI_Read("Print", toggle(1), ini, ""))

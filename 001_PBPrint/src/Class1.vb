@@ -414,7 +414,7 @@ Public Class cPanelTypePreview
             'get path
             iSlash = InStrRev(strArr(i), "\")
 
-            If iSlash > -1 Then
+            If iSlash > 0 Then
                 ' InStrRev gives the 1-based position of the last "\". Used as a 0-based start,
                 ' that position begins just after the slash. For example, "C:\Prj\Door.pnl" has
                 ' the slash at 7, which yields "Door.pnl".

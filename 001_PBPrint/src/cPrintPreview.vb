@@ -79,9 +79,9 @@ Public Class cPrintPreview
         Dim cellFont As Font
         Dim TextSize As SizeF = New SizeF
         Dim ColWidth As Single
-        ' Measuring runs only while PageNumber is still 0, before DrawPageNumber has counted a
-        ' page. Later pages reuse the ranges built here.
-        If PageNumber = 0 Then
+        ' Measuring runs only until the first column ranges are built. Later pages reuse the
+        ' ranges built here.
+        If mColumnPoints.Count = 0 Then
             TheDataGridViewWidth = 0
             Dim tmpWidth As Single
 
@@ -103,7 +103,7 @@ Public Class cPrintPreview
                         cellFont = TheDataGridView.Rows(aY).DefaultCellStyle.Font
                         If cellFont Is Nothing Then cellFont = TheDataGridView.DefaultCellStyle.Font
                         RowsHeight.Add(CType(TheDataGridView.Rows(aY).Height + 2, Integer))
-                        If TheDataGridView.Rows.Item(aY).Cells(j).Value <> Nothing Then
+                        If TheDataGridView.Rows.Item(aY).Cells(j).Value IsNot Nothing Then
                             TextSize = g.MeasureString(TheDataGridView.Rows.Item(aY).Cells(j).Value.ToString().Trim(), cellFont)
                         End If
                         If TextSize.Width > tmpWidth Then
@@ -116,6 +116,9 @@ Public Class cPrintPreview
                     tmpWidth += 8
                     ColumnsWidth.Add(tmpWidth)
                     If TheDataGridView.Columns.Item(j).Visible = True Then TheDataGridViewWidth += tmpWidth
+                Else
+                    ' A hidden column keeps its place in ColumnsWidth, which is read by column index.
+                    ColumnsWidth.Add(0)
                 End If
             Next
 
@@ -173,9 +176,9 @@ Public Class cPrintPreview
     End Sub
 
     Private Function XPosition() As Single
-        ' When centred, the offset is half the space the current range leaves free. Example:
-        ' printable 700 and range 600 give 50.
-        Dim x As Single = IIf(CType(IsCenterOnPage, Boolean) = True, ((PageWidth - RightMargin - LeftMargin) - mColumnPointsWidth.Item(mColumnPoint)) / 2, LeftMargin)
+        ' When centred, the offset is the left margin plus half the space the current range
+        ' leaves free. Example: margin 40, printable 700 and range 600 give 90.
+        Dim x As Single = IIf(CType(IsCenterOnPage, Boolean) = True, LeftMargin + ((PageWidth - RightMargin - LeftMargin) - mColumnPointsWidth.Item(mColumnPoint)) / 2, LeftMargin)
         Return x
     End Function
 

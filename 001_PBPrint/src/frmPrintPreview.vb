@@ -541,9 +541,10 @@ Public Class frmPrintPreview
         pnlSurface.BackgroundImage = SurfaceLegendImage()
         pnlSurface.Visible = True
 
-        ' ChangePagelayout computes every height from these two base values.
-        OptionGridHeight = pnlOptions.Height
-        typeHeight = pnlType.Height
+        ' ChangePagelayout computes every height from these two base values, captured at load,
+        ' so the panels start again from them.
+        pnlOptions.Height = OptionGridHeight
+        pnlType.Height = typeHeight
 
         ' With legends off, both flags are forced to False without reading the INI. The two Show
         ' calls below then write False back to the INI.
@@ -753,6 +754,7 @@ Public Class frmPrintPreview
                         If mPublic.OutsideColorTextLabel(i1, i, ii) <> "" Then
                             mPublic.ColorText_Out(ii).Text = mPublic.OutsideColorTextLabel(i1, i, ii)
                             mPublic.ColorText_Out(ii).Top = mPublic.OutsideColorTextTop(i1, i, ii)
+                            mPublic.ColorText_Out(ii).Visible = mPublic.ShowColorLabel
                         Else
                             mPublic.ColorText_Out(ii).Visible = False
                         End If
@@ -762,6 +764,7 @@ Public Class frmPrintPreview
                         If mPublic.InsideColorTextLabel(i1, i, ii) <> "" Then
                             mPublic.ColorText_In(ii).Text = mPublic.InsideColorTextLabel(i1, i, ii)
                             mPublic.ColorText_In(ii).Top = mPublic.InsideColorTextTop(i1, i, ii)
+                            mPublic.ColorText_In(ii).Visible = mPublic.ShowColorLabel
                         Else
                             mPublic.ColorText_In(ii).Visible = False
                         End If
@@ -936,6 +939,7 @@ Public Class frmPrintPreview
                 End If
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information, "PDF Error")
         End Try
         Me.Cursor = Cursors.Default
     End Sub
