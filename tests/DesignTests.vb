@@ -138,6 +138,23 @@ Public Class DesignTests
     End Sub
 
     ''' <summary>
+    ''' A palette tile pressed after another is wholly of the second kind: a steel tile picked after a
+    ''' fabric one offers no colour and is labelled by its caption.
+    ''' </summary>
+    <Fact>
+    Public Sub ATilePickedAfterAnotherIsOfTheSecondKind()
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
+        Mouse(designer.Tackable2, "OnMouseDown")
+        Dim tile As PRIDALINPad = Insert(designer.Steel_0, designer.OutsidePanel_0, 3)
+        TileMenu(tile, designer.mnuInsertTile)
+        Assert.False(designer.mnuTileColor.Enabled)
+        designer.mnuSIFColor.PerformClick()
+        designer.cboTypes.Text = "S1"
+        designer.btSave.PerformClick()
+        Assert.Contains("TG=Steel", File.ReadAllLines(strTheSIFFiles_Dir & "\24S1.sif"))
+    End Sub
+
+    ''' <summary>
     ''' A placed tile dragged onto a frame snaps there, on that side and at the level of its top;
     ''' dragged off the frames it goes back; pressed without moving it shows its properties.
     ''' </summary>

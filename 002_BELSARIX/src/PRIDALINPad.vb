@@ -91,7 +91,10 @@ Public Class PRIDALINPad
             Tile_Type = NewVal
             ' All 24 types have a case. A value outside the enum leaves colour, CAD code and
             ' caption as they were. The CAD codes are text, and several types share one, e.g.
-            ' Open_Frame, Bottom_Open and White_Board all use "255".
+            ' Open_Frame, Bottom_Open and White_Board all use "255". Every type starts enabled and
+            ' without the fabric tag, which only the cases below set.
+            Tag = ""
+            Enabled = True
             Select Case Tile_Type
                 Case TileTypes.None_PT
                     ButtonColor = mDeclare.cColor.tileColorNone
