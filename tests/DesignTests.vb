@@ -303,7 +303,8 @@ Public Class DesignTests
 
     ''' <summary>
     ''' New frames and tiles are marked incomplete; options read from the catalog mark a tile
-    ''' complete, and the frame's and the tile's tips list the description and the options.
+    ''' complete, and the frame's and the tile's tips list the description and the options. A frame
+    ''' with an option unchosen stays incomplete, whatever options follow it.
     ''' </summary>
     <Fact>
     Public Sub OptionTipsAndMarksShowTheOptions()
@@ -327,5 +328,8 @@ Public Class DesignTests
         tip = tile.ToolTip.GetToolTip(marker)
         Assert.StartsWith("Tackable tile", tip)
         Assert.Contains("Fabric seven", tip)
+
+        ReadCatalog(0, True, "PN=P-MLFR82xx", "G0=", "PO=", "ON=?", "PO=", "ON=GR")
+        Assert.False(cPanel(0).Complete)
     End Sub
 End Class
