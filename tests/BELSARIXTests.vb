@@ -292,6 +292,25 @@ Public Class BELSARIXTests
         Assert.Equal({"S1", "", "1"}, Previewed())
     End Sub
 
+    ''' <summary>
+    ''' The preview lists the option codes beside their descriptions, one line each, a tile's option
+    ''' without a code and a frame's without a description too.
+    ''' </summary>
+    <Fact>
+    Public Sub PreviewKeepsEachOptionCodeBesideItsDescription()
+        SaveDoorType("D1")
+        ReadCatalog(7, False, "PN=P-M2TEQ08xx", "PD=Quad tile", "PO=", "OD=No code", "PO=", "OG=Paint", "ON=P1", "OD=Paint one")
+        ReadCatalog(0, True, "PN=P-MLDRR8242", "PD=Door frame", "PO=", "ON=GR", "PO=", "ON=K2", "OD=Keyed")
+        designer.cboTypes.Text = "D2"
+        Run("SaveFiles")
+        Dialogs.Click(designer.btPrintPreview)
+        Previewed()
+        Dim rows = CType(preview.Controls.Find("grdOption", True)(0), DataGridView).Rows.Cast(Of DataGridViewRow)
+        Dim row = Function(pn As String) rows.Single(Function(r) CStr(r.Cells(1).Value) = pn).Cells.Cast(Of DataGridViewCell).Skip(2).Take(2).Select(Function(c) CStr(c.Value))
+        Assert.Equal({Environment.NewLine & "P1", "No code" & Environment.NewLine & "Paint one"}, row("P-M2TEQ08xx"))
+        Assert.Equal({"GR" & Environment.NewLine & "K2", Environment.NewLine & "Keyed"}, row("P-MLDRR82xx"))
+    End Sub
+
     <Fact>
     Public Sub ADoorAndAStandardFrameAreMadeInEveryWidth()
         SaveDoorType("D1")

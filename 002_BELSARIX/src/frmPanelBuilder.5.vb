@@ -15,6 +15,7 @@ Partial Public Class frmPanelBuilder
     Private Sub SetupPanelOptionStructure(ByVal m As Integer)
         Dim d, level, GridRow, GridColumn As Integer
         Dim Index As Integer
+        Dim firstCell As Boolean
         ' d is the index of the last row written, so it stays -1 when no row is added.
         d = -1
         Index = 7
@@ -37,25 +38,27 @@ Partial Public Class frmPanelBuilder
                             PanelOptionPreview(m).Side(d) = ConvertTileLocation_Str(.PanelLocation)
                             PanelOptionPreview(m).IndexLevel(d) = .Level
 
+                            firstCell = True
                             For GridRow = 1 To .GTable_Counter
                                 For GridColumn = 1 To .TileON_Level(GridRow)
                                     ' The first value is stored without a separator, so cells "A"
                                     ' and "B" give "A" & NewLine & "B" with no leading blank line.
-                                    If PanelOptionPreview(m).OC(d) = "" Then
+                                    If firstCell Then
                                         PanelOptionPreview(m).OC(d) = .sifData.ONs(GridRow, GridColumn)
                                     Else
                                         PanelOptionPreview(m).OC(d) += Environment.NewLine & .sifData.ONs(GridRow, GridColumn)
                                     End If
-                                    If PanelOptionPreview(m).OD(d) = "" Then
+                                    If firstCell Then
                                         PanelOptionPreview(m).OD(d) = .sifData.ODs(GridRow, GridColumn)
                                     Else
                                         PanelOptionPreview(m).OD(d) += Environment.NewLine & .sifData.ODs(GridRow, GridColumn)
                                     End If
-                                    If PanelOptionPreview(m).UL(d) = "" Then
+                                    If firstCell Then
                                         PanelOptionPreview(m).UL(d) = .sifData.OLs(GridRow, GridColumn)
                                     Else
                                         PanelOptionPreview(m).UL(d) += Environment.NewLine & .sifData.OLs(GridRow, GridColumn)
                                     End If
+                                    firstCell = False
                                 Next GridColumn
                             Next GridRow
                         End If
@@ -79,26 +82,28 @@ Partial Public Class frmPanelBuilder
                     .PN(d) = cPanel(Index).PartNumber
                     .Side(d) = " "
                     .IndexLevel(d) += 1
+                    firstCell = True
                     For GridRow = 1 To cPanel(Index).GTable_Counter
                         For GridColumn = 1 To cPanel(Index).FrameON_Level(GridRow)
                             ' Unlike the tile rows, frame cells with an empty option code add no
                             ' line to any of the three texts.
                             If cPanel(Index).sifData.ONs(GridRow, GridColumn) <> "" Then
-                                If .OC(d) = "" Then
+                                If firstCell Then
                                     .OC(d) = cPanel(Index).sifData.ONs(GridRow, GridColumn)
                                 Else
                                     .OC(d) += Environment.NewLine & cPanel(Index).sifData.ONs(GridRow, GridColumn)
                                 End If
-                                If .OD(d) = "" Then
+                                If firstCell Then
                                     .OD(d) = cPanel(Index).sifData.ODs(GridRow, GridColumn)
                                 Else
                                     .OD(d) += Environment.NewLine & cPanel(Index).sifData.ODs(GridRow, GridColumn)
                                 End If
-                                If .UL(d) = "" Then
+                                If firstCell Then
                                     .UL(d) = cPanel(Index).sifData.OLs(GridRow, GridColumn)
                                 Else
                                     .UL(d) += Environment.NewLine & cPanel(Index).sifData.OLs(GridRow, GridColumn)
                                 End If
+                                firstCell = False
                             End If
                         Next GridColumn
                     Next GridRow
