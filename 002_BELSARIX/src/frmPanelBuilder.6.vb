@@ -257,9 +257,9 @@ Partial Public Class frmPanelBuilder
             PrintLine(F, "PanelType=" & strPanelTypeName)
             PrintLine(F, "Panel Type Discription=" & cPanel(0).TypeDescription)
 
-            PrintLine(1, "")
-            PrintLine(1, "[SIF Tag 2]")
-            PrintLine(1, "Tag 2=" & strTag2)
+            PrintLine(F, "")
+            PrintLine(F, "[SIF Tag 2]")
+            PrintLine(F, "Tag 2=" & strTag2)
 
             PrintLine(F, "")
             PrintLine(F, "[Panels]")
