@@ -309,8 +309,8 @@ Partial Public Class frmPanelBuilder
                         AttributeCount = 0
                     End If
 
-                    ' A symbol is written only when the current width is allowed. A skipped symbol
-                    ' still uses up its CompCounter number, and WidthO does not advance past it.
+                    ' A symbol is written only when the current width is allowed. WidthO moves
+                    ' from one allowed width to the next, so each allowed width gets its pair.
                     If WidthOK(WidthO) Then
 
 
@@ -593,8 +593,11 @@ Partial Public Class frmPanelBuilder
                             PrintLine(mdsFile, "EX=0")
                             ' WidthO moves to the next width only here, after a 3D symbol is
                             ' written, so each 2D and 3D pair shares one width. It steps by 6
-                            ' without checking WidthOK, and at 48 it stops growing.
-                            If WidthO < 48 Then WidthO = WidthO + 6
+                            ' past any width that WidthOK refuses, and at 48 it stops growing.
+                            Do While WidthO < 48
+                                WidthO = WidthO + 6
+                                If WidthOK(WidthO) Then Exit Do
+                            Loop
                         End If
                         'need to place attributes in the 2D model
                         If Sym2D3D = "2D" Then
