@@ -14,10 +14,10 @@ Module mReadCatalog
 
     'mod #102 - clientcatalog, modularized.
     Public Sub CatalogReader(ByVal Index As Integer, ByVal sP As String, ByVal sW As String, Optional ByVal isFrame As Boolean = False, Optional ByVal isTopTrim As Boolean = False, Optional ByVal EditOption As Boolean = False)
+        Dim sTempfilename As String
+        Dim sTempFileNameY As String
         Try
-            Dim sTempfilename As String
             Dim stream As FileStream
-            Dim sTempFileNameY As String
             Dim streamY As FileStream
             Dim sOPTIONS As String
             Dim sPN As String
@@ -80,6 +80,9 @@ Module mReadCatalog
             ReadCatalogTempFile(Index, sTempfilename, sTempFileNameY, isFrame, isTopTrim, EditOption)
         Catch ex As Exception
             MsgBox(ex.ToString, MsgBoxStyle.Information, STITLE)
+            ' ReadCatalogTempFile deletes the temp files; when it is not reached they go here.
+            If sTempfilename <> "" Then File.Delete(sTempfilename)
+            If sTempFileNameY <> "" Then File.Delete(sTempFileNameY)
 
         Finally
             RunCatalog = False
