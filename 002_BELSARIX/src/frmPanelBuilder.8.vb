@@ -789,11 +789,12 @@ Public Class cTopTrimProperty
     <System.ComponentModel.Category("TopTrim"), System.ComponentModel.Browsable(True), System.ComponentModel.DefaultValue(""), System.ComponentModel.Description("Select Product Options")> _
     Public Property Options() As String
         Get
-            ' The getter returns the value passed to the constructor. The setter writes to the
-            ' first panel's TopTrimOptions.
+            ' The getter returns the value last set, or the one passed to the constructor. The
+            ' setter also writes it to the first panel's TopTrimOptions.
             Return _options
         End Get
         Set(ByVal value As String)
+            _options = value
             mDeclare.cPanel(0).TopTrimOptions = value
         End Set
     End Property
