@@ -138,6 +138,23 @@ Public Class DesignTests
     End Sub
 
     ''' <summary>
+    ''' A palette tile pressed after another is wholly of the second kind: a steel tile picked after a
+    ''' fabric one offers no colour and is labelled by its caption.
+    ''' </summary>
+    <Fact>
+    Public Sub ATilePickedAfterAnotherIsOfTheSecondKind()
+        ChooseBase(designer.Ex_BaseFrame_5, "OK")
+        Mouse(designer.Tackable2, "OnMouseDown")
+        Dim tile As PRIDALINPad = Insert(designer.Steel_0, designer.OutsidePanel_0, 3)
+        TileMenu(tile, designer.mnuInsertTile)
+        Assert.False(designer.mnuTileColor.Enabled)
+        designer.mnuSIFColor.PerformClick()
+        designer.cboTypes.Text = "S1"
+        designer.btSave.PerformClick()
+        Assert.Contains("TG=Steel", File.ReadAllLines(strTheSIFFiles_Dir & "\24S1.sif"))
+    End Sub
+
+    ''' <summary>
     ''' A placed tile dragged onto a frame snaps there, on that side and at the level of its top;
     ''' dragged off the frames it goes back; pressed without moving it shows its properties.
     ''' </summary>
@@ -286,7 +303,8 @@ Public Class DesignTests
 
     ''' <summary>
     ''' New frames and tiles are marked incomplete; options read from the catalog mark a tile
-    ''' complete, and the frame's and the tile's tips list the description and the options.
+    ''' complete, and the frame's and the tile's tips list the description and the options. A frame
+    ''' with an option unchosen stays incomplete, whatever options follow it.
     ''' </summary>
     <Fact>
     Public Sub OptionTipsAndMarksShowTheOptions()
@@ -310,5 +328,8 @@ Public Class DesignTests
         tip = tile.ToolTip.GetToolTip(marker)
         Assert.StartsWith("Tackable tile", tip)
         Assert.Contains("Fabric seven", tip)
+
+        ReadCatalog(0, True, "PN=P-MLFR82xx", "G0=", "PO=", "ON=?", "PO=", "ON=GR")
+        Assert.False(cPanel(0).Complete)
     End Sub
 End Class
