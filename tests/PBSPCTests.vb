@@ -102,6 +102,12 @@ Public Class PBSPCTests
     End Sub
 
     <Fact>
+    Public Sub AFailedStartReturnsFalseToTheHost()
+        comm.INI_Write("BELSARIX", "Catalog Code", "???", ini)
+        Assert.False(Launch("OK"))
+    End Sub
+
+    <Fact>
     Public Sub NewProjectMakesItsFoldersAndOpenProjectListsTheTypesOfAnother()
         Dim newProject As String = Path.Combine(folder, "Fresh")
         Directory.CreateDirectory(newProject)

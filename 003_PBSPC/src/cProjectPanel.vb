@@ -30,8 +30,6 @@ Public Class cProjectPanel
             frmProjectBuilt.ShowDialog()
             Return blnContinue
         Else
-            ' Exit ends the whole host process, so the Return after it is never reached.
-            Environment.Exit(0)
             Return blnContinue
         End If 'blnContinue = True
     End Function

@@ -124,13 +124,11 @@ Public Class frmProjectBuiltSpc
 
     Private Sub ProjectBuilt_Shown(sender As Object, e As System.EventArgs) Handles Me.Shown
         On Error Resume Next
-        If PbPrj.lstTypeWidths.Items.Count >= 0 Then
+        If PbPrj.lstTypeWidths.Items.Count > 0 Then
             If PbPrj.LastWidthSelected = "" Then
+                PbPrj.LastWidthSelected = PbPrj.lstTypeWidths.Items(0)
             End If
         End If
-        ' If the list is empty, the error from Items(0) is ignored and LastWidthSelected stays as
-        ' it was.
-        PbPrj.LastWidthSelected = PbPrj.lstTypeWidths.Items(0)
     End Sub
 
     Private Sub frmProjectBuilt_Activated(sender As Object, e As System.EventArgs) Handles Me.Activated
