@@ -89,22 +89,14 @@ Public Class PBSPCTests
     End Sub
 
     <Fact>
-    Public Sub AnUnknownCatalogCodeStopsTheStartWithItsMessage()
+    Public Sub AnUnknownCatalogCodeStopsTheStartWithItsMessageAndReturnsFalseToTheHost()
         comm.INI_Write("BELSARIX", "Catalog Code", "???", ini)
         Dim title As String = Nothing
-        Using New Dialogs(Sub(f)
-                              title = f.Text
-                              Dialogs.Press(f, "OK")
-                          End Sub)
-            Assert.False(New cPanelBuilder().StartApp(exchangeFile, "BELSARIX"))
-        End Using
+        Assert.False(Launch(Sub(f)
+                                title = f.Text
+                                Dialogs.Press(f, "OK")
+                            End Sub))
         Assert.Equal("ProjectPanel - Error", title)
-    End Sub
-
-    <Fact>
-    Public Sub AFailedStartReturnsFalseToTheHost()
-        comm.INI_Write("BELSARIX", "Catalog Code", "???", ini)
-        Assert.False(Launch("OK"))
     End Sub
 
     <Fact>
