@@ -132,9 +132,10 @@ Public Class frmExportToExcel
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
+        selectedItem = 0
         With lstPanelTypes
             For i = 0 To .Items.Count - 1
-                If .GetSelected(i) Then
+                If .GetItemChecked(i) Then
                     selectedItem = selectedItem + 1
                 End If
             Next

@@ -76,10 +76,11 @@ Public Class frmExportToWord
 
         If DocName <> "" Then
             PreDocName = DocName
-            'Verifying the selected items on the ListBox
+            'Verifying the checked items on the ListBox
+            selectedItem = 0
             With Me.lstPanelTypes
                 For i = 0 To .Items.Count - 1
-                    If .GetSelected(i) = True Then
+                    If .GetItemChecked(i) = True Then
                         selectedItem = selectedItem + 1
                     End If
                 Next
