@@ -247,7 +247,7 @@ Public Class frmExportToExcel
 
                 ' A file that already exists is saved in place. Otherwise SaveAs writes to the
                 ' browsed folder plus the book name.
-                If File.Exists(path + ".xls") = True Then
+                If File.Exists(path) = True Then
                     ' While this always-on-top form is lowered, Excel windows can show above it
                     ' during the save.
                     TopMost = False
@@ -260,6 +260,7 @@ Public Class frmExportToExcel
 
                 bntOk.Focus()
             Catch ex As Exception
+                TopMost = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, "Export to Excel - Error")
             End Try
         End If

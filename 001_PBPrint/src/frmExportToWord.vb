@@ -174,8 +174,9 @@ Public Class frmExportToWord
             Try
                 FullPath = FilePath & DocName
                 wdApp.DisplayAlerts = Microsoft.Office.Interop.Word.WdAlertLevel.wdAlertsNone
-                ' FullPath has no extension, so ".doc" is added only for this check.
-                If System.IO.File.Exists(FullPath & ".doc") Then
+                ' The name of a document opened or saved before ends in its extension, so FullPath is
+                ' its file; a new document's name has none and is saved with SaveAs.
+                If System.IO.File.Exists(FullPath) Then
                     ' Turned off during the save so this form does not stay above Word's window.
                     TopMost = False
                     wdApp.Activedocument.Save()
@@ -186,6 +187,7 @@ Public Class frmExportToWord
                 End If
                 bntOk.Focus()
             Catch ex As Exception
+                TopMost = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, "Export to Word - Error")
             End Try
             Me.Cursor = Cursors.Default
