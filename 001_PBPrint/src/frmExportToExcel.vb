@@ -86,6 +86,7 @@ Public Class frmExportToExcel
         stream = Nothing
         openFileDialog1 = New OpenFileDialog()
 
+        Using openFileDialog1
         With openFileDialog1
             .Title = "Browse for Excel file..."
             .Filter = "All Microsoft Office Excel Files (*.xls)|*.xls|All Files  (*.*)|*.*"
@@ -121,6 +122,7 @@ Public Class frmExportToExcel
                 Return False
             End If
         End With
+        End Using
 
     End Function
 

@@ -20,6 +20,7 @@ Public Class frmExportToWord
             bntOk.Focus()
             Application.DoEvents()
         End If
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub bntExist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntExist.Click
@@ -28,7 +29,7 @@ Public Class frmExportToWord
     End Sub
 
     Private Function BrowseWordFile() As Boolean
-        Dim mDialog As New OpenFileDialog
+        Using mDialog As New OpenFileDialog
         Dim mStream As Stream = Nothing
         Dim strFileName As String
         Dim pos As Integer
@@ -68,6 +69,7 @@ Public Class frmExportToWord
                 Return False
             End If
         End With
+        End Using
     End Function
 
     Private Sub bntOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntOk.Click
@@ -151,6 +153,7 @@ Public Class frmExportToWord
         CreateNewWordDocument()
         bntOk.Focus()
         Application.DoEvents()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub txtDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoc.TextChanged
