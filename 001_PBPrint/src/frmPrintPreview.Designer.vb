@@ -397,7 +397,7 @@ Partial Class frmPrintPreview
         Me.mnuPasteToACAD.Image = CType(resources.GetObject("mnuPasteToACAD.Image"), System.Drawing.Image)
         Me.mnuPasteToACAD.ImageTransparentColor = System.Drawing.Color.White
         Me.mnuPasteToACAD.Name = "mnuPasteToACAD"
-        Me.mnuPasteToACAD.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuPasteToACAD.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Shift Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
         Me.mnuPasteToACAD.Size = New System.Drawing.Size(213, 22)
         Me.mnuPasteToACAD.Text = "Paste to Auto CAD"
         Me.mnuPasteToACAD.ToolTipText = "Paste current type to Auto CAD"
