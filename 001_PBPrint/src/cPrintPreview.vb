@@ -222,6 +222,7 @@ Public Class cPrintPreview
                 CurrentY += g.MeasureString(ColorLegend_Text(index).Text, legendFont).Height + 1
                 index += 1
             End While
+            legendFont.Dispose()
 
         End If
     End Sub
@@ -337,6 +338,10 @@ Public Class cPrintPreview
                 End If
             Next
             CurrentY += RowHeaderHeight
+            ColHeaderForeBrush.Dispose()
+            ColHeaderBackBrush.Dispose()
+            ColHeaderGridPen.Dispose()
+            ColHeaderStringFormat.Dispose()
         Catch ex As Exception
             ' On error the header stops drawing and CurrentY is not advanced past it.
             MsgBox(ex.ToString, MsgBoxStyle.Information, "draw grid header")
@@ -402,10 +407,13 @@ Public Class cPrintPreview
                     x += ColWidth
                 End If
             Next
+            RowFore.Dispose()
+            RowBack.Dispose()
+            AlternatingBack.Dispose()
             CurrentY += OptionGridRowHeight(index, CurrentRow)
-            ' When the rows pass the printable height, the method returns True and leaves
+            ' When the next row would pass the bottom margin, the method returns True and leaves
             ' CurrentRow on the next row. The next page then continues with the same column range.
-            If CInt(CurrentY) > PageHeight - TopMargin - BottomMargin Then
+            If CurrentRow + 1 < gridRows AndAlso CInt(CurrentY + OptionGridRowHeight(index, CurrentRow + 1)) > PageHeight - BottomMargin Then
                 CurrentRow += 1
                 printMoreColumns = True
                 Return printMoreColumns
