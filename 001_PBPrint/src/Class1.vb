@@ -441,6 +441,7 @@ Public Class cPanelTypePreview
         If projects.Length > 0 Then
             Dim frmPrint As New frmPrintSelection
             frmPrint.ShowDialog()
+            frmPrint.Dispose()
         Else
             Beep()
         End If

@@ -900,9 +900,9 @@ Public Class frmPrintPreview
     ''' box's font.
     ''' </summary>
     Private Function TextSize(ByVal txt As String, ByVal fnt_name As String, ByVal fnt_size As Single) As SizeF
-        Dim fnt As New Font(fnt_name, fnt_size)
-        Dim gr As Graphics = Me.CreateGraphics()
-        Return gr.MeasureString(txt, fnt)
+        Using fnt As New Font(fnt_name, fnt_size), gr As Graphics = Me.CreateGraphics()
+            Return gr.MeasureString(txt, fnt)
+        End Using
     End Function
 #End Region
 #Region " Menu Export "
