@@ -86,6 +86,7 @@ Public Class frmExportToExcel
         stream = Nothing
         openFileDialog1 = New OpenFileDialog()
 
+        Using openFileDialog1
         With openFileDialog1
             .Title = "Browse for Excel file..."
             .Filter = "All Microsoft Office Excel Files (*.xls)|*.xls|All Files  (*.*)|*.*"
@@ -121,6 +122,7 @@ Public Class frmExportToExcel
                 Return False
             End If
         End With
+        End Using
 
     End Function
 
@@ -132,9 +134,10 @@ Public Class frmExportToExcel
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
+        selectedItem = 0
         With lstPanelTypes
             For i = 0 To .Items.Count - 1
-                If .GetSelected(i) Then
+                If .GetItemChecked(i) Then
                     selectedItem = selectedItem + 1
                 End If
             Next
@@ -246,7 +249,7 @@ Public Class frmExportToExcel
 
                 ' A file that already exists is saved in place. Otherwise SaveAs writes to the
                 ' browsed folder plus the book name.
-                If File.Exists(path + ".xls") = True Then
+                If File.Exists(path) = True Then
                     ' While this always-on-top form is lowered, Excel windows can show above it
                     ' during the save.
                     TopMost = False
@@ -259,6 +262,7 @@ Public Class frmExportToExcel
 
                 bntOk.Focus()
             Catch ex As Exception
+                TopMost = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, "Export to Excel - Error")
             End Try
         End If

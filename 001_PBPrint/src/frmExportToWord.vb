@@ -20,6 +20,7 @@ Public Class frmExportToWord
             bntOk.Focus()
             Application.DoEvents()
         End If
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub bntExist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntExist.Click
@@ -28,7 +29,7 @@ Public Class frmExportToWord
     End Sub
 
     Private Function BrowseWordFile() As Boolean
-        Dim mDialog As New OpenFileDialog
+        Using mDialog As New OpenFileDialog
         Dim mStream As Stream = Nothing
         Dim strFileName As String
         Dim pos As Integer
@@ -68,6 +69,7 @@ Public Class frmExportToWord
                 Return False
             End If
         End With
+        End Using
     End Function
 
     Private Sub bntOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntOk.Click
@@ -76,10 +78,11 @@ Public Class frmExportToWord
 
         If DocName <> "" Then
             PreDocName = DocName
-            'Verifying the selected items on the ListBox
+            'Verifying the checked items on the ListBox
+            selectedItem = 0
             With Me.lstPanelTypes
                 For i = 0 To .Items.Count - 1
-                    If .GetSelected(i) = True Then
+                    If .GetItemChecked(i) = True Then
                         selectedItem = selectedItem + 1
                     End If
                 Next
@@ -150,6 +153,7 @@ Public Class frmExportToWord
         CreateNewWordDocument()
         bntOk.Focus()
         Application.DoEvents()
+        Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub txtDoc_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtDoc.TextChanged
@@ -173,8 +177,9 @@ Public Class frmExportToWord
             Try
                 FullPath = FilePath & DocName
                 wdApp.DisplayAlerts = Microsoft.Office.Interop.Word.WdAlertLevel.wdAlertsNone
-                ' FullPath has no extension, so ".doc" is added only for this check.
-                If System.IO.File.Exists(FullPath & ".doc") Then
+                ' The name of a document opened or saved before ends in its extension, so FullPath is
+                ' its file; a new document's name has none and is saved with SaveAs.
+                If System.IO.File.Exists(FullPath) Then
                     ' Turned off during the save so this form does not stay above Word's window.
                     TopMost = False
                     wdApp.Activedocument.Save()
@@ -185,6 +190,7 @@ Public Class frmExportToWord
                 End If
                 bntOk.Focus()
             Catch ex As Exception
+                TopMost = True
                 MsgBox(ex.Message, MsgBoxStyle.Information, "Export to Word - Error")
             End Try
             Me.Cursor = Cursors.Default
