@@ -87,41 +87,41 @@ Public Class frmExportToExcel
         openFileDialog1 = New OpenFileDialog()
 
         Using openFileDialog1
-        With openFileDialog1
-            .Title = "Browse for Excel file..."
-            .Filter = "All Microsoft Office Excel Files (*.xls)|*.xls|All Files  (*.*)|*.*"
-            .InitialDirectory = strTheProjectPath
-            .DefaultExt = ".xls"
-            If openFileDialog1.ShowDialog() = DialogResult.OK Then
-                ' index counts the characters up to the last "\" or "/" (the dialog may give either).
-                ' For "C:\a\b.xls", index is 5, the file name is "b.xls", and FilePath keeps the
-                ' trailing slash as "C:\a\". Save relies on that slash.
-                index = openFileDialog1.FileName.LastIndexOfAny({"\"c, "/"c}) + 1
-                fileName = openFileDialog1.FileName.Substring(index)
-                FilePath = New String(openFileDialog1.FileName.ToCharArray(0, index))
-                ' Picking the workbook already shown returns False, so it is not opened a second
-                ' time.
-                If fileName = txtBook.Text Then
+            With openFileDialog1
+                .Title = "Browse for Excel file..."
+                .Filter = "All Microsoft Office Excel Files (*.xls)|*.xls|All Files  (*.*)|*.*"
+                .InitialDirectory = strTheProjectPath
+                .DefaultExt = ".xls"
+                If openFileDialog1.ShowDialog() = DialogResult.OK Then
+                    ' index counts the characters up to the last "\" or "/" (the dialog may give either).
+                    ' For "C:\a\b.xls", index is 5, the file name is "b.xls", and FilePath keeps the
+                    ' trailing slash as "C:\a\". Save relies on that slash.
+                    index = openFileDialog1.FileName.LastIndexOfAny({"\"c, "/"c}) + 1
+                    fileName = openFileDialog1.FileName.Substring(index)
+                    FilePath = New String(openFileDialog1.FileName.ToCharArray(0, index))
+                    ' Picking the workbook already shown returns False, so it is not opened a second
+                    ' time.
+                    If fileName = txtBook.Text Then
+                        Return False
+                    End If
+                    Try
+                        stream = openFileDialog1.OpenFile()
+                    Catch ex As Exception
+                        Application.DoEvents()
+
+                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Export to Excel - Error")
+
+                        Return False
+                    End Try
+                    If (stream IsNot Nothing) Then
+                        txtBook.Text = fileName
+                        stream.Close()
+                    End If
+                    Return True
+                Else
                     Return False
                 End If
-                Try
-                    stream = openFileDialog1.OpenFile()
-                Catch ex As Exception
-                    Application.DoEvents()
-
-                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Export to Excel - Error")
-
-                    Return False
-                End Try
-                If (stream IsNot Nothing) Then
-                    txtBook.Text = fileName
-                    stream.Close()
-                End If
-                Return True
-            Else
-                Return False
-            End If
-        End With
+            End With
         End Using
 
     End Function
@@ -248,7 +248,7 @@ Public Class frmExportToExcel
                 xlAPP.DisplayAlerts = False
 
                 ' A file that already exists is saved in place. Otherwise SaveAs writes to the
-                ' browsed folder plus the book name.
+                ' browsed folder, or the project folder for a new book, plus the book name.
                 If File.Exists(path) = True Then
                     ' While this always-on-top form is lowered, Excel windows can show above it
                     ' during the save.

@@ -30,45 +30,45 @@ Public Class frmExportToWord
 
     Private Function BrowseWordFile() As Boolean
         Using mDialog As New OpenFileDialog
-        Dim mStream As Stream = Nothing
-        Dim strFileName As String
-        Dim pos As Integer
-        With mDialog
-            .Title = "Browse for Existing Document"
-            .Filter = "All Microsoft Office Document Files (*.doc)|*.doc|All Files  (*.*)|*.*"
-            .InitialDirectory = strTheProjectPath
-            .DefaultExt = ".doc"
-            If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                ' pos counts the characters up to the last "\" or "/" (the dialog may give either),
-                ' so for "C:\a\b.doc" pos is 5, giving the name "b.doc" and the folder "C:\a\" with
-                ' its trailing slash, which SaveDoc joins with DocName.
-                pos = .FileName.LastIndexOfAny({"\"c, "/"c}) + 1
-                strFileName = .FileName.Substring(pos)
-                FilePath = New String(.FileName.ToCharArray(0, pos))
-                ' Choosing the document already shown does nothing and does not reopen it.
-                If strFileName = txtDoc.Text = True Then
-                    Me.Cursor = Cursors.Default
-                    Return False
-                Else
-                    Try
-                        ' The stream is opened only to check the file can be read, then closed at
-                        ' once.
-                        mStream = .OpenFile
-                    Catch ex As Exception
-                        Application.DoEvents()
-                        MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Export to Word - Error")
+            Dim mStream As Stream = Nothing
+            Dim strFileName As String
+            Dim pos As Integer
+            With mDialog
+                .Title = "Browse for Existing Document"
+                .Filter = "All Microsoft Office Document Files (*.doc)|*.doc|All Files  (*.*)|*.*"
+                .InitialDirectory = strTheProjectPath
+                .DefaultExt = ".doc"
+                If .ShowDialog = Windows.Forms.DialogResult.OK Then
+                    ' pos counts the characters up to the last "\" or "/" (the dialog may give either),
+                    ' so for "C:\a\b.doc" pos is 5, giving the name "b.doc" and the folder "C:\a\" with
+                    ' its trailing slash, which SaveDoc joins with DocName.
+                    pos = .FileName.LastIndexOfAny({"\"c, "/"c}) + 1
+                    strFileName = .FileName.Substring(pos)
+                    FilePath = New String(.FileName.ToCharArray(0, pos))
+                    ' Choosing the document already shown does nothing and does not reopen it.
+                    If strFileName = txtDoc.Text = True Then
+                        Me.Cursor = Cursors.Default
                         Return False
-                    End Try
-                    If Not (mStream Is Nothing) Then
-                        txtDoc.Text = strFileName
-                        mStream.Close()
+                    Else
+                        Try
+                            ' The stream is opened only to check the file can be read, then closed at
+                            ' once.
+                            mStream = .OpenFile
+                        Catch ex As Exception
+                            Application.DoEvents()
+                            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Export to Word - Error")
+                            Return False
+                        End Try
+                        If Not (mStream Is Nothing) Then
+                            txtDoc.Text = strFileName
+                            mStream.Close()
+                        End If
+                        Return True
                     End If
-                    Return True
+                Else
+                    Return False
                 End If
-            Else
-                Return False
-            End If
-        End With
+            End With
         End Using
     End Function
 
