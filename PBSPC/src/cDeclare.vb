@@ -9,7 +9,7 @@ Imports System.Windows.Forms
 ''' </summary>
 Public Class cDeclare
     Public Shared panelinfo As New cSifData
-    Public Shared iconicon As Icon
+    Public Shared PanelIcon As Icon
     Public Shared iniFileName As String
     Public Shared strINIPath As String
     Public Shared strPathWin As String

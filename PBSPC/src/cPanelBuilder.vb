@@ -29,8 +29,6 @@ Public Class cPanelBuilder
             cDeclare.strPathWinHelp = cDeclare.strPathWin & "\Help"
             cDeclare.strPathWinSys = cDeclare.strPathWin & "\System"
 
-            Dim objPBComm As PBComm.cComm
-            Dim objPBPBuilder As PBComm.cPanelBuilder
             Dim sPath As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "\LanleVel\"
 
             ' For example, Panelbuilder "Demo" gives a path ending in "\LanleVel\Demo.ini" under
@@ -48,7 +46,6 @@ Public Class cPanelBuilder
                 Return False
             End If
 
-            objPBComm = New PBComm.cComm
             Dim objPanelbuilder As New ProjectPanel.PanelBuilder
             objPanelbuilder.CreateIniFile(cDeclare.iniFileName, cDeclare.strAPPPath, cDeclare.strINIPath, Panelbuilder, cDeclare.CatalogCode)
 
@@ -57,24 +54,19 @@ Public Class cPanelBuilder
             If (cDeclare.CatalogCode = "" Or cDeclare.CatalogCode = "???") Then
                 MsgBox("The Catalog Code in the ini file was incorrect." & Chr(13) & "ProjectPanel will stop run.", MsgBoxStyle.Exclamation, "ProjectPanel - Error")
                 objPanelbuilder = Nothing
-                objPBComm = Nothing
                 Return False
             End If
 
 
-            cDeclare.iconicon = objPanelbuilder.PanelBuilderIcon(Panelbuilder)
-            objPBPBuilder = New PBComm.cPanelBuilder
-            objPBPBuilder.PanelIcon = cDeclare.iconicon
+            cDeclare.PanelIcon = objPanelbuilder.PanelBuilderIcon(Panelbuilder)
+            PBComm.cPanelBuilder.PanelIcon = cDeclare.PanelIcon
 
-            objPBPBuilder.PanelBitmap = objPanelbuilder.PanelBuilderBitmap(Panelbuilder)
-            objPBPBuilder = Nothing
+            PBComm.cPanelBuilder.PanelBitmap = objPanelbuilder.PanelBuilderBitmap(Panelbuilder)
 
             objPanelbuilder = Nothing
             ' Waits 100 ms, then handles pending window messages before the dialog is opened.
             Sleep(100)
             System.Windows.Forms.Application.DoEvents()
-
-            objPBComm = Nothing
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, cDeclare.sTITLE)

@@ -7,7 +7,7 @@ Public Class frmProjectBuiltSpc
 
 #Region "Form Events"
 
-    Private DesignPlace As Boolean
+    Private Placed As Boolean
 
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
@@ -55,7 +55,7 @@ Public Class frmProjectBuiltSpc
     ''' Only one copy may run. GetProcessesByName includes this process, so an upper bound above
     ''' zero means at least one other process has the same name.
     ''' </summary>
-    Private Sub frmPanelBuilt_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+    Private Sub frmProjectBuilt_Load(sender As Object, e As System.EventArgs) Handles Me.Load
 
         ' make sure that the App isn't already running
 
@@ -66,7 +66,7 @@ Public Class frmProjectBuiltSpc
         End If
 
 
-        Me.Icon = iconicon
+        Me.Icon = PanelIcon
 
         ' disable X-close button
 
@@ -94,7 +94,7 @@ Public Class frmProjectBuiltSpc
 
             ' The project must be loaded first, because GetProjectDir and UpdateUI read its
             ' properties.
-            .LoadProject(strINIPath, iniFileName, iconicon)
+            .LoadProject(strINIPath, iniFileName, PanelIcon)
             GetProjectDir()
             UpdateUI()
         End With
@@ -181,12 +181,12 @@ Public Class frmProjectBuiltSpc
         PbPrj.UpdatePicPanelType(Nothing)
         strPanelTypeName = PbPrj.CurrentSelectedType
 
-        Dim cComm As New cComm()
+        Dim Comm As New cComm()
         ' For these catalogs the designer starts with no type selected.
         If CatalogCode = "RSS" Or CatalogCode = "TFF" Or CatalogCode = "HPT" Then
-            cComm.INI_Write(iniFileName, "Current Selected Type", "", strINIPath)
+            Comm.INI_Write(iniFileName, "Current Selected Type", "", strINIPath)
         Else
-            cComm.INI_Write(iniFileName, "Current Selected Type", PbPrj.CurrentSelectedType, strINIPath)
+            Comm.INI_Write(iniFileName, "Current Selected Type", PbPrj.CurrentSelectedType, strINIPath)
         End If
 
 
@@ -204,7 +204,7 @@ Public Class frmProjectBuiltSpc
 
         ' If the "Print" section says "MeVisible" is "True", the form is shown again at once.
         ' Otherwise the timer keeps it hidden and polls until the panel builder has closed.
-        If cComm.INI_Read("Print", "MeVisible", strINIPath, "") = "True" Then
+        If Comm.INI_Read("Print", "MeVisible", strINIPath, "") = "True" Then
             PrintPreview = False
             If ClosePanelBuilder = False AndAlso DesignPanel = True Then
                 UpdateUI()
@@ -214,7 +214,7 @@ Public Class frmProjectBuiltSpc
             PrintPreview = True
             Visible = False
         End If
-        cComm = Nothing
+        Comm = Nothing
     End Sub
 
     Private Sub frmProjectBuilt_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -222,20 +222,20 @@ Public Class frmProjectBuiltSpc
 
         ' The temp file is kept only when the form closes from Place, because that file carries
         ' the part data to the drawing.
-        If DesignPlace = False Then
+        If Placed = False Then
             If File.Exists(sTempFilePath) Then
                 File.Delete(sTempFilePath)
             End If
         End If
 
-        DesignPlace = False
+        Placed = False
 
         CatalogCode = Nothing
 
         strPanelTypeName = ""
-        Dim cComm As New cComm()
-        cComm.INI_Write(iniFileName, "Current Selected Type", strPanelTypeName, strINIPath)
-        cComm = Nothing
+        Dim Comm As New cComm()
+        Comm.INI_Write(iniFileName, "Current Selected Type", strPanelTypeName, strINIPath)
+        Comm = Nothing
 
         ' Set last, after the ini value has been cleared.
         ClosePanelBuilder = True
@@ -387,7 +387,7 @@ Public Class frmProjectBuiltSpc
 
         ' Set before Close so that FormClosed keeps the exchange file that was just written
         ' instead of deleting it.
-        DesignPlace = True
+        Placed = True
         Visible = False
 
         Close()
