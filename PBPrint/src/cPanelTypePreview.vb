@@ -31,18 +31,18 @@ Public Class cPanelTypePreview
         Dim LabelSplit() As String
         Dim k As Integer
 
-        ' All of these are sized from TypeIndex, so TypeIndex must be set before this runs.
-        ReDim ColorTextArray(mPublic.TypeIndex - 1)
-        ReDim ColorTextLabelTopArray(mPublic.TypeIndex - 1)
-        ReDim mPublic.OutsideColorTextLabel(mPublic.TypeIndex - 1, 1, mPublic.ColorLabelIndex)
-        ReDim mPublic.OutsideColorTextTop(mPublic.TypeIndex - 1, 1, mPublic.ColorLabelIndex)
-        ReDim mPublic.InsideColorTextLabel(mPublic.TypeIndex - 1, 1, mPublic.ColorLabelIndex)
-        ReDim mPublic.InsideColorTextTop(mPublic.TypeIndex - 1, 1, mPublic.ColorLabelIndex)
+        ' All of these are sized from TypeCount, so TypeCount must be set before this runs.
+        ReDim ColorTextArray(mPublic.TypeCount - 1)
+        ReDim ColorTextLabelTopArray(mPublic.TypeCount - 1)
+        ReDim mPublic.OutsideColorTextLabel(mPublic.TypeCount - 1, 1, mPublic.ColorLabelIndex)
+        ReDim mPublic.OutsideColorTextTop(mPublic.TypeCount - 1, 1, mPublic.ColorLabelIndex)
+        ReDim mPublic.InsideColorTextLabel(mPublic.TypeCount - 1, 1, mPublic.ColorLabelIndex)
+        ReDim mPublic.InsideColorTextTop(mPublic.TypeCount - 1, 1, mPublic.ColorLabelIndex)
 
         If InStr(colorText, ";") > 0 Then
             TmpColors = Split(colorText, ";")
             TmpLabels = Split(colorTextLabelTop, ";")
-            For i = 0 To mPublic.TypeIndex - 1
+            For i = 0 To mPublic.TypeCount - 1
                 ColorTextArray(i) = TmpColors(i)
                 ColorTextLabelTopArray(i) = TmpLabels(i)
             Next
@@ -53,7 +53,7 @@ Public Class cPanelTypePreview
             ColorTextLabelTopArray(i) = colorTextLabelTop
         End If
 
-        For i = 0 To mPublic.TypeIndex - 1
+        For i = 0 To mPublic.TypeCount - 1
             TmpColorArray = Split(ColorTextArray(i), "|")
             TmpLabelArray = Split(ColorTextLabelTopArray(i), "|")
             k = 0
@@ -89,11 +89,11 @@ Public Class cPanelTypePreview
     End Sub
 
     Private Sub GetNotes(ByVal sNote(,) As String)
-        ReDim mPublic.Notes(mPublic.TypeIndex - 1, 2)
+        ReDim mPublic.Notes(mPublic.TypeCount - 1, 2)
 
         Dim i, j As Integer
 
-        For i = 0 To mPublic.TypeIndex - 1
+        For i = 0 To mPublic.TypeCount - 1
             For j = 0 To 2
                 mPublic.Notes(i, j) = sNote(i, j)
             Next
@@ -105,18 +105,18 @@ Public Class cPanelTypePreview
     ''' fabColorLabel(i, 1) = "x,y" gives "y". Column 1 therefore needs at least two fields.
     ''' </summary>
     Private Sub GetColorLegend(ByVal fabColorLabel(,) As String)
-        ReDim mPublic.Fabric_Color_Legend(mPublic.TypeIndex - 1, 1)
-        Dim fabLabel(mPublic.TypeIndex - 1, 1) As String
+        ReDim mPublic.Fabric_Color_Legend(mPublic.TypeCount - 1, 1)
+        Dim fabLabel(mPublic.TypeCount - 1, 1) As String
         Dim ColorText1() As String
         Dim i, j As Integer
 
-        For i = 0 To mPublic.TypeIndex - 1 ' Selected panel type
+        For i = 0 To mPublic.TypeCount - 1 ' Selected panel type
             For j = 0 To 1
                 fabLabel(i, j) = fabColorLabel(i, j)
             Next
         Next
 
-        For i = 0 To mPublic.TypeIndex - 1 ' Selected panel type
+        For i = 0 To mPublic.TypeCount - 1 ' Selected panel type
             For j = 0 To 1
                 ColorText1 = Split(fabLabel(i, j), ",", )
                 mPublic.Fabric_Color_Legend(i, j) = ColorText1(j)
@@ -129,7 +129,7 @@ Public Class cPanelTypePreview
     ''' </summary>
     Private Sub GetTypesBitmap(ByVal bmpTypes() As Bitmap)
         Dim i As Integer
-        For i = 0 To mPublic.TypeIndex - 1
+        For i = 0 To mPublic.TypeCount - 1
             mPublic.PanelTypeDocument(i) = bmpTypes(i)
             mPublic.PanelTypeDocument_tmp(i) = bmpTypes(i)
         Next i
@@ -141,7 +141,7 @@ Public Class cPanelTypePreview
     ''' options into mPublic, then shows the preview form without waiting. It returns False only
     ''' when another process with this name is running.
     ''' </summary>
-    Public Function LoadPrintPreview(ByVal bmpTypes() As Bitmap, ByVal colorTop As String, ByVal colorText As String, ByVal prjName() As String, ByVal fabColorLegend(,) As String, ByVal frmHeight As Integer, ByVal bmpSurface As Bitmap, ByVal note(,) As String, ByVal color_Label_Index As Integer, ByVal SelectedPanelIndex As Integer, ByVal typeDescription() As String, ByVal OptionView() As PBComm.cPanelBuilder.PanelOptionPreviewType, ByVal ic As Icon, ByVal iniFile As String, ByRef isProjectSpc As Boolean, Optional ByVal frmWidth As Integer = 530, Optional ByVal showColorLbl As Boolean = True) As Boolean
+    Public Function LoadPrintPreview(ByVal bmpTypes() As Bitmap, ByVal colorTop As String, ByVal colorText As String, ByVal prjName() As String, ByVal fabColorLegend(,) As String, ByVal frmHeight As Integer, ByVal bmpSurface As Bitmap, ByVal note(,) As String, ByVal color_Label_Index As Integer, ByVal typeCount As Integer, ByVal typeDescription() As String, ByVal OptionView() As PBComm.cPanelBuilder.PanelOptionPreviewType, ByVal ic As Icon, ByVal iniFile As String, ByRef isProjectSpc As Boolean, Optional ByVal frmWidth As Integer = 530, Optional ByVal showColorLbl As Boolean = True) As Boolean
         Dim i, j, iMaxItem As Integer
 
         ' GetProcessesByName includes this process, so an upper bound above 0 means at least one
@@ -153,19 +153,19 @@ Public Class cPanelTypePreview
 
         showColorLegend = True ' at the start, enable to show all
 
-        ' TypeIndex must be assigned before the ReDims and helper calls below, because they all
+        ' TypeCount must be assigned before the ReDims and helper calls below, because they all
         ' size their arrays from it.
         mPublic.ColorLabelIndex = color_Label_Index
-        mPublic.TypeIndex = SelectedPanelIndex
+        mPublic.TypeCount = typeCount
         mPublic.ShowColorLabel = showColorLbl
         mPublic.iconicon = ic
         mPublic.strINIPath = iniFile
         mPublic.RunInsideProjectSpec = isProjectSpc
 
-        ReDim mPublic.PanelTypeDocument(mPublic.TypeIndex - 1)
-        ReDim mPublic.PanelTypeDocument_tmp(mPublic.TypeIndex - 1)
-        ReDim mPublic.OptionGridRows(mPublic.TypeIndex - 1)
-        ReDim mPublic.OptionGridColWidth(mPublic.TypeIndex - 1, 5) 'Label,Description and Price
+        ReDim mPublic.PanelTypeDocument(mPublic.TypeCount - 1)
+        ReDim mPublic.PanelTypeDocument_tmp(mPublic.TypeCount - 1)
+        ReDim mPublic.OptionGridRows(mPublic.TypeCount - 1)
+        ReDim mPublic.OptionGridColWidth(mPublic.TypeCount - 1, 5) 'Label,Description and Price
 
         mPublic.FormPreviewHeight = frmHeight
         mPublic.FormPreviewWidth = frmWidth
@@ -178,7 +178,7 @@ Public Class cPanelTypePreview
         GetNotes(note)
 
         ' PanelOptionsView grows one type at a time, and Preserve keeps the types already copied.
-        For i = 0 To mPublic.TypeIndex - 1
+        For i = 0 To mPublic.TypeCount - 1
             ReDim Preserve mPublic.PanelOptionsView(i)
             mPublic.PanelOptionsView(i).ItemCount = OptionView(i).ItemCount
             If iMaxItem < mPublic.PanelOptionsView(i).ItemCount Then
@@ -207,17 +207,17 @@ Public Class cPanelTypePreview
         Next
 
         ' define sizes
-        ReDim mPublic.OptionGridData(mPublic.TypeIndex - 1, 5, iMaxItem) 'Label,Description and Price
+        ReDim mPublic.OptionGridData(mPublic.TypeCount - 1, 5, iMaxItem) 'Label,Description and Price
         ' iMaxItem is the largest ItemCount of any type. The grid's item dimension therefore runs
         ' from 0 to iMaxItem and fits every type.
-        ReDim mPublic.OptionGridRowHeight(mPublic.TypeIndex - 1, iMaxItem)
+        ReDim mPublic.OptionGridRowHeight(mPublic.TypeCount - 1, iMaxItem)
 
-        ReDim mPublic.PanelTypeDescription(mPublic.TypeIndex - 1)
+        ReDim mPublic.PanelTypeDescription(mPublic.TypeCount - 1)
 
         ' put values to the type Description array
 
         Dim k As Integer
-        For k = 0 To mPublic.TypeIndex - 1
+        For k = 0 To mPublic.TypeCount - 1
             mPublic.PanelTypeDescription(k) = typeDescription(k)
         Next
 
@@ -240,7 +240,7 @@ Public Class cPanelTypePreview
     ''' Single-type entry point. It skips the colour text, the fabric legend and the surface image.
     ''' ColorLabelIndex and surfaceImage keep whatever an earlier call left.
     ''' </summary>
-    Public Function LoadPrintPreview(ByVal bmpTypes() As Bitmap, ByVal prjName() As String, ByVal frmHeight As Integer, ByVal note(,) As String, ByVal pnlIndex As Integer, ByVal typeDescription() As String, ByVal OptionView() As PBComm.cPanelBuilder.PanelOptionPreviewType, ByVal ic As Icon, ByVal iniFile As String, Optional ByVal frmWidth As Integer = 530, Optional ByVal ColorLegend As Boolean = False) As Boolean
+    Public Function LoadPrintPreview(ByVal bmpTypes() As Bitmap, ByVal prjName() As String, ByVal frmHeight As Integer, ByVal note(,) As String, ByVal typeCount As Integer, ByVal typeDescription() As String, ByVal OptionView() As PBComm.cPanelBuilder.PanelOptionPreviewType, ByVal ic As Icon, ByVal iniFile As String, Optional ByVal frmWidth As Integer = 530, Optional ByVal ColorLegend As Boolean = False) As Boolean
         Dim i, j, iMaxItem As Integer
 
         If UBound(System.Diagnostics.Process.GetProcessesByName(System.Diagnostics.Process.GetCurrentProcess.ProcessName)) > 0 Then
@@ -248,15 +248,15 @@ Public Class cPanelTypePreview
             Return (False)
         End If
 
-        mPublic.TypeIndex = pnlIndex
+        mPublic.TypeCount = typeCount
         showColorLegend = ColorLegend 'from HTML file #HasCustomColors or #NoColorVariation from below setting(ALWAYS)
         mPublic.iconicon = ic
         mPublic.strINIPath = iniFile
 
-        ReDim mPublic.PanelTypeDocument(mPublic.TypeIndex - 1)
-        ReDim mPublic.PanelTypeDocument_tmp(mPublic.TypeIndex - 1)
-        ReDim mPublic.OptionGridRows(mPublic.TypeIndex - 1)
-        ReDim mPublic.OptionGridColWidth(mPublic.TypeIndex - 1, 5) 'Label,Description and Price
+        ReDim mPublic.PanelTypeDocument(mPublic.TypeCount - 1)
+        ReDim mPublic.PanelTypeDocument_tmp(mPublic.TypeCount - 1)
+        ReDim mPublic.OptionGridRows(mPublic.TypeCount - 1)
+        ReDim mPublic.OptionGridColWidth(mPublic.TypeCount - 1, 5) 'Label,Description and Price
 
         mPublic.FormPreviewHeight = frmHeight
         mPublic.FormPreviewWidth = frmWidth
@@ -265,7 +265,7 @@ Public Class cPanelTypePreview
         GetTypesBitmap(bmpTypes)
         GetNotes(note)
 
-        For i = 0 To mPublic.TypeIndex - 1
+        For i = 0 To mPublic.TypeCount - 1
             ReDim Preserve mPublic.PanelOptionsView(i)
             mPublic.PanelOptionsView(i).ItemCount = OptionView(i).ItemCount
             If iMaxItem < mPublic.PanelOptionsView(i).ItemCount Then
@@ -292,15 +292,15 @@ Public Class cPanelTypePreview
         Next
 
         ' define sizes
-        ReDim mPublic.OptionGridData(mPublic.TypeIndex - 1, 5, iMaxItem) 'Label,Description and Price
-        ReDim mPublic.OptionGridRowHeight(mPublic.TypeIndex - 1, iMaxItem)
+        ReDim mPublic.OptionGridData(mPublic.TypeCount - 1, 5, iMaxItem) 'Label,Description and Price
+        ReDim mPublic.OptionGridRowHeight(mPublic.TypeCount - 1, iMaxItem)
 
-        ReDim mPublic.PanelTypeDescription(mPublic.TypeIndex - 1)
+        ReDim mPublic.PanelTypeDescription(mPublic.TypeCount - 1)
 
         ' put values to the type Description array
 
         Dim k As Integer
-        For k = 0 To mPublic.TypeIndex - 1
+        For k = 0 To mPublic.TypeCount - 1
             mPublic.PanelTypeDescription(k) = typeDescription(k)
         Next
 
@@ -399,14 +399,14 @@ Public Class cPanelTypePreview
         Dim iSlash As Integer
 
         Dim i As Integer
-        Dim strArr(mPublic.TypeIndex - 1) As String ' to hold the file names
-        ReDim mPublic.PanelTypeName(mPublic.TypeIndex - 1)
+        Dim strArr(mPublic.TypeCount - 1) As String ' to hold the file names
+        ReDim mPublic.PanelTypeName(mPublic.TypeCount - 1)
 
-        For i = 0 To mPublic.TypeIndex - 1
+        For i = 0 To mPublic.TypeCount - 1
             strArr(i) = prj_Name(i)
         Next
 
-        For i = 0 To mPublic.TypeIndex - 1
+        For i = 0 To mPublic.TypeCount - 1
             'get path
             iSlash = InStrRev(strArr(i), "\")
 

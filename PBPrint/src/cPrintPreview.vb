@@ -256,7 +256,7 @@ Public Class cPrintPreview
         If showType Then
             ' This reads the image width, so PanelTypeDocument(Index) must not be Nothing when
             ' this is called directly.
-            g.DrawString("Type " & (Index + 1) & " of " & TypeIndex, Fnt, Brushes.Black, CurrentX + PanelTypeDocument(Index).Width + 30, CurrentY)
+            g.DrawString("Type " & (Index + 1) & " of " & TypeCount, Fnt, Brushes.Black, CurrentX + PanelTypeDocument(Index).Width + 30, CurrentY)
         End If
         CurrentX += 5
         g.DrawString("Panel Type: " & PanelTypeName(Index), Fnt, Brushes.Black, CurrentX, CurrentY)

@@ -152,7 +152,7 @@ Public Class frmExportToExcel
         ExportToExcelApp()
 
         ' Puts the unscaled pictures back into the shared array after the export.
-        For i = 0 To TypeIndex - 1
+        For i = 0 To TypeCount - 1
             PanelTypeDocument(i) = PanelTypeDocument_tmp(i)
         Next
 
@@ -294,7 +294,7 @@ Public Class frmExportToExcel
     ''' Gets Excel and lists the panel types in type order, so that a list index is a type index.
     ''' </summary>
     Private Sub frmExportExcel_Load(ByVal sender As Object, ByVal e As EventArgs)
-        For i As Integer = 0 To TypeIndex - 1
+        For i As Integer = 0 To TypeCount - 1
             lstPanelTypes.Items.Add(PanelTypeName(i))
         Next
         Try

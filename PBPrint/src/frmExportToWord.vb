@@ -94,7 +94,7 @@ Public Class frmExportToWord
             End If
             ExportToWordApp()
             'Copy Images from a temp array
-            For i = 0 To TypeIndex - 1
+            For i = 0 To TypeCount - 1
                 PanelTypeDocument(i) = PanelTypeDocument_tmp(i)
             Next i
         End If
@@ -211,7 +211,7 @@ Public Class frmExportToWord
     ''' Gets Word and lists the panel types in type order, so that a list index is a type index.
     ''' </summary>
     Private Sub frmExportToWord_Load(ByVal sender As Object, ByVal e As EventArgs)
-        For i As Integer = 0 To TypeIndex - 1
+        For i As Integer = 0 To TypeCount - 1
             lstPanelTypes.Items.Add(PanelTypeName(i))
         Next
         Try

@@ -266,7 +266,7 @@ Public Class frmPrintPreview
         ' Print raises PrintPage for every page before it returns, so the copy back from
         ' PanelTypeDocument_tmp runs after all pages are drawn.
         myPrintDocument.Print()
-        For i As Int16 = 0 To mPublic.TypeIndex - 1
+        For i As Int16 = 0 To mPublic.TypeCount - 1
             mPublic.PanelTypeDocument(i) = mPublic.PanelTypeDocument_tmp(i)
         Next
     End Sub
@@ -333,7 +333,7 @@ Public Class frmPrintPreview
         Try
             ' Each PrintPage call draws one physical page, then sets HasMorePages and exits.
             ' Next_Type and more carry the position into the next call.
-            For i As Integer = Next_Type To mPublic.TypeIndex - 1
+            For i As Integer = Next_Type To mPublic.TypeCount - 1
                 With MyPrint
                     .Calculate(g)
                     .DrawPageNumber(g)
@@ -357,7 +357,7 @@ Public Class frmPrintPreview
                         e.HasMorePages = True
                         Exit Sub
                     Else
-                        If i < (mPublic.TypeIndex - 1) Then
+                        If i < (mPublic.TypeCount - 1) Then
                             e.HasMorePages = True
                             ' Move to the next type and reset the drawing cursor to the top of the
                             ' new page.
@@ -606,7 +606,7 @@ Public Class frmPrintPreview
         End With
         Try
             ' The first failure ends the loop, and files already written remain.
-            For i As Integer = 0 To mPublic.TypeIndex - 1
+            For i As Integer = 0 To mPublic.TypeCount - 1
                 bmp = path & "\" & mPublic.PanelTypeName(i) & ".bmp"
                 If File.Exists(bmp) Then File.Delete(bmp)
                 ' Written through a stream, so that the path is taken as File takes it.
@@ -779,7 +779,7 @@ Public Class frmPrintPreview
         ' lblM holds the 1-based page number. Save, navigation and the toolbar read the current
         ' index back as CInt(lblM.Text) - 1.
         lblM.Text = CStr(Index + 1)
-        lblN.Text = CStr(mPublic.TypeIndex)
+        lblN.Text = CStr(mPublic.TypeCount)
 
 
         ' Copy, paste and PanelTypeToExport act on CurrentPage.
@@ -794,7 +794,7 @@ Public Class frmPrintPreview
 #Region "ToolStrib Menu Events"
 #Region "Navigate"
     ''' <summary>
-    ''' pageIndex is the index NavigatePage moves from and checks against 0 and TypeIndex - 1.
+    ''' pageIndex is the index NavigatePage moves from and checks against 0 and TypeCount - 1.
     ''' </summary>
     Private pageIndex As Int16 'Page Index
     Private Sub NavigatePage(ByVal currentPage As String, ByVal pg As Int16)
@@ -807,18 +807,18 @@ Public Class frmPrintPreview
                 pageIndex -= 1
                 PaintPage(pageIndex)
             Case "NextPage"
-                If pageIndex = mPublic.TypeIndex - 1 Then
+                If pageIndex = mPublic.TypeCount - 1 Then
                     MsgBox("This is the last page.", MsgBoxStyle.Information, "Print Preview")
                     Exit Select
                 End If
                 pageIndex += 1
                 PaintPage(pageIndex)
             Case "Last"
-                If pageIndex = mPublic.TypeIndex - 1 Then
+                If pageIndex = mPublic.TypeCount - 1 Then
                     MsgBox("This is the last page.", MsgBoxStyle.Information, "Print Preview")
                     Exit Select
                 End If
-                pageIndex = mPublic.TypeIndex - 1
+                pageIndex = mPublic.TypeCount - 1
                 PaintPage(pageIndex)
             Case "First"
                 If pageIndex = 0 Then
@@ -921,7 +921,7 @@ Public Class frmPrintPreview
             ' C1Pdf measures in points, so each side is inset by 72 points, which is one inch. A
             ' 612 x 792 page leaves 468 x 648.
             rc.Inflate(-72, -72)
-            For i As Integer = 0 To mPublic.TypeIndex - 1
+            For i As Integer = 0 To mPublic.TypeCount - 1
                 C1Pdf = New C1PdfDocument
                 C1Pdf.DrawImage(mPublic.PanelTypeDocument(i), rc)
                 ' One PDF per type is written to the project folder under the type's name,
@@ -987,7 +987,7 @@ Public Class frmPrintPreview
     ''' first page.
     ''' </summary>
     Private Sub PaintAllPages()
-        For i As Int16 = 0 To mPublic.TypeIndex - 1
+        For i As Int16 = 0 To mPublic.TypeCount - 1
             PaintPage(i)
             ' This row count matches FillOptionGrid: ItemCount is the last row index, so rows run
             ' from 0 to ItemCount.
@@ -1014,7 +1014,7 @@ Public Class frmPrintPreview
             mPublic.OptionGridColWidth(i, 5) = grdOption.Columns(5).Width
         Next
         ' With a single type, page 0 is already the one on screen.
-        If mPublic.TypeIndex > 1 Then
+        If mPublic.TypeCount > 1 Then
             PaintPage(0)
         End If
     End Sub
@@ -1164,7 +1164,7 @@ Public Class frmPrintPreview
 
     Private Sub mnuPasteAllToACAD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPasteAllToACAD.Click
         ' Passes the last type index with pasteAll True, so every type is pasted.
-        DoPasteToAutoCAD(mPublic.TypeIndex - 1, True)
+        DoPasteToAutoCAD(mPublic.TypeCount - 1, True)
     End Sub
     ''' <summary>
     ''' Select To Paste One Page Or All 
@@ -1294,7 +1294,7 @@ Public Class frmPrintPreview
         typeHeight = pnlType.Height
         ' Indices follow the designer's AddRange order: 8 separator, 9 PrePage, 10 First,
         ' 11 NextPage, 12 Last. Reordering the toolbar changes which items these lines affect.
-        If mPublic.TypeIndex <= 1 Then
+        If mPublic.TypeCount <= 1 Then
             With Me.tbrPrint
                 .Items(12).Visible = False
                 .Items(8).Visible = False

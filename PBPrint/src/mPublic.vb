@@ -34,7 +34,7 @@ Module mPublic
     Public OptionGridData(,,) As String
     Public Fabric_Color_Legend(,) As String
     Public ColorLabelIndex As Integer
-    Public TypeIndex As Integer
+    Public TypeCount As Integer
 
     Public PanelTypeDocument() As Bitmap
     Public PanelTypeDocument_tmp() As Bitmap
