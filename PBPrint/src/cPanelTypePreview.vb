@@ -158,7 +158,7 @@ Public Class cPanelTypePreview
         mPublic.ColorLabelIndex = color_Label_Index
         mPublic.TypeCount = typeCount
         mPublic.ShowColorLabel = showColorLbl
-        mPublic.iconicon = ic
+        mPublic.FormIcon = ic
         mPublic.strINIPath = iniFile
         mPublic.RunInsideProjectSpec = isProjectSpc
 
@@ -250,7 +250,7 @@ Public Class cPanelTypePreview
 
         mPublic.TypeCount = typeCount
         showColorLegend = ColorLegend 'from HTML file #HasCustomColors or #NoColorVariation from below setting(ALWAYS)
-        mPublic.iconicon = ic
+        mPublic.FormIcon = ic
         mPublic.strINIPath = iniFile
 
         ReDim mPublic.PanelTypeDocument(mPublic.TypeCount - 1)
@@ -453,7 +453,7 @@ Public Class cPanelTypePreview
     ''' </summary>
     Public Function DoPrint(ByVal prjPath As String, ByVal ic As Icon) As Integer
         mPublic.strTheProjectPath = prjPath
-        mPublic.iconicon = ic
+        mPublic.FormIcon = ic
         Dim r As Boolean = DoPrint()
         Return (Me.SelectedListIndexToPrint)
     End Function

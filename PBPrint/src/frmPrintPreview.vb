@@ -215,7 +215,7 @@ Public Class frmPrintPreview
             .Document.DocumentName = myPrintDocument.DocumentName
             .Width = 700
             .Height = 800
-            .Icon = mPublic.iconicon
+            .Icon = mPublic.FormIcon
             .StartPosition = FormStartPosition.CenterScreen
             .MinimizeBox = False
             .TopMost = True
@@ -1278,7 +1278,7 @@ Public Class frmPrintPreview
     End Sub
 
     Private Sub frmPrintPreview_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        Me.Icon = mPublic.iconicon
+        Me.Icon = mPublic.FormIcon
         Me.Height = mPublic.FormPreviewHeight
         Me.Width = mPublic.FormPreviewWidth
         Dim m As PBComm.cDisableCloseButton

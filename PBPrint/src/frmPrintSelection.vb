@@ -6,7 +6,7 @@
 Public Class frmPrintSelection
 
     Private Sub frmPrintSelection_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        Me.Icon = mPublic.iconicon
+        Me.Icon = mPublic.FormIcon
         For Each fileName As String In System.IO.Directory.GetFiles(mPublic.strTheProjectPath, "*.pty")
             lstPanelTypes.Items.Add(System.IO.Path.GetFileName(fileName))
         Next

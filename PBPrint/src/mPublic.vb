@@ -56,7 +56,7 @@ Module mPublic
     Public CurrentPage As Integer
 
 
-    Public iconicon As System.Drawing.Icon
+    Public FormIcon As System.Drawing.Icon
     Public SelectedListIndex As Integer '·¸±â ÆäÀÌÁö
     Public strTheProjectPath As String
     Public strPaneltypeName As String
