@@ -203,7 +203,7 @@ Public Class cPanelTypePreview
                 mPublic.PanelOptionsView(i).IndexLevel(j) = OptionView(i).IndexLevel(j)
             Next j
             ' Sort out the positions of the options according to their level
-            Swap(i)
+            SortOptions(i)
         Next
 
         ' define sizes
@@ -288,7 +288,7 @@ Public Class cPanelTypePreview
                 mPublic.PanelOptionsView(i).IndexLevel(j) = OptionView(i).IndexLevel(j)
             Next j
             ' Sort out the positions of the options according to their level
-            Swap(i)
+            SortOptions(i)
         Next
 
         ' define sizes
@@ -320,7 +320,7 @@ Public Class cPanelTypePreview
     ''' with equal Side length keep their level order from the first pass. For example, levels 1,3,2
     ''' become 3,2,1. Sides "LR","","L" then become "","L","LR".
     ''' </summary>
-    Private Sub Swap(ByVal m As Integer)
+    Private Sub SortOptions(ByVal m As Integer)
         Dim Temp As String
         Dim i, j As Integer
         Dim TempLevel As Integer

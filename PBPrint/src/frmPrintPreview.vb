@@ -137,9 +137,9 @@ Public Class frmPrintPreview
     ''' <summary>
     ''' Create Label that texts inside and outside Color Area
     ''' </summary>
-    ''' <param name="createControl">False = Controls Removes True = Controls Created</param>
+    ''' <param name="showLabels">False = Labels Hidden True = Labels Shown</param>
     ''' <remarks></remarks>
-    Private Sub CreateControls(ByVal createControl As Boolean)
+    Private Sub CreateControls(ByVal showLabels As Boolean)
         Dim pt As New Point(0, 102)
         ' ReDim sizes both arrays to ColorLabelIndex + 1 entries, because the upper bound is
         ' inclusive, and discards the old references.
@@ -160,7 +160,7 @@ Public Class frmPrintPreview
                 ' these labels only in pnlType.Controls.
                 Me.Controls.Add(lbl)
                 .Parent = pnlType
-                .Visible = createControl
+                .Visible = showLabels
                 .Anchor = AnchorStyles.None
                 .BringToFront()
             End With
@@ -179,7 +179,7 @@ Public Class frmPrintPreview
                 Me.Controls.Add(lbl)
                 .Parent = pnlType
                 .Anchor = AnchorStyles.None
-                .Visible = createControl
+                .Visible = showLabels
                 .BringToFront()
             End With
             mPublic.ColorText_In(i) = lbl
@@ -423,8 +423,8 @@ Public Class frmPrintPreview
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Export2Word()
-        Dim frmPrint As New frmExportToWord
-        With frmPrint
+        Dim frmExport As New frmExportToWord
+        With frmExport
             .ShowDialog()
         End With
         ' Processes pending window messages once the modal export dialog has closed.
@@ -437,8 +437,8 @@ Public Class frmPrintPreview
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Export2Excel()
-        Dim frmPrint As New frmExportToExcel
-        With frmPrint
+        Dim frmExport As New frmExportToExcel
+        With frmExport
             .ShowDialog()
         End With
         Application.DoEvents()
@@ -797,8 +797,8 @@ Public Class frmPrintPreview
     ''' pageIndex is the index NavigatePage moves from and checks against 0 and TypeCount - 1.
     ''' </summary>
     Private pageIndex As Int16 'Page Index
-    Private Sub NavigatePage(ByVal currentPage As String, ByVal pg As Int16)
-        Select Case currentPage
+    Private Sub NavigatePage(ByVal direction As String, ByVal pg As Int16)
+        Select Case direction
             Case "PrePage"
                 If pageIndex <= 0 Then
                     MsgBox("This is the first page.", MsgBoxStyle.Information, "Print Preview")
