@@ -15,7 +15,7 @@ Public Class frmExportToExcel
   Private ExcelError As Boolean
   Private FilePath As String
 
-  Dim selectedItem As Integer
+  Dim checkedCount As Integer
 
   Public Sub New()
     InitializeComponent()
@@ -134,15 +134,15 @@ Public Class frmExportToExcel
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-        selectedItem = 0
+        checkedCount = 0
         With lstPanelTypes
             For i = 0 To .Items.Count - 1
                 If .GetItemChecked(i) Then
-                    selectedItem = selectedItem + 1
+                    checkedCount = checkedCount + 1
                 End If
             Next
         End With
-        If selectedItem = 0 Then
+        If checkedCount = 0 Then
             MsgBox("No panel type was selected.", MsgBoxStyle.Information, "Export to Excel")
             Me.Cursor = Cursors.Default
             Exit Sub
