@@ -18,11 +18,9 @@ Public Class cPanelTypePreview
     ''' gives type 0 outside A,B and inside C,D.
     ''' </summary>
     Private Sub GetColorText(ByVal colorText As String, ByVal colorTextLabelTop As String)
-        Dim ColorText1(1) As String      'Temp variable to hold split color text
         Dim ColorTextArray() As String   'Variable that holds split color text
         Dim ColorTextLabelTopArray() As String   'Variable that holds split color text
         Dim i, j, iLBound, iHBound As Integer       'Indixes of split color text in ordrr to assign correct label to color text
-        Dim ColorTextLabelTop1(1) As String   'Temp variable to hold split color text
         Dim TmpColors() As String
         Dim TmpLabels() As String
         Dim TmpLabelArray() As String
@@ -61,10 +59,7 @@ Public Class cPanelTypePreview
             ' This runs exactly twice, so every entry needs both a "|" outside part and an inside
             ' part.
             Do
-                ColorText1(k) = TmpColorArray(k)
-                ColorTextLabelTop1(k) = TmpLabelArray(k)
-
-                ColorSplit = Split(ColorText1(k), ",") 'Bottom Left:Bottom Right;...
+                ColorSplit = Split(TmpColorArray(k), ",") 'Bottom Left:Bottom Right;...
                 ' Each top label is matched to the colour field with the same index, so the label
                 ' text needs at least as many comma fields as the colour text.
                 LabelSplit = Split(TmpLabelArray(k), ",") 'Bottom Left:Bottom Right;...
@@ -106,19 +101,12 @@ Public Class cPanelTypePreview
     ''' </summary>
     Private Sub GetColorLegend(ByVal fabColorLabel(,) As String)
         ReDim mPublic.Fabric_Color_Legend(mPublic.TypeCount - 1, 1)
-        Dim fabLabel(mPublic.TypeCount - 1, 1) As String
         Dim ColorText1() As String
         Dim i, j As Integer
 
         For i = 0 To mPublic.TypeCount - 1 ' Selected panel type
             For j = 0 To 1
-                fabLabel(i, j) = fabColorLabel(i, j)
-            Next
-        Next
-
-        For i = 0 To mPublic.TypeCount - 1 ' Selected panel type
-            For j = 0 To 1
-                ColorText1 = Split(fabLabel(i, j), ",", )
+                ColorText1 = Split(fabColorLabel(i, j), ",", )
                 mPublic.Fabric_Color_Legend(i, j) = ColorText1(j)
             Next
         Next
@@ -399,29 +387,24 @@ Public Class cPanelTypePreview
         Dim iSlash As Integer
 
         Dim i As Integer
-        Dim strArr(mPublic.TypeCount - 1) As String ' to hold the file names
         ReDim mPublic.PanelTypeName(mPublic.TypeCount - 1)
 
         For i = 0 To mPublic.TypeCount - 1
-            strArr(i) = prj_Name(i)
-        Next
-
-        For i = 0 To mPublic.TypeCount - 1
             'get path
-            iSlash = InStrRev(strArr(i), "\")
+            iSlash = InStrRev(prj_Name(i), "\")
 
             If iSlash > 0 Then
                 ' InStrRev gives the 1-based position of the last "\". Used as a 0-based start,
                 ' that position begins just after the slash. For example, "C:\Prj\Door.pnl" has
                 ' the slash at 7, which yields "Door.pnl".
-                strProjectFileName = New String(strArr(i).ToCharArray(iSlash, Len(strArr(i)) - iSlash))
+                strProjectFileName = New String(prj_Name(i).ToCharArray(iSlash, Len(prj_Name(i)) - iSlash))
                 ' Drops the last four characters, so the name assumes a dot plus a three-letter
                 ' extension. "Door.pnl" becomes "Door".
                 mPublic.PanelTypeName(i) = New String(strProjectFileName.ToCharArray(0, Len(strProjectFileName) - 4))
 
                 ' This keeps the folder without its trailing slash, so "C:\Prj\Door.pnl" gives
                 ' "C:\Prj". Only the last type's folder remains.
-                mPublic.strTheProjectPath = strArr(i).Substring(0, iSlash - 1)
+                mPublic.strTheProjectPath = prj_Name(i).Substring(0, iSlash - 1)
             End If
         Next
     End Sub
@@ -454,7 +437,7 @@ Public Class cPanelTypePreview
     Public Function DoPrint(ByVal prjPath As String, ByVal ic As Icon) As Integer
         mPublic.strTheProjectPath = prjPath
         mPublic.FormIcon = ic
-        Dim r As Boolean = DoPrint()
+        DoPrint()
         Return (Me.SelectedListIndexToPrint)
     End Function
 
