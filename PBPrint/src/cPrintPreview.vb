@@ -102,7 +102,7 @@ Public Class cPrintPreview
                     For aY = 0 To TheDataGridView.Rows.Count - 1
                         cellFont = TheDataGridView.Rows(aY).DefaultCellStyle.Font
                         If cellFont Is Nothing Then cellFont = TheDataGridView.DefaultCellStyle.Font
-                        RowsHeight.Add(CType(TheDataGridView.Rows(aY).Height + 2, Integer))
+                        RowsHeight.Add(TheDataGridView.Rows(aY).Height + 2)
                         If TheDataGridView.Rows.Item(aY).Cells(j).Value IsNot Nothing Then
                             TextSize = g.MeasureString(TheDataGridView.Rows.Item(aY).Cells(j).Value.ToString().Trim(), cellFont)
                         End If
@@ -178,8 +178,7 @@ Public Class cPrintPreview
     Private Function XPosition() As Single
         ' When centred, the offset is the left margin plus half the space the current range
         ' leaves free. Example: margin 40, printable 700 and range 600 give 90.
-        Dim x As Single = IIf(CType(IsCenterOnPage, Boolean) = True, LeftMargin + ((PageWidth - RightMargin - LeftMargin) - mColumnPointsWidth.Item(mColumnPoint)) / 2, LeftMargin)
-        Return x
+        Return IIf(IsCenterOnPage, LeftMargin + ((PageWidth - RightMargin - LeftMargin) - mColumnPointsWidth.Item(mColumnPoint)) / 2, LeftMargin)
     End Function
 
     Public Sub DrawPageNumber(g As Graphics)
@@ -382,7 +381,7 @@ Public Class cPrintPreview
             RowBack = New SolidBrush(RowColor)
             AlternatingBack = New SolidBrush(RowColor)
             x = XPosition()
-            Dim RectF As RectangleF = New RectangleF(x, CurrentY, mColumnPointsWidth.Item(mColumnPoint), CType(OptionGridRowHeight(index, CurrentRow), Single))
+            Dim RectF As RectangleF = New RectangleF(x, CurrentY, mColumnPointsWidth.Item(mColumnPoint), OptionGridRowHeight(index, CurrentRow))
 
             ' Both brushes are white, so even and odd rows print alike.
             If CurrentRow Mod 2 = 0 Then
@@ -444,10 +443,9 @@ Public Class cPrintPreview
     ''' </summary>
     Public Function DrawDataGridView(ByRef g As Graphics, index As Integer, GridCols As Integer, GridRows As Integer) As Boolean
         Try
-            Dim blPrintMoreColumns As Boolean = DrawRows(g, index, GridCols, GridRows)
-            Return blPrintMoreColumns
+            Return DrawRows(g, index, GridCols, GridRows)
         Catch ex As Exception
-            MsgBox(ex.Message.ToString() + vbCr + ex.ToString(), MsgBoxStyle.Information, "Error print grid")
+            MsgBox(ex.Message + vbCr + ex.ToString(), MsgBoxStyle.Information, "Error print grid")
             Return False
         End Try
 
