@@ -46,7 +46,7 @@ Public Class frmExportToWord
                     strFileName = .FileName.Substring(pos)
                     FilePath = New String(.FileName.ToCharArray(0, pos))
                     ' Choosing the document already shown does nothing and does not reopen it.
-                    If strFileName = txtDoc.Text = True Then
+                    If strFileName = txtDoc.Text Then
                         Me.Cursor = Cursors.Default
                         Return False
                     Else
@@ -101,7 +101,6 @@ Public Class frmExportToWord
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub ExportToWordApp()
-        Dim zoom As Double
         Dim count As Integer
         Dim i As Integer
         Dim size As String
@@ -112,7 +111,6 @@ Public Class frmExportToWord
         size = New String(Me.cmbSize.Text.ToCharArray(0, Len(Me.cmbSize.Text) - 1))
         ' "75" becomes 0.75, stored back into the String size and passed on as the scale.
         size = CDbl(size) / 100
-        zoom = CDbl(size) / 100
 
         Try
             wdDoc = wdApp.ActiveDocument

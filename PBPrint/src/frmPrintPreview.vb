@@ -741,7 +741,6 @@ Public Class frmPrintPreview
     ''' <param name="Index">Index</param>
     ''' <remarks></remarks>
     Public Sub PaintPage(ByVal Index As Short)
-        Dim i1 As Integer = Index
         If mPublic.showColorLegend Then
             For i As Int32 = 0 To 1
                 mPublic.ColorLegend_Text(i).Text = "  " & mPublic.Fabric_Color_Legend(Index, i)
@@ -751,9 +750,9 @@ Public Class frmPrintPreview
                     For ii As Integer = 0 To mPublic.ColorLabelIndex
                         ' The second index selects the side: 0 for outside labels and 1 for inside
                         ' labels. Empty text hides the label.
-                        If mPublic.OutsideColorTextLabel(i1, i, ii) <> "" Then
-                            mPublic.ColorText_Out(ii).Text = mPublic.OutsideColorTextLabel(i1, i, ii)
-                            mPublic.ColorText_Out(ii).Top = mPublic.OutsideColorTextTop(i1, i, ii)
+                        If mPublic.OutsideColorTextLabel(Index, i, ii) <> "" Then
+                            mPublic.ColorText_Out(ii).Text = mPublic.OutsideColorTextLabel(Index, i, ii)
+                            mPublic.ColorText_Out(ii).Top = mPublic.OutsideColorTextTop(Index, i, ii)
                             mPublic.ColorText_Out(ii).Visible = mPublic.ShowColorLabel
                         Else
                             mPublic.ColorText_Out(ii).Visible = False
@@ -761,9 +760,9 @@ Public Class frmPrintPreview
                     Next
                 Else
                     For ii As Integer = 0 To mPublic.ColorLabelIndex
-                        If mPublic.InsideColorTextLabel(i1, i, ii) <> "" Then
-                            mPublic.ColorText_In(ii).Text = mPublic.InsideColorTextLabel(i1, i, ii)
-                            mPublic.ColorText_In(ii).Top = mPublic.InsideColorTextTop(i1, i, ii)
+                        If mPublic.InsideColorTextLabel(Index, i, ii) <> "" Then
+                            mPublic.ColorText_In(ii).Text = mPublic.InsideColorTextLabel(Index, i, ii)
+                            mPublic.ColorText_In(ii).Top = mPublic.InsideColorTextTop(Index, i, ii)
                             mPublic.ColorText_In(ii).Visible = mPublic.ShowColorLabel
                         Else
                             mPublic.ColorText_In(ii).Visible = False
@@ -772,7 +771,7 @@ Public Class frmPrintPreview
                 End If
             Next
         End If
-        picPanelTypePreview.Image = mPublic.PanelTypeDocument(i1)
+        picPanelTypePreview.Image = mPublic.PanelTypeDocument(Index)
         lblProjectName.Text = mPublic.strTheProjectName
         lblPanelType.Text = mPublic.PanelTypeName(Index)
         lblTypeDesc.Text = mPublic.PanelTypeDescription(Index)
@@ -1074,7 +1073,6 @@ Public Class frmPrintPreview
 #Region " Tool Strip "
     Private Sub tbrPrint_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles tbrPrint.ItemClicked
         If Wait Then Exit Sub
-        Dim myIndex As Integer = CInt(lblM.Text) - 1
         ' Actions are chosen by the Tag strings set in the designer. Navigation and ACAD buttons
         ' have their own Click handlers.
         Select Case e.ClickedItem.Tag.ToString
