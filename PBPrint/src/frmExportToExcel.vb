@@ -10,66 +10,66 @@ Imports Microsoft.Office.Interop
 
 Public Class frmExportToExcel
 
-  Dim cmm As New cComm
+    Dim cmm As New cComm
 
-  Private ExcelError As Boolean
-  Private FilePath As String
+    Private ExcelError As Boolean
+    Private FilePath As String
 
-  Dim checkedCount As Integer
+    Dim checkedCount As Integer
 
-  Public Sub New()
-    InitializeComponent()
-    AddHandler Load, AddressOf frmExportExcel_Load
-  End Sub
+    Public Sub New()
+        InitializeComponent()
+        AddHandler Load, AddressOf frmExportExcel_Load
+    End Sub
 
 #Region "FormEvents"
 
-  Private Sub bntClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntClose.Click
-    Me.Close()
-  End Sub
+    Private Sub bntClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntClose.Click
+        Me.Close()
+    End Sub
 
 
-  Private Sub bntNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntNew.Click
-    Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+    Private Sub bntNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntNew.Click
+        Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-    bntOpen.Enabled = False
-    CreateNewExcelWorkbook()
+        bntOpen.Enabled = False
+        CreateNewExcelWorkbook()
 
-    bntOk.Focus()
-    Application.DoEvents()
+        bntOk.Focus()
+        Application.DoEvents()
 
-    Me.Cursor = System.Windows.Forms.Cursors.Default
-  End Sub
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+    End Sub
 
-  ''' <summary>
-  ''' Strips every "$" from an absolute address such as "$B$3", giving "B3". The letters and digits
-  ''' can then be split apart and the row stepped.
-  ''' </summary>
-  Private Function GetSelectedRange(ByVal tmp As String) As String
-    Dim j As Integer
+    ''' <summary>
+    ''' Strips every "$" from an absolute address such as "$B$3", giving "B3". The letters and digits
+    ''' can then be split apart and the row stepped.
+    ''' </summary>
+    Private Function GetSelectedRange(ByVal tmp As String) As String
+        Dim j As Integer
 
-    Do While True
-      j = tmp.IndexOf("$")
-      If j < 0 Then Exit Do
-      tmp = tmp.Remove(j, 1)
-    Loop
+        Do While True
+            j = tmp.IndexOf("$")
+            If j < 0 Then Exit Do
+            tmp = tmp.Remove(j, 1)
+        Loop
 
-    GetSelectedRange = tmp
+        GetSelectedRange = tmp
 
-  End Function
+    End Function
 
-  Private Sub bntOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntOpen.Click
-    Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+    Private Sub bntOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntOpen.Click
+        Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-    If BrowseExcelFile() = True Then
-      OpenExcelWorkbook()
+        If BrowseExcelFile() = True Then
+            OpenExcelWorkbook()
 
-      bntOk.Focus()
-      Application.DoEvents()
-    End If
+            bntOk.Focus()
+            Application.DoEvents()
+        End If
 
-    Me.Cursor = System.Windows.Forms.Cursors.Default
-  End Sub
+        Me.Cursor = System.Windows.Forms.Cursors.Default
+    End Sub
 
     Private Sub bntExist_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bntExist.Click
         bntOpen.Enabled = True
@@ -201,18 +201,18 @@ Public Class frmExportToExcel
                 ' cell.
                 Clipboard.SetDataObject(PanelTypeDocument(i))
 
-        Try
-          ' Splits the cell address into column letters and row digits. For example, "B3" gives
-          ' "B" and "3", so the next picture goes to "B4".
-          For j = 0 To SelectedRange.Length - 1
-            If Not IsNumeric(SelectedRange.Substring(j, 1)) Then
-              NewRange = NewRange + SelectedRange.Substring(j, 1)
-              NewRange = NewRange.Trim
-            Else
-              NewRangeDigits = NewRangeDigits + SelectedRange.Substring(j, 1)
-              NewRangeDigits = NewRangeDigits.Trim
-            End If
-          Next
+                Try
+                    ' Splits the cell address into column letters and row digits. For example, "B3" gives
+                    ' "B" and "3", so the next picture goes to "B4".
+                    For j = 0 To SelectedRange.Length - 1
+                        If Not IsNumeric(SelectedRange.Substring(j, 1)) Then
+                            NewRange = NewRange + SelectedRange.Substring(j, 1)
+                            NewRange = NewRange.Trim
+                        Else
+                            NewRangeDigits = NewRangeDigits + SelectedRange.Substring(j, 1)
+                            NewRangeDigits = NewRangeDigits.Trim
+                        End If
+                    Next
 
                     XlSheet.Range(SelectedRange).Select()
                     XlSheet.PasteSpecial("Bitmap")
