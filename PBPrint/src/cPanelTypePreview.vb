@@ -395,14 +395,14 @@ Public Class cPanelTypePreview
 
             If iSlash > 0 Then
                 ' InStrRev gives the 1-based position of the last "\". Used as a 0-based start,
-                ' that position begins just after the slash. For example, "C:\Prj\Door.pnl" has
-                ' the slash at 7, which yields "Door.pnl".
+                ' that position begins just after the slash. For example, "C:\Prj\Door.pty" has
+                ' the slash at 7, which yields "Door.pty".
                 strProjectFileName = New String(prj_Name(i).ToCharArray(iSlash, Len(prj_Name(i)) - iSlash))
                 ' Drops the last four characters, so the name assumes a dot plus a three-letter
-                ' extension. "Door.pnl" becomes "Door".
+                ' extension. "Door.pty" becomes "Door".
                 mPublic.PanelTypeName(i) = New String(strProjectFileName.ToCharArray(0, Len(strProjectFileName) - 4))
 
-                ' This keeps the folder without its trailing slash, so "C:\Prj\Door.pnl" gives
+                ' This keeps the folder without its trailing slash, so "C:\Prj\Door.pty" gives
                 ' "C:\Prj". Only the last type's folder remains.
                 mPublic.strTheProjectPath = prj_Name(i).Substring(0, iSlash - 1)
             End If

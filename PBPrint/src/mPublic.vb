@@ -21,7 +21,7 @@ Module mPublic
 
     Public PanelTypeName() As String
     Public PanelTypeDescription() As String
-    Public Notes(,) As String 'C.Notes(typeSelected, index)typeSelected,tresh,classes 
+    Public Notes(,) As String 'Notes(type, line): the three note lines of each panel type
 
     ''' <summary>
     ''' Color labels start hidden while the color legend starts shown.
