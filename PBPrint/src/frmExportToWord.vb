@@ -1,6 +1,6 @@
 Imports System.IO
 Public Class frmExportToWord
-    Private selectedItem As Integer
+    Private checkedCount As Integer
     Private FilePath As String
     Private cmm As New PBComm.cComm
 
@@ -46,7 +46,7 @@ Public Class frmExportToWord
                     strFileName = .FileName.Substring(pos)
                     FilePath = New String(.FileName.ToCharArray(0, pos))
                     ' Choosing the document already shown does nothing and does not reopen it.
-                    If strFileName = txtDoc.Text = True Then
+                    If strFileName = txtDoc.Text Then
                         Me.Cursor = Cursors.Default
                         Return False
                     Else
@@ -79,29 +79,28 @@ Public Class frmExportToWord
         If DocName <> "" Then
             PreDocName = DocName
             'Verifying the checked items on the ListBox
-            selectedItem = 0
+            checkedCount = 0
             With Me.lstPanelTypes
                 For i = 0 To .Items.Count - 1
                     If .GetItemChecked(i) = True Then
-                        selectedItem = selectedItem + 1
+                        checkedCount = checkedCount + 1
                     End If
                 Next
             End With
-            If selectedItem = 0 Then
+            If checkedCount = 0 Then
                 MsgBox("No panel type was selected to export.", MsgBoxStyle.Information, "Export to Word")
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
             ExportToWordApp()
             'Copy Images from a temp array
-            For i = 0 To TypeIndex - 1
+            For i = 0 To TypeCount - 1
                 PanelTypeDocument(i) = PanelTypeDocument_tmp(i)
             Next i
         End If
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub ExportToWordApp()
-        Dim zoom As Double
         Dim count As Integer
         Dim i As Integer
         Dim size As String
@@ -112,7 +111,6 @@ Public Class frmExportToWord
         size = New String(Me.cmbSize.Text.ToCharArray(0, Len(Me.cmbSize.Text) - 1))
         ' "75" becomes 0.75, stored back into the String size and passed on as the scale.
         size = CDbl(size) / 100
-        zoom = CDbl(size) / 100
 
         Try
             wdDoc = wdApp.ActiveDocument
@@ -211,7 +209,7 @@ Public Class frmExportToWord
     ''' Gets Word and lists the panel types in type order, so that a list index is a type index.
     ''' </summary>
     Private Sub frmExportToWord_Load(ByVal sender As Object, ByVal e As EventArgs)
-        For i As Integer = 0 To TypeIndex - 1
+        For i As Integer = 0 To TypeCount - 1
             lstPanelTypes.Items.Add(PanelTypeName(i))
         Next
         Try

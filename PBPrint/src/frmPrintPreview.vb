@@ -137,9 +137,9 @@ Public Class frmPrintPreview
     ''' <summary>
     ''' Create Label that texts inside and outside Color Area
     ''' </summary>
-    ''' <param name="createControl">False = Controls Removes True = Controls Created</param>
+    ''' <param name="showLabels">False = Labels Hidden True = Labels Shown</param>
     ''' <remarks></remarks>
-    Private Sub CreateControls(ByVal createControl As Boolean)
+    Private Sub CreateControls(ByVal showLabels As Boolean)
         Dim pt As New Point(0, 102)
         ' ReDim sizes both arrays to ColorLabelIndex + 1 entries, because the upper bound is
         ' inclusive, and discards the old references.
@@ -160,7 +160,7 @@ Public Class frmPrintPreview
                 ' these labels only in pnlType.Controls.
                 Me.Controls.Add(lbl)
                 .Parent = pnlType
-                .Visible = createControl
+                .Visible = showLabels
                 .Anchor = AnchorStyles.None
                 .BringToFront()
             End With
@@ -179,7 +179,7 @@ Public Class frmPrintPreview
                 Me.Controls.Add(lbl)
                 .Parent = pnlType
                 .Anchor = AnchorStyles.None
-                .Visible = createControl
+                .Visible = showLabels
                 .BringToFront()
             End With
             mPublic.ColorText_In(i) = lbl
@@ -215,7 +215,7 @@ Public Class frmPrintPreview
             .Document.DocumentName = myPrintDocument.DocumentName
             .Width = 700
             .Height = 800
-            .Icon = mPublic.iconicon
+            .Icon = mPublic.FormIcon
             .StartPosition = FormStartPosition.CenterScreen
             .MinimizeBox = False
             .TopMost = True
@@ -266,7 +266,7 @@ Public Class frmPrintPreview
         ' Print raises PrintPage for every page before it returns, so the copy back from
         ' PanelTypeDocument_tmp runs after all pages are drawn.
         myPrintDocument.Print()
-        For i As Int16 = 0 To mPublic.TypeIndex - 1
+        For i As Int16 = 0 To mPublic.TypeCount - 1
             mPublic.PanelTypeDocument(i) = mPublic.PanelTypeDocument_tmp(i)
         Next
     End Sub
@@ -333,7 +333,7 @@ Public Class frmPrintPreview
         Try
             ' Each PrintPage call draws one physical page, then sets HasMorePages and exits.
             ' Next_Type and more carry the position into the next call.
-            For i As Integer = Next_Type To mPublic.TypeIndex - 1
+            For i As Integer = Next_Type To mPublic.TypeCount - 1
                 With MyPrint
                     .Calculate(g)
                     .DrawPageNumber(g)
@@ -357,7 +357,7 @@ Public Class frmPrintPreview
                         e.HasMorePages = True
                         Exit Sub
                     Else
-                        If i < (mPublic.TypeIndex - 1) Then
+                        If i < (mPublic.TypeCount - 1) Then
                             e.HasMorePages = True
                             ' Move to the next type and reset the drawing cursor to the top of the
                             ' new page.
@@ -423,8 +423,8 @@ Public Class frmPrintPreview
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Export2Word()
-        Dim frmPrint As New frmExportToWord
-        With frmPrint
+        Dim frmExport As New frmExportToWord
+        With frmExport
             .ShowDialog()
         End With
         ' Processes pending window messages once the modal export dialog has closed.
@@ -437,8 +437,8 @@ Public Class frmPrintPreview
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Export2Excel()
-        Dim frmPrint As New frmExportToExcel
-        With frmPrint
+        Dim frmExport As New frmExportToExcel
+        With frmExport
             .ShowDialog()
         End With
         Application.DoEvents()
@@ -606,7 +606,7 @@ Public Class frmPrintPreview
         End With
         Try
             ' The first failure ends the loop, and files already written remain.
-            For i As Integer = 0 To mPublic.TypeIndex - 1
+            For i As Integer = 0 To mPublic.TypeCount - 1
                 bmp = path & "\" & mPublic.PanelTypeName(i) & ".bmp"
                 If File.Exists(bmp) Then File.Delete(bmp)
                 ' Written through a stream, so that the path is taken as File takes it.
@@ -741,7 +741,6 @@ Public Class frmPrintPreview
     ''' <param name="Index">Index</param>
     ''' <remarks></remarks>
     Public Sub PaintPage(ByVal Index As Short)
-        Dim i1 As Integer = Index
         If mPublic.showColorLegend Then
             For i As Int32 = 0 To 1
                 mPublic.ColorLegend_Text(i).Text = "  " & mPublic.Fabric_Color_Legend(Index, i)
@@ -751,9 +750,9 @@ Public Class frmPrintPreview
                     For ii As Integer = 0 To mPublic.ColorLabelIndex
                         ' The second index selects the side: 0 for outside labels and 1 for inside
                         ' labels. Empty text hides the label.
-                        If mPublic.OutsideColorTextLabel(i1, i, ii) <> "" Then
-                            mPublic.ColorText_Out(ii).Text = mPublic.OutsideColorTextLabel(i1, i, ii)
-                            mPublic.ColorText_Out(ii).Top = mPublic.OutsideColorTextTop(i1, i, ii)
+                        If mPublic.OutsideColorTextLabel(Index, i, ii) <> "" Then
+                            mPublic.ColorText_Out(ii).Text = mPublic.OutsideColorTextLabel(Index, i, ii)
+                            mPublic.ColorText_Out(ii).Top = mPublic.OutsideColorTextTop(Index, i, ii)
                             mPublic.ColorText_Out(ii).Visible = mPublic.ShowColorLabel
                         Else
                             mPublic.ColorText_Out(ii).Visible = False
@@ -761,9 +760,9 @@ Public Class frmPrintPreview
                     Next
                 Else
                     For ii As Integer = 0 To mPublic.ColorLabelIndex
-                        If mPublic.InsideColorTextLabel(i1, i, ii) <> "" Then
-                            mPublic.ColorText_In(ii).Text = mPublic.InsideColorTextLabel(i1, i, ii)
-                            mPublic.ColorText_In(ii).Top = mPublic.InsideColorTextTop(i1, i, ii)
+                        If mPublic.InsideColorTextLabel(Index, i, ii) <> "" Then
+                            mPublic.ColorText_In(ii).Text = mPublic.InsideColorTextLabel(Index, i, ii)
+                            mPublic.ColorText_In(ii).Top = mPublic.InsideColorTextTop(Index, i, ii)
                             mPublic.ColorText_In(ii).Visible = mPublic.ShowColorLabel
                         Else
                             mPublic.ColorText_In(ii).Visible = False
@@ -772,14 +771,14 @@ Public Class frmPrintPreview
                 End If
             Next
         End If
-        picPanelTypePreview.Image = mPublic.PanelTypeDocument(i1)
+        picPanelTypePreview.Image = mPublic.PanelTypeDocument(Index)
         lblProjectName.Text = mPublic.strTheProjectName
         lblPanelType.Text = mPublic.PanelTypeName(Index)
         lblTypeDesc.Text = mPublic.PanelTypeDescription(Index)
         ' lblM holds the 1-based page number. Save, navigation and the toolbar read the current
         ' index back as CInt(lblM.Text) - 1.
         lblM.Text = CStr(Index + 1)
-        lblN.Text = CStr(mPublic.TypeIndex)
+        lblN.Text = CStr(mPublic.TypeCount)
 
 
         ' Copy, paste and PanelTypeToExport act on CurrentPage.
@@ -794,11 +793,11 @@ Public Class frmPrintPreview
 #Region "ToolStrib Menu Events"
 #Region "Navigate"
     ''' <summary>
-    ''' pageIndex is the index NavigatePage moves from and checks against 0 and TypeIndex - 1.
+    ''' pageIndex is the index NavigatePage moves from and checks against 0 and TypeCount - 1.
     ''' </summary>
     Private pageIndex As Int16 'Page Index
-    Private Sub NavigatePage(ByVal currentPage As String, ByVal pg As Int16)
-        Select Case currentPage
+    Private Sub NavigatePage(ByVal direction As String, ByVal pg As Int16)
+        Select Case direction
             Case "PrePage"
                 If pageIndex <= 0 Then
                     MsgBox("This is the first page.", MsgBoxStyle.Information, "Print Preview")
@@ -807,18 +806,18 @@ Public Class frmPrintPreview
                 pageIndex -= 1
                 PaintPage(pageIndex)
             Case "NextPage"
-                If pageIndex = mPublic.TypeIndex - 1 Then
+                If pageIndex = mPublic.TypeCount - 1 Then
                     MsgBox("This is the last page.", MsgBoxStyle.Information, "Print Preview")
                     Exit Select
                 End If
                 pageIndex += 1
                 PaintPage(pageIndex)
             Case "Last"
-                If pageIndex = mPublic.TypeIndex - 1 Then
+                If pageIndex = mPublic.TypeCount - 1 Then
                     MsgBox("This is the last page.", MsgBoxStyle.Information, "Print Preview")
                     Exit Select
                 End If
-                pageIndex = mPublic.TypeIndex - 1
+                pageIndex = mPublic.TypeCount - 1
                 PaintPage(pageIndex)
             Case "First"
                 If pageIndex = 0 Then
@@ -921,7 +920,7 @@ Public Class frmPrintPreview
             ' C1Pdf measures in points, so each side is inset by 72 points, which is one inch. A
             ' 612 x 792 page leaves 468 x 648.
             rc.Inflate(-72, -72)
-            For i As Integer = 0 To mPublic.TypeIndex - 1
+            For i As Integer = 0 To mPublic.TypeCount - 1
                 C1Pdf = New C1PdfDocument
                 C1Pdf.DrawImage(mPublic.PanelTypeDocument(i), rc)
                 ' One PDF per type is written to the project folder under the type's name,
@@ -987,7 +986,7 @@ Public Class frmPrintPreview
     ''' first page.
     ''' </summary>
     Private Sub PaintAllPages()
-        For i As Int16 = 0 To mPublic.TypeIndex - 1
+        For i As Int16 = 0 To mPublic.TypeCount - 1
             PaintPage(i)
             ' This row count matches FillOptionGrid: ItemCount is the last row index, so rows run
             ' from 0 to ItemCount.
@@ -1014,7 +1013,7 @@ Public Class frmPrintPreview
             mPublic.OptionGridColWidth(i, 5) = grdOption.Columns(5).Width
         Next
         ' With a single type, page 0 is already the one on screen.
-        If mPublic.TypeIndex > 1 Then
+        If mPublic.TypeCount > 1 Then
             PaintPage(0)
         End If
     End Sub
@@ -1074,7 +1073,6 @@ Public Class frmPrintPreview
 #Region " Tool Strip "
     Private Sub tbrPrint_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles tbrPrint.ItemClicked
         If Wait Then Exit Sub
-        Dim myIndex As Integer = CInt(lblM.Text) - 1
         ' Actions are chosen by the Tag strings set in the designer. Navigation and ACAD buttons
         ' have their own Click handlers.
         Select Case e.ClickedItem.Tag.ToString
@@ -1164,7 +1162,7 @@ Public Class frmPrintPreview
 
     Private Sub mnuPasteAllToACAD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPasteAllToACAD.Click
         ' Passes the last type index with pasteAll True, so every type is pasted.
-        DoPasteToAutoCAD(mPublic.TypeIndex - 1, True)
+        DoPasteToAutoCAD(mPublic.TypeCount - 1, True)
     End Sub
     ''' <summary>
     ''' Select To Paste One Page Or All 
@@ -1278,7 +1276,7 @@ Public Class frmPrintPreview
     End Sub
 
     Private Sub frmPrintPreview_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
-        Me.Icon = mPublic.iconicon
+        Me.Icon = mPublic.FormIcon
         Me.Height = mPublic.FormPreviewHeight
         Me.Width = mPublic.FormPreviewWidth
         Dim m As PBComm.cDisableCloseButton
@@ -1294,7 +1292,7 @@ Public Class frmPrintPreview
         typeHeight = pnlType.Height
         ' Indices follow the designer's AddRange order: 8 separator, 9 PrePage, 10 First,
         ' 11 NextPage, 12 Last. Reordering the toolbar changes which items these lines affect.
-        If mPublic.TypeIndex <= 1 Then
+        If mPublic.TypeCount <= 1 Then
             With Me.tbrPrint
                 .Items(12).Visible = False
                 .Items(8).Visible = False

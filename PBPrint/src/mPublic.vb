@@ -21,7 +21,7 @@ Module mPublic
 
     Public PanelTypeName() As String
     Public PanelTypeDescription() As String
-    Public Notes(,) As String 'C.Notes(typeSelected, index)typeSelected,tresh,classes 
+    Public Notes(,) As String 'Notes(type, line): the three note lines of each panel type
 
     ''' <summary>
     ''' Color labels start hidden while the color legend starts shown.
@@ -34,7 +34,7 @@ Module mPublic
     Public OptionGridData(,,) As String
     Public Fabric_Color_Legend(,) As String
     Public ColorLabelIndex As Integer
-    Public TypeIndex As Integer
+    Public TypeCount As Integer
 
     Public PanelTypeDocument() As Bitmap
     Public PanelTypeDocument_tmp() As Bitmap
@@ -56,7 +56,7 @@ Module mPublic
     Public CurrentPage As Integer
 
 
-    Public iconicon As System.Drawing.Icon
+    Public FormIcon As System.Drawing.Icon
     Public SelectedListIndex As Integer '·¸±â ÆäÀÌÁö
     Public strTheProjectPath As String
     Public strPaneltypeName As String
