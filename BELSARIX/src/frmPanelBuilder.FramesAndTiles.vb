@@ -14,7 +14,7 @@ Partial Public Class frmPanelBuilder
 
 #End Region
 
-    Private Sub OutsidePanel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseDown, OutsidePanel_1.MouseDown, OutsidePanel_2.MouseDown,
+    Private Sub FramePanel_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseDown, OutsidePanel_1.MouseDown, OutsidePanel_2.MouseDown,
         InsidePanel_0.MouseDown, InsidePanel_1.MouseDown, InsidePanel_2.MouseDown
 
         ' Only the left button inserts. The right button is left for the panel menu.
@@ -24,10 +24,10 @@ Partial Public Class frmPanelBuilder
     End Sub
 
     ''' <summary>
-    ''' Serves the inside panels as well: the tile position, accepted area and checks are those of
-    ''' the panel under the mouse.
+    ''' Serves the outside and inside panels alike: the tile position, accepted area and checks are
+    ''' those of the panel under the mouse.
     ''' </summary>
-    Private Sub OutsidePanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseMove, OutsidePanel_1.MouseMove, OutsidePanel_2.MouseMove,
+    Private Sub FramePanel_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles OutsidePanel_0.MouseMove, OutsidePanel_1.MouseMove, OutsidePanel_2.MouseMove,
         InsidePanel_0.MouseMove, InsidePanel_1.MouseMove, InsidePanel_2.MouseMove
         Dim panelL As Integer
         Dim panelR As Integer
@@ -105,7 +105,7 @@ Partial Public Class frmPanelBuilder
     ''' A Ctrl press counts only while a tile is captured, and it ends dragging. Any other key
     ''' clears the Ctrl state. Key up always clears it.
     ''' </summary>
-    Private Sub frmBuilder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmPanelBuilder_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.ControlKey And Captured Then
             CtrL_Down = True
@@ -116,7 +116,7 @@ Partial Public Class frmPanelBuilder
 
     End Sub
 
-    Private Sub frmBuilder_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub frmPanelBuilder_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         CtrL_Down = False
     End Sub
 
@@ -229,7 +229,7 @@ Partial Public Class frmPanelBuilder
     ''' Ignored while wait is set. The old frame is cleared before cPanel(0), the base panel, is
     ''' given its type and height.
     ''' </summary>
-    Private Sub Ex_BaseFrame_0_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Ex_BaseFrame_6.MouseDown,
+    Private Sub Ex_BaseFrame_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Ex_BaseFrame_6.MouseDown,
         Ex_BaseFrame_5.MouseDown, Ex_BaseFrame_4.MouseDown, Ex_BaseFrame_3.MouseDown, Ex_BaseFrame_2.MouseDown, Ex_BaseFrame_1.MouseDown, Ex_BaseFrame_0.MouseDown
         Dim p As cPRIDALINPanel
         If wait = True Then Exit Sub
@@ -536,11 +536,11 @@ Partial Public Class frmPanelBuilder
         Tab_Page(n).BringToFront()
     End Sub
 
-    Private Sub PanaelOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PanelOptions_0.Click, PanelOptions_1.Click, mnuPanelOptions.Click, mnuCPanel.Click
+    Private Sub PanelOptions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PanelOptions_0.Click, PanelOptions_1.Click, mnuPanelOptions.Click, mnuCPanel.Click
         If OutsidePanel_0.Visible = True Then ShowPanelOptions(False)
     End Sub
 
-    Private Sub PanaelOptions_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelOptions_0.MouseMove, PanelOptions_1.MouseMove
+    Private Sub PanelOptions_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelOptions_0.MouseMove, PanelOptions_1.MouseMove
         PanelOptionPage(True)
     End Sub
 
@@ -602,7 +602,7 @@ Partial Public Class frmPanelBuilder
     ''' The color returned from the editor is written to settings and saved at once, so it carries
     ''' over to the next run.
     ''' </summary>
-    Private Sub picStatusBarColor_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles picStatusBarColor.Click
+    Private Sub picStatusBarColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picStatusBarColor.Click
         EditTileColor(picStatusBarColor.BackColor, False)
         My.Settings.FabricColor = picStatusBarColor.BackColor
         My.Settings.Save()

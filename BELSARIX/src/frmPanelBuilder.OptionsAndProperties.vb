@@ -231,7 +231,7 @@ Partial Public Class frmPanelBuilder
         End If
     End Sub
 
-    Private Sub lblFrame2PN_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlPartnumber0.MouseMove, lblFrame0PN.MouseMove, pnlPartnumber2.MouseMove, lblFrame2PN.MouseMove, pnlPartnumber1.MouseMove, lblFrame1PN.MouseMove
+    Private Sub lblFramePN_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pnlPartnumber0.MouseMove, lblFrame0PN.MouseMove, pnlPartnumber2.MouseMove, lblFrame2PN.MouseMove, pnlPartnumber1.MouseMove, lblFrame1PN.MouseMove
         selectedPanelIndex = cmm.ConvertStrToInt(CType(sender, Control).Tag.ToString())
         OptionEditing = True
         If mDeclare.cPanel(selectedPanelIndex).Complete Then
@@ -241,7 +241,7 @@ Partial Public Class frmPanelBuilder
         End If
     End Sub
 
-    Private Sub lblFrame0OPT_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlPartnumber0.MouseLeave, lblFrame0PN.MouseLeave, lblFrame0OPT.MouseLeave, pnlPartnumber2.MouseLeave, lblFrame2OPT.MouseLeave, lblFrame2PN.MouseLeave, pnlPartnumber1.MouseLeave, lblFrame1OPT.MouseLeave, lblFrame1PN.MouseLeave
+    Private Sub lblFrame_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles pnlPartnumber0.MouseLeave, lblFrame0PN.MouseLeave, lblFrame0OPT.MouseLeave, pnlPartnumber2.MouseLeave, lblFrame2OPT.MouseLeave, lblFrame2PN.MouseLeave, pnlPartnumber1.MouseLeave, lblFrame1OPT.MouseLeave, lblFrame1PN.MouseLeave
         OptionEditing = False
         ToolTip.ToolTipTitle = Nothing
     End Sub
@@ -434,7 +434,7 @@ Partial Public Class frmPanelBuilder
             End If
         End If
     End Sub
-    Private Sub PropertyWindowUpdtated(ByVal isToptrim As Boolean, ByVal isPad As Boolean)
+    Private Sub PropertyWindowUpdated(ByVal isToptrim As Boolean, ByVal isPad As Boolean)
 
         If Not isPad Then
             If isToptrim Then
@@ -511,7 +511,7 @@ Partial Public Class frmPanelBuilder
                     ' or UpdatePadProperty.
                     strTag2 = e.ChangedItem.Value.ToString()
             End Select
-            PropertyWindowUpdtated(False, True)
+            PropertyWindowUpdated(False, True)
             ' Every property edit marks the type as changed, including edits with no case above.
             mDeclare.typeChanged = True
         End With
@@ -552,7 +552,7 @@ Partial Public Class frmPanelBuilder
         ' Guards the refresh so SelectedGridItemChanged does not reopen the catalogue.
         newProperty = True
         ShowPropertyWindow(False, True)
-        PropertyWindowUpdtated(False, True)
+        PropertyWindowUpdated(False, True)
         newProperty = False
     End Sub
 
@@ -560,7 +560,7 @@ Partial Public Class frmPanelBuilder
         If e.ChangedItem.PropertyDescriptor.Name = "Tag2" Then
             strTag2 = e.ChangedItem.Value.ToString()
         End If
-        PropertyWindowUpdtated(False, False)
+        PropertyWindowUpdated(False, False)
         mDeclare.typeChanged = True
     End Sub
 
