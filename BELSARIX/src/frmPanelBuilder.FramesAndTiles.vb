@@ -134,19 +134,19 @@ Partial Public Class frmPanelBuilder
     ''' a 5-pixel overlap is accepted.
     ''' </summary>
     Private Function BadInsertionPoint(ByVal X1 As Integer, ByVal Y1 As Integer, ByVal Y2 As Integer) As Boolean
-        Dim Ctrt As Integer
+        Dim i As Integer
         Dim otherY1, otherY2 As Integer
         Dim otherX1, otherX2 As Integer
 
-        Ctrt = 0
+        i = 0
         ' Tile slots run from 0 to 31. Only slots marked Placed are checked, so with nothing
         ' placed every point is good.
-        Do Until Ctrt > 31
-            If cTile(Ctrt).Placed Then
-                otherY1 = cTile(Ctrt).Top
-                otherY2 = otherY1 + cTile(Ctrt).Height
-                otherX1 = cTile(Ctrt).Left
-                otherX2 = cTile(Ctrt).Left + cTile(Ctrt).Width
+        Do Until i > 31
+            If cTile(i).Placed Then
+                otherY1 = cTile(i).Top
+                otherY2 = otherY1 + cTile(i).Height
+                otherX1 = cTile(i).Left
+                otherX2 = cTile(i).Left + cTile(i).Width
                 If Y1 >= otherY1 And Y2 <= otherY2 Then
                     If X1 <= otherX2 And X1 >= otherX1 - 10 Then
                         Return True
@@ -165,7 +165,7 @@ Partial Public Class frmPanelBuilder
                     End If
                 End If
             End If
-            Ctrt += 1
+            i += 1
         Loop
 
         Return False
@@ -178,24 +178,24 @@ Partial Public Class frmPanelBuilder
     ''' the last mouse move.
     ''' </summary>
     Private Sub InsertTile(ByVal TheLocation As PanelLocations)
-        Dim Ctrt As Short
+        Dim NewTile As Short
 
         If Captured = False Then Exit Sub
         If CtrL_Down = False Then Exit Sub
         If Ctrl_Insert = False Then Exit Sub
-        Ctrt = mTileInfo.AvailableTile()
+        NewTile = mTileInfo.AvailableTile()
         ' AvailableTile returns 100 when no free slot is left.
-        If Ctrt = 100 Then
+        If NewTile = 100 Then
             MsgBox("Ran out of tiles to insert.", MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, "  Could Not Find Available Tile")
             Exit Sub
         End If
 
-        CopyTile(Captured_index, Ctrt, Insert_Level, TheLocation)
-        If CheckIfTileOnOppositeSide(Ctrt) Then
-            ClearTile(Ctrt)
+        CopyTile(Captured_index, NewTile, Insert_Level, TheLocation)
+        If CheckIfTileOnOppositeSide(NewTile) Then
+            ClearTile(NewTile)
             Status_Text_Icon("Glass and open tiles go outside, across from no other tile.", My.Resources.Button_Red)
         Else
-            PlaceGlassOpenBack(Ctrt)
+            PlaceGlassOpenBack(NewTile)
         End If
 
     End Sub

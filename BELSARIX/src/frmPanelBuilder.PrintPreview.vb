@@ -13,14 +13,14 @@ Partial Public Class frmPanelBuilder
     ''' together, one line per grid cell, so their lines stay aligned.
     ''' </summary>
     Private Sub SetupPanelOptionStructure(ByVal m As Integer)
-        Dim d, level, GridRow, GridColumn As Integer
+        Dim d, TileIndex, GridRow, GridColumn As Integer
         Dim Index As Integer
         Dim firstCell As Boolean
         ' d is the index of the last row written, so it stays -1 when no row is added.
         d = -1
         Index = 7
-        For level = 0 To 31
-            With cTile(level)
+        For TileIndex = 0 To 31
+            With cTile(TileIndex)
                 If .Placed Then
                     If .Caption.Trim <> "" Then
                         If .GTable_Counter > 0 Then
@@ -65,7 +65,7 @@ Partial Public Class frmPanelBuilder
                     End If
                 End If
             End With
-        Next level
+        Next TileIndex
 
         ' Frame panels are added after all tiles, from index 2 down to 0, and get a blank side.
         For Index = 2 To 0 Step -1

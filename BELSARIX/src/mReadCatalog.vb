@@ -155,7 +155,7 @@ Module mReadCatalog
         Dim FileReader As System.IO.StreamReader
 
         Dim sReadString As String
-        Dim sKey As String
+        Dim sValue As String
 
         Dim c As Integer        'counter for g tables
         Dim o As Integer        'and counter for options
@@ -222,25 +222,25 @@ Module mReadCatalog
         Try
             Do Until FileReader.Peek = -1 ' end of file
                 sReadString = FileReader.ReadLine ' read one line
-                sKey = Trim(sReadString.Substring(3)) 'get data after key
+                sValue = Trim(sReadString.Substring(3)) 'get data after key
                 sReadString = Trim(UCase(sReadString.Substring(0, 3))) 'make case insensive 'get first char
                 Select Case sReadString
                     Case "PN="
-                        sPN = sKey
+                        sPN = sValue
                     Case "PD="
-                        sPD = sKey
+                        sPD = sValue
                     Case "PL="
-                        sPL = sKey
+                        sPL = sValue
                     Case "WT="
-                        sWT = sKey
+                        sWT = sValue
                     Case "PZ="
-                        sPZ = sKey
+                        sPZ = sValue
                     Case "IM="
-                        sIM = sKey
+                        sIM = sValue
                     Case "CG="
-                        sCG = sKey
+                        sCG = sValue
                     Case "VO="
-                        sVO = sKey
+                        sVO = sValue
                     ' Only the next number in sequence matches. The first G line must be "G0=",
                     ' which opens table 1, then "G1=" opens table 2. An out-of-sequence G line is
                     ' ignored, and its options join the current table.
@@ -265,18 +265,18 @@ Module mReadCatalog
                     ' OG, ON, OD and OL values attach to the most recent PO line. Any that come
                     ' before it land in column 0 and are dropped.
                     Case "OG="
-                        strOGs(GIndex, POCounter) = sKey
+                        strOGs(GIndex, POCounter) = sValue
                     Case "ON="
-                        strONs(GIndex, POCounter) = sKey
+                        strONs(GIndex, POCounter) = sValue
 
                     Case "OD="
-                        strODs(GIndex, POCounter) = sKey
+                        strODs(GIndex, POCounter) = sValue
 
                         'At this time the program isn't bringing in the SIF name.
 
 
                     Case "OL="
-                        strOLs(GIndex, POCounter) = sKey
+                        strOLs(GIndex, POCounter) = sValue
 
                 End Select
             Loop
