@@ -131,7 +131,7 @@ Partial Public Class frmPanelBuilder
         ColorTextTop_1 = ""
         Do While Index <= 31
             If cTile(Index).Placed Then
-                If cTile(Index).PanelLocation = 2 Then
+                If cTile(Index).PanelLocation = PanelLocations.Inside_Panel Then
                     TopArray_1(i_1) = cTile(Index).Top - 60
                     If ColorTextTop_1 = "" Then
                         ColorTextTop_1 = CStr(TopArray_1(i_1))
@@ -167,7 +167,7 @@ Partial Public Class frmPanelBuilder
         TileColorTextLabel_Str1_Text = ""
         Do While Index <= 31
             If cTile(Index).Placed Then
-                If cTile(Index).PanelLocation = 2 Then
+                If cTile(Index).PanelLocation = PanelLocations.Inside_Panel Then
                     TileColorTextLabel_str1(i_1) = FindTileColorLabel(cTile(Index).ButtonColor, Index)
                     If TileColorTextLabel_Str1_Text = "" Then
                         TileColorTextLabel_Str1_Text = TileColorTextLabel_str1(i_1)
@@ -178,7 +178,7 @@ Partial Public Class frmPanelBuilder
                 End If
                 ' Unlike ColorTextLabelTop, tiles at locations other than 1 and 2 are left out
                 ' here.
-                If cTile(Index).PanelLocation = 1 Then
+                If cTile(Index).PanelLocation = PanelLocations.plOutside Then
                     TileColorTextLabel_str0(i_0) = FindTileColorLabel(cTile(Index).ButtonColor, Index)
                     If TileColorTextLabel_Str0_Text = "" Then
                         TileColorTextLabel_Str0_Text = TileColorTextLabel_str0(i_0)
