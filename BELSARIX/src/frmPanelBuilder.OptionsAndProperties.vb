@@ -291,7 +291,7 @@ Partial Public Class frmPanelBuilder
             End If
         End With
 
-        SetToolTips(CType(sender, Control), Tips, Title, ToolTipIcon.Info)
+        SetToolTips(sender, Tips, Title, ToolTipIcon.Info)
         ' This runs after SetToolTips, so this message replaces the tip text it put in the status
         ' bar.
         Status_Text_Icon("Right click for Options", Nothing)

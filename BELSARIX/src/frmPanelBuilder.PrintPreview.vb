@@ -1,7 +1,6 @@
 Imports System.Math
 Imports BELSARIX.mDeclare
 Imports DragButton.PBDragButton
-Imports PBPrint.cPrint
 Imports System.Drawing.Printing
 
 Partial Public Class frmPanelBuilder

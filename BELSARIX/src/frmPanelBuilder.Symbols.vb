@@ -324,7 +324,7 @@ Partial Public Class frmPanelBuilder
                         ' symbols declare 0.
                         PrintLine(mdsFile, "NumAttr=" & CStr(AttributeCount))
                         ' Writes only the first character, 2 or 3.
-                        PrintLine(mdsFile, "ST=" & Sym2D3D.ToString.Substring(0, 1))
+                        PrintLine(mdsFile, "ST=" & Sym2D3D.Substring(0, 1))
                         PrintLine(mdsFile, "PW=" & CStr(WidthO))
                         PrintLine(mdsFile, "PD=" & CStr(PHeight))
                         'will not have any cutouts on the insides of the 007 style symbol
@@ -622,7 +622,7 @@ Partial Public Class frmPanelBuilder
                                 IPX = 0
                                 IPY = 0
                                 IPZ = 0
-                                TextPlacementLocation(i, CInt(WidthO), PHeight, IPX, IPY, IPZ)
+                                TextPlacementLocation(i, WidthO, PHeight, IPX, IPY, IPZ)
                                 IPLine = Trim(CStr(IPX)) & "," & Trim(CStr(IPY)) & "," & Trim(CStr(IPZ))
                                 PrintLine(mdsFile, "TP=" & IPLine)
                                 'this will print the correct attributes to the file

@@ -6,7 +6,6 @@ Option Explicit On
 Public Class frmPanelOptions
   Dim OK As Boolean
   Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
-    Dim Frm As New frmPanelBuilder
     If Radius_TopCap.Checked = True Then
       cPanel(0).TopCap = "R"
     Else

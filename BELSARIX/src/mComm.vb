@@ -9,7 +9,6 @@ Module mComm
     ''' </summary>
     Public Function OptionsOnToolTip(ByVal ONCounter As Integer, ByVal sON As String, ByVal sOD As String) As String
         If ONCounter > 0 Then
-            Dim s As String
             Dim strLen As Integer
             Dim strSpaces As Integer = 15
 
@@ -20,8 +19,7 @@ Module mComm
             ' Padding is |15 - length|, so "AB" gets 13 spaces. A 20-character name still gets 5
             ' spaces because of Abs.
             strLen = Math.Abs(strSpaces - strLen)
-            s = sON & Space(strLen) & vbTab & sOD & vbCr
-            OptionsOnToolTip = s
+            OptionsOnToolTip = sON & Space(strLen) & vbTab & sOD & vbCr
         Else
             OptionsOnToolTip = ""
         End If
