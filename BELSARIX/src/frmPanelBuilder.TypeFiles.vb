@@ -211,7 +211,7 @@ Partial Public Class frmPanelBuilder
     ''' overwrite or when an error occurs. When SaveAs is chosen instead, its result is returned and
     ''' nothing is written here.
     ''' </summary>
-    Private Function Save_PTY(ByVal fileName As String, Optional oldFile As Boolean = False) As Boolean  'Added old file format flag
+    Private Function Save_PTY(ByVal fileName As String, Optional oldFile As Boolean = False) As Boolean
         Dim F As Integer
         Dim Tp As Short
 
@@ -345,7 +345,7 @@ Partial Public Class frmPanelBuilder
                         PrintLine(F, "Tile_" & Tp & "_tPlaced=" & .Placed)
                         PrintLine(F, "Tile_" & Tp & "_tType=" & .Type)
 
-                        PrintLine(F, "Tile_" & Tp & "_tStackOnLevel=" & .StackOnLevel) 'added 12/04/07
+                        PrintLine(F, "Tile_" & Tp & "_tStackOnLevel=" & .StackOnLevel)
                         ' Colours are stored as OLE integers in BGR order. For example, pure red
                         ' (255,0,0) is stored as 255 and pure blue (0,0,255) as 16711680.
                         PrintLine(F, "Tile_" & Tp & "_tColor=" & ColorTranslator.ToOle(.ButtonColor))
@@ -353,8 +353,8 @@ Partial Public Class frmPanelBuilder
                         PrintLine(F, "Tile_" & Tp & "_tLevel=" & .Level)
                         PrintLine(F, "Tile_" & Tp & "_tLocation=" & .PanelLocation)
                         PrintLine(F, "Tile_" & Tp & "_tPartNumber=" & .PartNumber)
-                        PrintLine(F, "Tile_" & Tp & "_tHeight=" & ConvertTileHeight_TH_STR(.TileHeight)) 'added 12/12/07
-                        PrintLine(F, "Tile_" & Tp & "_tLineartrim=" & .lineartrim) 'added 12/12/07
+                        PrintLine(F, "Tile_" & Tp & "_tHeight=" & ConvertTileHeight_TH_STR(.TileHeight))
+                        PrintLine(F, "Tile_" & Tp & "_tLineartrim=" & .lineartrim)
                         PrintLine(F, "Tile_" & Tp & "_tPD=" & .sifData.PD)
                         PrintLine(F, "Tile_" & Tp & "_tPl=" & .sifData.PL)
                         PrintLine(F, "Tile_" & Tp & "_tWT=" & .sifData.WT)

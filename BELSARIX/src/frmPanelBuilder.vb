@@ -366,7 +366,7 @@ Partial Public Class frmPanelBuilder
         Embossed = New Label() {Embossed_0, Embossed_1}
         ReDim Text_Note(2)
 
-        ' The frame art is missing: each frame picture is a blank placeholder, the chosen (_a) ones too.
+        ' Each frame picture, the chosen (_a) ones too, is the blank Surface picture.
         base34_a = My.Resources.Surface
         base42_a = My.Resources.Surface
         base50_a = My.Resources.Surface

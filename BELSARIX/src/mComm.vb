@@ -13,7 +13,7 @@ Module mComm
             Dim strSpaces As Integer = 15
 
 
-            On Error Resume Next     'added this code that's cause the problem,  normally is Panel Type empty, which means nothing initial yet
+            On Error Resume Next     'sON is Nothing while nothing is chosen yet, as when the Panel Type is empty
 
             strLen = sON.Length
             ' Padding is |15 - length|, so "AB" gets 13 spaces. A 20-character name still gets 5

@@ -1,6 +1,5 @@
 Module mPanelInfo
 
-    'mod#170 - replaced parameter and string literal with constant.
     Public Function ConvertPanelHeight_PH_STR(ByVal PanelHeight As cPRIDALINPanel.PanelHeights) As String
         Select Case PanelHeight
             Case cPRIDALINPanel.PanelHeights.PH_0
@@ -30,7 +29,6 @@ Module mPanelInfo
         End Select
     End Function
 
-    'mod#170 - replaced parameter and string literal with constant.
     Public Function ConvertPanelHeight_STR_PH(ByVal PanelHeight As String) As cPRIDALINPanel.PanelHeights
         Select Case PanelHeight
             Case "0"
@@ -58,7 +56,6 @@ Module mPanelInfo
         End Select
     End Function
 
-    'mod#170 - replaced parameter and string literal with constant.
     Public Function ConvertPanelType_STR_PT(ByVal PanelType As String) As cPRIDALINPanel.PanelTypes
         Select Case PanelType
             Case "0"
@@ -97,7 +94,6 @@ Module mPanelInfo
         AdditionalPN_Door = "P-MX" & OpenLocation
     End Function
 
-    'mod#170 - replaced parameter and string literal with constant.
     Public Function FindPartNumber_Panel(ByVal TheFrameType As cPRIDALINPanel.PanelTypes, ByVal BaseFrame As Boolean, ByVal TheHeight As String, ByVal TheWidth As String) As String
         Dim OpenLocation As String
         OpenLocation = ""
@@ -142,12 +138,10 @@ Module mPanelInfo
         ' Both heights must be numeric strings or CShort throws. "16" + "24" gives "40", and "02"
         ' + "08" gives "10" with no zero padding.
         Dim TheTotalHeight As Short
-        'mod#6 modified to work with window name. 
         TheTotalHeight = CShort(cPanel(1).HeightSTR) + CShort(cPanel(2).HeightSTR)
         Find_TotalHeight_StackOnsSTR = TheTotalHeight
     End Function
 
-    'mod#170 - replaced parameter and string literal with constant.
     Public Function ConvertPanelType_PT_STR(ByVal PT As cPRIDALINPanel.PanelTypes) As String
         Select Case PT
             Case cPRIDALINPanel.PanelTypes.PT_Door

@@ -8,11 +8,9 @@ Module mReadCatalog
 
     Public RunCatalog As Boolean
 
-    'mod#47 - added pP, pT1, pT2, pT3, pT4, pT5, pZ, pX, pY
     Private Declare Function CatalogReader Lib "catalogreaderdll.dll" (ByRef pM As String, ByRef pP As String, ByRef pT1 As String, ByRef pT2 As String, ByRef pT3 As String, ByRef pT4 As String, ByRef pT5 As String, ByRef pZ As String, ByRef pX As String, ByRef pY As String, ByVal bF As Boolean, ByVal bS As Boolean, ByRef pI As String, ByVal nPID As Integer, ByVal bPO As Boolean, ByRef chCallSeelctMfg As String, ByRef chCallSelectPartNum As String) As Long
 
 
-    'mod #102 - clientcatalog, modularized.
     Public Sub CatalogReader(ByVal Index As Integer, ByVal sP As String, ByVal sW As String, Optional ByVal isFrame As Boolean = False, Optional ByVal isTopTrim As Boolean = False, Optional ByVal EditOption As Boolean = False)
         Dim sTempfilename As String
         Dim sTempFileNameY As String
@@ -56,7 +54,6 @@ Module mReadCatalog
                     End If
                 End If
                 If sOPTIONS <> "" Then
-                    'Mod#18
                     sOPTIONS = sOPTIONS.Replace(" ", Convert.ToChar(160))
 
                     ' A failed write is ignored, and the reader then runs with an empty options
@@ -105,7 +102,7 @@ Module mReadCatalog
         Do Until FileReader.Peek = -1 ' end of file
             sReadString = FileReader.ReadLine ' read one line
             sKey = Trim(UCase(sReadString.Substring(0, 3))) 'make case insensive 'get first char
-            If sKey <> "PO=" Then '' mod 30 show all opts, even if on primed to 0
+            If sKey <> "PO=" Then
             Else
                 vRet = vRet + 1
             End If
@@ -148,7 +145,6 @@ Module mReadCatalog
     End Function
 
 
-    'mod#162 added paramenters for the options.
     Public Sub ReadCatalogTempFile(ByVal Index As Integer, ByVal sTempfilenameX As String, ByVal sTempFileNameY As String, ByVal isFrame As Boolean, Optional ByVal isTopTrim As Boolean = False, Optional ByVal editOption As Boolean = False)
 
 
@@ -213,8 +209,8 @@ Module mReadCatalog
         Dim strOLs(TotalGCount, TotalOptionCount) As String
         Dim strSIFName(TotalGCount, TotalOptionCount) As String
 
-        Dim POCounter As Integer        'mod 90
-        Dim OnLevel() As Integer        'level of an option with the g table it is in mod 96
+        Dim POCounter As Integer
+        Dim OnLevel() As Integer        'level of an option with the g table it is in
 
 
         ReDim Preserve OnLevel(TotalGCount)
@@ -251,7 +247,6 @@ Module mReadCatalog
                         ' table's option count.
                         POCounter = 0
                     Case "PO="
-                        'mod 90
 
                         POCounter = POCounter + 1
                         'mod to keep the program from crashing with options entered into the catalog but no G tables
@@ -298,7 +293,6 @@ Module mReadCatalog
         If isFrame = True Then
             If isTopTrim = True Then
             Else
-                'mod#162 changed to handle either option type.
                 With cPanel(Index)
 
                     .sifData.PD = sPD
@@ -345,7 +339,6 @@ Module mReadCatalog
                 End With
 
             End If
-            'mod#119 added option handling for tiles.
         Else
             ' Same copy as for frames, into the tile at Index.
             With cTile(Index)
@@ -385,7 +378,6 @@ Module mReadCatalog
                     Next o
                 Next c
             End With
-            'end #119
         End If
     End Sub
 

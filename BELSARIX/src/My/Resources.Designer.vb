@@ -4,8 +4,7 @@ Option Explicit On
 Namespace My.Resources
 
     ''' <summary>
-    ''' The designer's pictures and icon, from My\Resources.resx (blank placeholders where the art
-    ''' is missing).
+    ''' The designer's pictures and icon, from My\Resources.resx (each a blank picture or icon).
     ''' </summary>
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
     Friend Module Resources
