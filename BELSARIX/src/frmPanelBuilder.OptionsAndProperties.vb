@@ -227,7 +227,7 @@ Partial Public Class frmPanelBuilder
         selectedPanelIndex = cmm.ConvertStrToInt(CType(sender, Control).Tag.ToString())
         ' The tip is shown only when the frame has chosen options.
         If mDeclare.cPanel(selectedPanelIndex).FrameON_Counter > 0 Then
-            ShowPanelColorOption(selectedPanelIndex, sender, mDeclare.cPanel(selectedPanelIndex).PartNumber)
+            ShowPanelOptionTip(selectedPanelIndex, sender, mDeclare.cPanel(selectedPanelIndex).PartNumber)
         End If
     End Sub
 
@@ -262,7 +262,7 @@ Partial Public Class frmPanelBuilder
 
 
     'show tips
-    Private Function ShowPanelColorOption(ByVal index As Integer, ByVal sender As Object, Optional ByVal Title As String = "") As String
+    Private Function ShowPanelOptionTip(ByVal index As Integer, ByVal sender As Object, Optional ByVal Title As String = "") As String
         'index is the index of the cpanel class not NF.(partnumber)
         Dim ONCounter, ODNumber As Integer
         Dim Head As String = OptionsOnToolTip(1, "Option", "Description")

@@ -166,7 +166,7 @@ Partial Public Class frmPanelBuilder
     ''' <summary>
     ''' The height (inches) of a tile's bottom: its level is the 8-inch row of its top.
     ''' </summary>
-    Private Function NewHeights(ByVal Level As Integer, ByVal TileHeight As PRIDALINPad.TileHeights) As String
+    Private Function TileBottomHeight(ByVal Level As Integer, ByVal TileHeight As PRIDALINPad.TileHeights) As String
         Return CStr((Level - TileHeight \ PRIDALINPad.TileHeights.TH_8) * 8)
     End Function
 
@@ -549,8 +549,8 @@ Partial Public Class frmPanelBuilder
                                     PrintLine(mdsFile, "SN=" & FindSymbolNm3DTile(WidthO, TileInside(lv)))  'this grabs the symbol name, inserts the width, and adds any additional information
                                     ' Tiles sit at half the width across and at PHeight deep. For
                                     ' example, width 30 gives IP=15,1.6563, followed by the height
-                                    ' from NewHeights.
-                                    PrintLine(mdsFile, "IP=" & CStr(WidthO / 2) & "," & CStr(PHeight) & "," & NewHeights(cTile(TileInside(lv)).Level, cTile(TileInside(lv)).TileHeight))
+                                    ' from TileBottomHeight.
+                                    PrintLine(mdsFile, "IP=" & CStr(WidthO / 2) & "," & CStr(PHeight) & "," & TileBottomHeight(cTile(TileInside(lv)).Level, cTile(TileInside(lv)).TileHeight))
                                     PrintLine(mdsFile, "RT=0")
                                     PrintLine(mdsFile, "EX=0")
                                 End If
@@ -565,7 +565,7 @@ Partial Public Class frmPanelBuilder
                                     'is there a 3D fabricating for actual shelf has surface colors inside and outside????
                                     PrintLine(mdsFile, "LC=" & "AM3" & FindTileColorLabel(cTile(TileOutside(lv)).ButtonColor, TileOutside(lv)) & "-" & cTile(TileOutside(lv)).ACADColor)
                                     PrintLine(mdsFile, "SN=" & FindSymbolNm3DTile(WidthO, TileOutside(lv)))  'this grabs the symbol name, inserts the width, and adds any additional information
-                                    PrintLine(mdsFile, "IP=" & CStr(WidthO / 2) & "," & CStr(PHeight) & "," & NewHeights(cTile(TileOutside(lv)).Level, cTile(TileOutside(lv)).TileHeight))
+                                    PrintLine(mdsFile, "IP=" & CStr(WidthO / 2) & "," & CStr(PHeight) & "," & TileBottomHeight(cTile(TileOutside(lv)).Level, cTile(TileOutside(lv)).TileHeight))
                                     ' Outside tiles use the same insertion point as inside tiles,
                                     ' turned 180 degrees to face the other side.
                                     PrintLine(mdsFile, "RT=180")

@@ -264,20 +264,20 @@ Partial Public Class frmPanelBuilder
             PrintLine(F, "")
             PrintLine(F, "[Panels]")
 
-            Dim ll1 As Short
+            Dim p As Short
 
             ' Always three panel slots. The visibility of each slot is written even when the slot
             ' is hidden, but its details are written only when visible.
-            For ll1 = 0 To 2
-                PrintLine(F, ll1 & "_Visible=" & InsidePanel(ll1).Visible)
+            For p = 0 To 2
+                PrintLine(F, p & "_Visible=" & InsidePanel(p).Visible)
 
-                If InsidePanel(ll1).Visible = True Then
+                If InsidePanel(p).Visible = True Then
 
-                    With cPanel(ll1)
-                        PrintLine(F, ll1 & "_pHeightSTR=" & .HeightSTR)
+                    With cPanel(p)
+                        PrintLine(F, p & "_pHeightSTR=" & .HeightSTR)
 
-                        PrintLine(F, ll1 & "_pType=" & .Type)
-                        PrintLine(F, ll1 & "_pPartNumber=" & .PartNumber)
+                        PrintLine(F, p & "_pType=" & .Type)
+                        PrintLine(F, p & "_pPartNumber=" & .PartNumber)
                         If cPanel(0).Type = cPRIDALINPanel.PanelTypes.PT_Door Then
                             If cPanel(0).DoorSwingRight Then
                                 PrintLine(F, "pDoorSwingRight=" & "True")
@@ -287,28 +287,28 @@ Partial Public Class frmPanelBuilder
                             PrintLine(F, "pDoorKnob=" & cPanel(0).DoorKnob)
                         End If
 
-                        PrintLine(F, ll1 & "_pComplete=" & .Complete)
+                        PrintLine(F, p & "_pComplete=" & .Complete)
 
-                        PrintLine(F, ll1 & "_pONCounter=" & .FrameON_Counter)
+                        PrintLine(F, p & "_pONCounter=" & .FrameON_Counter)
 
-                        PrintLine(F, ll1 & "_pGtableCounter=" & .GTable_Counter)
+                        PrintLine(F, p & "_pGtableCounter=" & .GTable_Counter)
 
                         ' The number of groups and the option count for each group are written
                         ' before the option rows, so a reader knows how many indexed rows follow.
                         ' Groups and options are numbered from 1.
                         If .GTable_Counter > 0 Then
-                            For F1 As Integer = 1 To .GTable_Counter
-                                PrintLine(F, ll1.ToString & "_" & F1 & "_pONGtableCounter=" & .FrameON_Level(F1).ToString)
+                            For g As Integer = 1 To .GTable_Counter
+                                PrintLine(F, p.ToString & "_" & g & "_pONGtableCounter=" & .FrameON_Level(g).ToString)
                             Next
                         End If
 
-                        PrintLine(F, ll1.ToString & "_pPD=" & .sifData.PD)
-                        PrintLine(F, ll1.ToString & "_pPL=" & .sifData.PL)
-                        PrintLine(F, ll1.ToString & "_pWT=" & .sifData.WT)
-                        PrintLine(F, ll1.ToString & "_pPZ=" & .sifData.PZ)
-                        PrintLine(F, ll1.ToString & "_pIM=" & .sifData.IM)
-                        PrintLine(F, ll1.ToString & "_pCG=" & .sifData.CG)
-                        PrintLine(F, ll1.ToString & "_pVO=" & .sifData.VO)
+                        PrintLine(F, p.ToString & "_pPD=" & .sifData.PD)
+                        PrintLine(F, p.ToString & "_pPL=" & .sifData.PL)
+                        PrintLine(F, p.ToString & "_pWT=" & .sifData.WT)
+                        PrintLine(F, p.ToString & "_pPZ=" & .sifData.PZ)
+                        PrintLine(F, p.ToString & "_pIM=" & .sifData.IM)
+                        PrintLine(F, p.ToString & "_pCG=" & .sifData.CG)
+                        PrintLine(F, p.ToString & "_pVO=" & .sifData.VO)
                         If .GTable_Counter > 0 Then
 
                             For X As Integer = 1 To .GTable_Counter
@@ -316,22 +316,22 @@ Partial Public Class frmPanelBuilder
                                     ' On panel 0, an option in the "Panel Type" group takes the
                                     ' current type name. This changes the in-memory data too, so
                                     ' the later SIF save sees the same value.
-                                    If ll1 = 0 Then
+                                    If p = 0 Then
                                         If .sifData.OGs(X, Y) = "Panel Type" Then
                                             .sifData.ONs(X, Y) = strPanelTypeName
                                         End If
                                     End If
-                                    PrintLine(F, ll1.ToString & "_" & X & "_" & Y & "_pON=" & .sifData.ONs(X, Y))
-                                    PrintLine(F, ll1.ToString & "_" & X & "_" & Y & "_pOD=" & .sifData.ODs(X, Y))
-                                    PrintLine(F, ll1.ToString & "_" & X & "_" & Y & "_pOG=" & .sifData.OGs(X, Y))
-                                    PrintLine(F, ll1.ToString & "_" & X & "_" & Y & "_pOL=" & .sifData.OLs(X, Y))
+                                    PrintLine(F, p.ToString & "_" & X & "_" & Y & "_pON=" & .sifData.ONs(X, Y))
+                                    PrintLine(F, p.ToString & "_" & X & "_" & Y & "_pOD=" & .sifData.ODs(X, Y))
+                                    PrintLine(F, p.ToString & "_" & X & "_" & Y & "_pOG=" & .sifData.OGs(X, Y))
+                                    PrintLine(F, p.ToString & "_" & X & "_" & Y & "_pOL=" & .sifData.OLs(X, Y))
                                 Next Y
                             Next X
 
                         End If
                     End With
                 End If
-            Next ll1
+            Next p
             PrintLine(F, "pTopCap=" & cPanel(0).TopCap)
 
             PrintLine(F, "")
@@ -366,8 +366,8 @@ Partial Public Class frmPanelBuilder
 
                         PrintLine(F, "Tile_" & Tp & "_tGtableCounter=" & .GTable_Counter)
                         If .GTable_Counter > 0 Then
-                            For F1 As Integer = 1 To .GTable_Counter
-                                PrintLine(F, "Tile_" & Tp & "_" & F1 & "_tONGtableCounter=" & .TileON_Level(F1))
+                            For g As Integer = 1 To .GTable_Counter
+                                PrintLine(F, "Tile_" & Tp & "_" & g & "_tONGtableCounter=" & .TileON_Level(g))
                             Next
                         End If
 
