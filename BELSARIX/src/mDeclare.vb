@@ -17,8 +17,8 @@ Module mDeclare
     Public iniFileName As String = "BELSARIX"
 
     'ini path
-	Public strPathINI As String 'big two are same
-	Public strTheProjectName As String  'ini file name
+	Public strPathINI As String
+	Public strTheProjectName As String
     Public strTheProjectPath As String
 
 
@@ -66,7 +66,7 @@ Module mDeclare
     Public strVersion As String
     Public pbCADVersion As String
 
-	'False = no DefDrw.BMP,True = found DefDrw.BMP 
+	'True while a tile is captured, for Ctrl and a click on a panel to insert a copy of it
 	Public Captured As Boolean
 	Public typeChanged As Boolean
 	Public Cancel As Boolean
