@@ -9,19 +9,17 @@ Module mComm
     ''' </summary>
     Public Function OptionsOnToolTip(ByVal ONCounter As Integer, ByVal sON As String, ByVal sOD As String) As String
         If ONCounter > 0 Then
-            Dim s As String
             Dim strLen As Integer
             Dim strSpaces As Integer = 15
 
 
-            On Error Resume Next     'added this code that's cause the problem,  normally is Panel Type empty, which means nothing initial yet
+            On Error Resume Next     'sON is Nothing while nothing is chosen yet, as when the Panel Type is empty
 
             strLen = sON.Length
             ' Padding is |15 - length|, so "AB" gets 13 spaces. A 20-character name still gets 5
             ' spaces because of Abs.
             strLen = Math.Abs(strSpaces - strLen)
-            s = sON & Space(strLen) & vbTab & sOD & vbCr
-            OptionsOnToolTip = s
+            OptionsOnToolTip = sON & Space(strLen) & vbTab & sOD & vbCr
         Else
             OptionsOnToolTip = ""
         End If

@@ -1,7 +1,6 @@
 Imports System.Math
 Imports BELSARIX.mDeclare
 Imports DragButton.PBDragButton
-Imports PBPrint.cPrint
 Imports System.Drawing.Printing
 
 Partial Public Class frmPanelBuilder
@@ -13,14 +12,14 @@ Partial Public Class frmPanelBuilder
     ''' together, one line per grid cell, so their lines stay aligned.
     ''' </summary>
     Private Sub SetupPanelOptionStructure(ByVal m As Integer)
-        Dim d, level, GridRow, GridColumn As Integer
+        Dim d, TileIndex, GridRow, GridColumn As Integer
         Dim Index As Integer
         Dim firstCell As Boolean
         ' d is the index of the last row written, so it stays -1 when no row is added.
         d = -1
         Index = 7
-        For level = 0 To 31
-            With cTile(level)
+        For TileIndex = 0 To 31
+            With cTile(TileIndex)
                 If .Placed Then
                     If .Caption.Trim <> "" Then
                         If .GTable_Counter > 0 Then
@@ -65,7 +64,7 @@ Partial Public Class frmPanelBuilder
                     End If
                 End If
             End With
-        Next level
+        Next TileIndex
 
         ' Frame panels are added after all tiles, from index 2 down to 0, and get a blank side.
         For Index = 2 To 0 Step -1
@@ -131,7 +130,7 @@ Partial Public Class frmPanelBuilder
         ColorTextTop_1 = ""
         Do While Index <= 31
             If cTile(Index).Placed Then
-                If cTile(Index).PanelLocation = 2 Then
+                If cTile(Index).PanelLocation = PanelLocations.Inside_Panel Then
                     TopArray_1(i_1) = cTile(Index).Top - 60
                     If ColorTextTop_1 = "" Then
                         ColorTextTop_1 = CStr(TopArray_1(i_1))
@@ -167,7 +166,7 @@ Partial Public Class frmPanelBuilder
         TileColorTextLabel_Str1_Text = ""
         Do While Index <= 31
             If cTile(Index).Placed Then
-                If cTile(Index).PanelLocation = 2 Then
+                If cTile(Index).PanelLocation = PanelLocations.Inside_Panel Then
                     TileColorTextLabel_str1(i_1) = FindTileColorLabel(cTile(Index).ButtonColor, Index)
                     If TileColorTextLabel_Str1_Text = "" Then
                         TileColorTextLabel_Str1_Text = TileColorTextLabel_str1(i_1)
@@ -178,7 +177,7 @@ Partial Public Class frmPanelBuilder
                 End If
                 ' Unlike ColorTextLabelTop, tiles at locations other than 1 and 2 are left out
                 ' here.
-                If cTile(Index).PanelLocation = 1 Then
+                If cTile(Index).PanelLocation = PanelLocations.plOutside Then
                     TileColorTextLabel_str0(i_0) = FindTileColorLabel(cTile(Index).ButtonColor, Index)
                     If TileColorTextLabel_Str0_Text = "" Then
                         TileColorTextLabel_Str0_Text = TileColorTextLabel_str0(i_0)
