@@ -15,8 +15,6 @@ Public Class frmExportToExcel
     Private ExcelError As Boolean
     Private FilePath As String
 
-    Dim checkedCount As Integer
-
     Public Sub New()
         InitializeComponent()
         AddHandler Load, AddressOf frmExportExcel_Load
@@ -134,15 +132,7 @@ Public Class frmExportToExcel
 
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-        checkedCount = 0
-        With lstPanelTypes
-            For i = 0 To .Items.Count - 1
-                If .GetItemChecked(i) Then
-                    checkedCount = checkedCount + 1
-                End If
-            Next
-        End With
-        If checkedCount = 0 Then
+        If lstPanelTypes.CheckedItems.Count = 0 Then
             MsgBox("No panel type was selected.", MsgBoxStyle.Information, "Export to Excel")
             Me.Cursor = Cursors.Default
             Exit Sub

@@ -1,6 +1,5 @@
 Imports System.IO
 Public Class frmExportToWord
-    Private checkedCount As Integer
     Private FilePath As String
     Private cmm As New PBComm.cComm
 
@@ -79,15 +78,7 @@ Public Class frmExportToWord
         If DocName <> "" Then
             PreDocName = DocName
             'Verifying the checked items on the ListBox
-            checkedCount = 0
-            With Me.lstPanelTypes
-                For i = 0 To .Items.Count - 1
-                    If .GetItemChecked(i) = True Then
-                        checkedCount = checkedCount + 1
-                    End If
-                Next
-            End With
-            If checkedCount = 0 Then
+            If lstPanelTypes.CheckedItems.Count = 0 Then
                 MsgBox("No panel type was selected to export.", MsgBoxStyle.Information, "Export to Word")
                 Me.Cursor = Cursors.Default
                 Exit Sub
